@@ -1,0 +1,162 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmPage13
+  Inherits System.Windows.Forms.Form
+
+  'Form overrides dispose to clean up the component list.
+  <System.Diagnostics.DebuggerNonUserCode()> _
+  Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+    Try
+      If disposing AndAlso components IsNot Nothing Then
+        components.Dispose()
+      End If
+    Finally
+      MyBase.Dispose(disposing)
+    End Try
+  End Sub
+
+  'Required by the Windows Form Designer
+  Private components As System.ComponentModel.IContainer
+
+  'NOTE: The following procedure is required by the Windows Form Designer
+  'It can be modified using the Windows Form Designer.  
+  'Do not modify it using the code editor.
+  <System.Diagnostics.DebuggerStepThrough()> _
+  Private Sub InitializeComponent()
+    Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmPage13))
+    Me.GroupBox1 = New System.Windows.Forms.GroupBox
+    Me.gridPage13_1 = New AxFPSpread.AxvaSpread
+    Me.GroupBox2 = New System.Windows.Forms.GroupBox
+    Me.Label4 = New System.Windows.Forms.Label
+    Me.Label5 = New System.Windows.Forms.Label
+    Me.cmdPrintPage = New System.Windows.Forms.Button
+    Me.cmdMenu = New System.Windows.Forms.Button
+    Me.cmdPrevious = New System.Windows.Forms.Button
+    Me.cmdNext = New System.Windows.Forms.Button
+    Me.cmdSave = New System.Windows.Forms.Button
+    Me.GroupBox1.SuspendLayout()
+    CType(Me.gridPage13_1, System.ComponentModel.ISupportInitialize).BeginInit()
+    Me.GroupBox2.SuspendLayout()
+    Me.SuspendLayout()
+    '
+    'GroupBox1
+    '
+    Me.GroupBox1.Controls.Add(Me.gridPage13_1)
+    Me.GroupBox1.Location = New System.Drawing.Point(4, 4)
+    Me.GroupBox1.Name = "GroupBox1"
+    Me.GroupBox1.Size = New System.Drawing.Size(597, 596)
+    Me.GroupBox1.TabIndex = 0
+    Me.GroupBox1.TabStop = False
+    '
+    'gridPage13_1
+    '
+    Me.gridPage13_1.Location = New System.Drawing.Point(6, 19)
+    Me.gridPage13_1.Name = "gridPage13_1"
+    Me.gridPage13_1.OcxState = CType(resources.GetObject("gridPage13_1.OcxState"), System.Windows.Forms.AxHost.State)
+    Me.gridPage13_1.Size = New System.Drawing.Size(427, 455)
+    Me.gridPage13_1.TabIndex = 0
+    '
+    'GroupBox2
+    '
+    Me.GroupBox2.Controls.Add(Me.Label4)
+    Me.GroupBox2.Controls.Add(Me.Label5)
+    Me.GroupBox2.Controls.Add(Me.cmdPrintPage)
+    Me.GroupBox2.Controls.Add(Me.cmdMenu)
+    Me.GroupBox2.Controls.Add(Me.cmdPrevious)
+    Me.GroupBox2.Controls.Add(Me.cmdNext)
+    Me.GroupBox2.Controls.Add(Me.cmdSave)
+    Me.GroupBox2.Location = New System.Drawing.Point(607, 4)
+    Me.GroupBox2.Name = "GroupBox2"
+    Me.GroupBox2.Size = New System.Drawing.Size(108, 596)
+    Me.GroupBox2.TabIndex = 1
+    Me.GroupBox2.TabStop = False
+    '
+    'Label4
+    '
+    Me.Label4.Location = New System.Drawing.Point(10, 307)
+    Me.Label4.Name = "Label4"
+    Me.Label4.Size = New System.Drawing.Size(82, 45)
+    Me.Label4.TabIndex = 18
+    Me.Label4.Text = "ENTER to move between cells on grids"
+    '
+    'Label5
+    '
+    Me.Label5.Location = New System.Drawing.Point(6, 237)
+    Me.Label5.Name = "Label5"
+    Me.Label5.Size = New System.Drawing.Size(86, 46)
+    Me.Label5.TabIndex = 17
+    Me.Label5.Text = "TAB button to move between controls"
+    '
+    'cmdPrintPage
+    '
+    Me.cmdPrintPage.Location = New System.Drawing.Point(6, 173)
+    Me.cmdPrintPage.Name = "cmdPrintPage"
+    Me.cmdPrintPage.Size = New System.Drawing.Size(96, 23)
+    Me.cmdPrintPage.TabIndex = 16
+    Me.cmdPrintPage.Text = "Print Page"
+    Me.cmdPrintPage.UseVisualStyleBackColor = True
+    '
+    'cmdMenu
+    '
+    Me.cmdMenu.Location = New System.Drawing.Point(6, 135)
+    Me.cmdMenu.Name = "cmdMenu"
+    Me.cmdMenu.Size = New System.Drawing.Size(96, 23)
+    Me.cmdMenu.TabIndex = 15
+    Me.cmdMenu.Text = "Main Menu"
+    Me.cmdMenu.UseVisualStyleBackColor = True
+    '
+    'cmdPrevious
+    '
+    Me.cmdPrevious.Location = New System.Drawing.Point(6, 96)
+    Me.cmdPrevious.Name = "cmdPrevious"
+    Me.cmdPrevious.Size = New System.Drawing.Size(96, 23)
+    Me.cmdPrevious.TabIndex = 14
+    Me.cmdPrevious.Text = "Previous Page"
+    Me.cmdPrevious.UseVisualStyleBackColor = True
+    '
+    'cmdNext
+    '
+    Me.cmdNext.Location = New System.Drawing.Point(6, 58)
+    Me.cmdNext.Name = "cmdNext"
+    Me.cmdNext.Size = New System.Drawing.Size(96, 23)
+    Me.cmdNext.TabIndex = 13
+    Me.cmdNext.Text = "Next Page"
+    Me.cmdNext.UseVisualStyleBackColor = True
+    '
+    'cmdSave
+    '
+    Me.cmdSave.Location = New System.Drawing.Point(6, 19)
+    Me.cmdSave.Name = "cmdSave"
+    Me.cmdSave.Size = New System.Drawing.Size(96, 23)
+    Me.cmdSave.TabIndex = 12
+    Me.cmdSave.Text = "Save"
+    Me.cmdSave.UseVisualStyleBackColor = True
+    '
+    'frmPage13
+    '
+    Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+    Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+    Me.ClientSize = New System.Drawing.Size(721, 605)
+    Me.Controls.Add(Me.GroupBox2)
+    Me.Controls.Add(Me.GroupBox1)
+    Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+    Me.MaximizeBox = False
+    Me.Name = "frmPage13"
+    Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+    Me.Text = "Learner Information"
+    Me.GroupBox1.ResumeLayout(False)
+    CType(Me.gridPage13_1, System.ComponentModel.ISupportInitialize).EndInit()
+    Me.GroupBox2.ResumeLayout(False)
+    Me.ResumeLayout(False)
+
+  End Sub
+  Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+  Friend WithEvents gridPage13_1 As AxFPSpread.AxvaSpread
+  Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+  Friend WithEvents Label4 As System.Windows.Forms.Label
+  Friend WithEvents Label5 As System.Windows.Forms.Label
+  Friend WithEvents cmdPrintPage As System.Windows.Forms.Button
+  Friend WithEvents cmdMenu As System.Windows.Forms.Button
+  Friend WithEvents cmdPrevious As System.Windows.Forms.Button
+  Friend WithEvents cmdNext As System.Windows.Forms.Button
+  Friend WithEvents cmdSave As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,214 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmPage9_1
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmPage9_1))
+        Me.GroupBox2 = New System.Windows.Forms.GroupBox()
+        Me.Label6 = New System.Windows.Forms.Label()
+        Me.cmdPrevious = New System.Windows.Forms.Button()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.cmdPrintPage = New System.Windows.Forms.Button()
+        Me.cmdMenu = New System.Windows.Forms.Button()
+        Me.cmdNext = New System.Windows.Forms.Button()
+        Me.cmdSave = New System.Windows.Forms.Button()
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.txtL4 = New System.Windows.Forms.TextBox()
+        Me.gridPage8_2 = New AxFPSpread.AxvaSpread()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.GroupBox2.SuspendLayout()
+        Me.GroupBox1.SuspendLayout()
+        CType(Me.gridPage8_2, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'GroupBox2
+        '
+        Me.GroupBox2.Controls.Add(Me.Label6)
+        Me.GroupBox2.Controls.Add(Me.cmdPrevious)
+        Me.GroupBox2.Controls.Add(Me.Label4)
+        Me.GroupBox2.Controls.Add(Me.Label5)
+        Me.GroupBox2.Controls.Add(Me.cmdPrintPage)
+        Me.GroupBox2.Controls.Add(Me.cmdMenu)
+        Me.GroupBox2.Controls.Add(Me.cmdNext)
+        Me.GroupBox2.Controls.Add(Me.cmdSave)
+        Me.GroupBox2.Location = New System.Drawing.Point(770, 2)
+        Me.GroupBox2.Name = "GroupBox2"
+        Me.GroupBox2.Size = New System.Drawing.Size(110, 515)
+        Me.GroupBox2.TabIndex = 5
+        Me.GroupBox2.TabStop = False
+        '
+        'Label6
+        '
+        Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label6.ForeColor = System.Drawing.Color.Maroon
+        Me.Label6.Location = New System.Drawing.Point(3, 350)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(90, 140)
+        Me.Label6.TabIndex = 41
+        Me.Label6.Text = "Green totals balance with the control table. Red totals do not balance with the c" & _
+    "ontrol table and will result in an audit query."
+        '
+        'cmdPrevious
+        '
+        Me.cmdPrevious.Location = New System.Drawing.Point(6, 93)
+        Me.cmdPrevious.Name = "cmdPrevious"
+        Me.cmdPrevious.Size = New System.Drawing.Size(97, 23)
+        Me.cmdPrevious.TabIndex = 40
+        Me.cmdPrevious.Text = "Previous Page"
+        Me.cmdPrevious.UseVisualStyleBackColor = True
+        '
+        'Label4
+        '
+        Me.Label4.Location = New System.Drawing.Point(10, 290)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(82, 45)
+        Me.Label4.TabIndex = 39
+        Me.Label4.Text = "ENTER to move between cells on grids"
+        '
+        'Label5
+        '
+        Me.Label5.Location = New System.Drawing.Point(10, 228)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(86, 46)
+        Me.Label5.TabIndex = 38
+        Me.Label5.Text = "TAB button to move between controls"
+        '
+        'cmdPrintPage
+        '
+        Me.cmdPrintPage.Location = New System.Drawing.Point(6, 170)
+        Me.cmdPrintPage.Name = "cmdPrintPage"
+        Me.cmdPrintPage.Size = New System.Drawing.Size(97, 23)
+        Me.cmdPrintPage.TabIndex = 37
+        Me.cmdPrintPage.Text = "Print Page"
+        Me.cmdPrintPage.UseVisualStyleBackColor = True
+        '
+        'cmdMenu
+        '
+        Me.cmdMenu.Location = New System.Drawing.Point(6, 132)
+        Me.cmdMenu.Name = "cmdMenu"
+        Me.cmdMenu.Size = New System.Drawing.Size(97, 23)
+        Me.cmdMenu.TabIndex = 36
+        Me.cmdMenu.Text = "Main Menu"
+        Me.cmdMenu.UseVisualStyleBackColor = True
+        '
+        'cmdNext
+        '
+        Me.cmdNext.Location = New System.Drawing.Point(6, 58)
+        Me.cmdNext.Name = "cmdNext"
+        Me.cmdNext.Size = New System.Drawing.Size(97, 23)
+        Me.cmdNext.TabIndex = 35
+        Me.cmdNext.Text = "Next Page"
+        Me.cmdNext.UseVisualStyleBackColor = True
+        '
+        'cmdSave
+        '
+        Me.cmdSave.Location = New System.Drawing.Point(6, 19)
+        Me.cmdSave.Name = "cmdSave"
+        Me.cmdSave.Size = New System.Drawing.Size(97, 23)
+        Me.cmdSave.TabIndex = 34
+        Me.cmdSave.Text = "Save"
+        Me.cmdSave.UseVisualStyleBackColor = True
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.Controls.Add(Me.Label2)
+        Me.GroupBox1.Controls.Add(Me.Label1)
+        Me.GroupBox1.Controls.Add(Me.txtL4)
+        Me.GroupBox1.Controls.Add(Me.gridPage8_2)
+        Me.GroupBox1.Location = New System.Drawing.Point(2, 2)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Size = New System.Drawing.Size(762, 515)
+        Me.GroupBox1.TabIndex = 6
+        Me.GroupBox1.TabStop = False
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.Location = New System.Drawing.Point(487, 24)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(203, 13)
+        Me.Label1.TabIndex = 4
+        Me.Label1.Text = "Control Total: Table 2.5.9: Level 4"
+        '
+        'txtL4
+        '
+        Me.txtL4.Location = New System.Drawing.Point(696, 21)
+        Me.txtL4.Name = "txtL4"
+        Me.txtL4.ReadOnly = True
+        Me.txtL4.Size = New System.Drawing.Size(59, 20)
+        Me.txtL4.TabIndex = 5
+        Me.txtL4.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        'gridPage8_2
+        '
+        Me.gridPage8_2.Location = New System.Drawing.Point(6, 50)
+        Me.gridPage8_2.Name = "gridPage8_2"
+        Me.gridPage8_2.OcxState = CType(resources.GetObject("gridPage8_2.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.gridPage8_2.Size = New System.Drawing.Size(749, 414)
+        Me.gridPage8_2.TabIndex = 0
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Location = New System.Drawing.Point(3, 467)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(429, 13)
+        Me.Label2.TabIndex = 6
+        Me.Label2.Text = "THE TOTAL FOR TABLE 3.10 MUST EQUAL THE TOTAL OF ROW 2.5.9 in TABLE 2.5"
+        '
+        'frmPage9_1
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(886, 524)
+        Me.Controls.Add(Me.GroupBox1)
+        Me.Controls.Add(Me.GroupBox2)
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.MaximizeBox = False
+        Me.Name = "frmPage9_1"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Learner Information"
+        Me.GroupBox2.ResumeLayout(False)
+        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox1.PerformLayout()
+        CType(Me.gridPage8_2, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents cmdPrevious As System.Windows.Forms.Button
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents cmdPrintPage As System.Windows.Forms.Button
+    Friend WithEvents cmdMenu As System.Windows.Forms.Button
+    Friend WithEvents cmdNext As System.Windows.Forms.Button
+    Friend WithEvents cmdSave As System.Windows.Forms.Button
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents gridPage8_2 As AxFPSpread.AxvaSpread
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtL4 As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+End Class
