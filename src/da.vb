@@ -1,5 +1,5 @@
 Imports System.Data
-Imports System.Data.OleDb
+Imports Jet.OleDb
 Module da
 
     Dim connection As New OleDbConnection

@@ -66,10 +66,10 @@ Public Class frmPage12_1
                 End If
 
                 ' The dropdown list is opened so the matched item is visible while typing.
-                SendMessage(cboSelect.Handle.ToInt32, CB_SHOWDROPDOWN, 1, 0)
+                cboSelect.DroppedDown = True
                 ' With wParam -1 the search covers the whole list from the top for an item that
                 ' starts with Search. Items read "NQFID Title", so typing a code scrolls to it.
-                Ret = SendMessage(cboSelect.Handle.ToInt32, CB_FINDSTRING, -1, Search)
+                Ret = cboSelect.FindString(Search)
 
                 If Ret <> CB_ERR Then
                     cboSelect.SelectedIndex = Ret
@@ -371,7 +371,7 @@ Public Class frmPage12_1
         End Try
     End Sub
     Public Sub DataSaved()
-        XMsgBox("Your Information has been Saved.", vbOKOnly, "Data Saved", frmImages.picSaved.Image, "")
+        XMsgBox("Your Information has been Saved.", vbOKOnly, "Data Saved")
     End Sub
     Private Sub GetQualificationEnrolled()
 

@@ -60,8 +60,6 @@ Module modExtendedMsgBox
         'AniIcon is the full path to an animated cursor file or a class name declared in the resource file
         '(.RES) of the executable.
 
-        pHook = SetWindowsHookEx(WH_CBT, 0, Microsoft.VisualBasic.Compatibility.VB6.Support.GetHInstance.ToInt32, GetCurrentThreadId)
-
         ' These module fields are read by the hook procedure while the box is open. A second call
         ' overwrites them.
         phIcon = hIcon
@@ -194,7 +192,7 @@ Module modExtendedMsgBox
     End Function
 
     Public Sub DataSaved()
-        Call XMsgBox("Your Information has been Saved.", vbOKOnly, "Data Saved", frmImages.picSaved.Image)
+        Call XMsgBox("Your Information has been Saved.", vbOKOnly, "Data Saved")
     End Sub
 
     ' Displays Error MessageBox

@@ -24,6 +24,8 @@ Module modGeneral
     Public gTotalForeignNationals As Integer = 0
 
     Public TableTotalsAreSet As Boolean = False
+    Public Field_Array_Table_Seqno() As Short
+    Public Quest_Array() As String
 
 
     ''' <summary>
@@ -731,7 +733,7 @@ Module modGeneral
     ''' Recalculates the database totals, then compares them with the totals typed into the grid.
     ''' grid must be passed for both "3.17" and "3.4", because both cases read from it.
     ''' </summary>
-    Public Function DoTotalsMatch(Table_Number As String, Table_Total As Object, Optional grid As AxFPSpread.AxvaSpread = Nothing) As Boolean
+    Public Function DoTotalsMatch(Table_Number As String, Optional Table_Total As Object = Nothing, Optional grid As AxFPSpread.AxvaSpread = Nothing) As Boolean
         CalculateTableTotals(Table_Number)
 
         Select Case Table_Number
