@@ -7,8 +7,8 @@ Public Class StartTests
                    Dim timer As New Windows.Forms.Timer With {.Interval = 500}
                    AddHandler timer.Tick, Sub()
                                               timer.Stop()
-                                              shown = String.Join(",", Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible).Select(Function(f) f.Name))
-                                              Application.ExitThread()
+                                              shown = String.Join(",", Windows.Forms.Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible).Select(Function(f) f.Name))
+                                              Windows.Forms.Application.ExitThread()
                                           End Sub
                    timer.Start()
                    app.Run(New String() {})

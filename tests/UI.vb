@@ -25,7 +25,7 @@ Public Class UI
                     failure = ex
                 Finally
                     timer.Stop()
-                    For Each open As Form In Application.OpenForms.Cast(Of Form).ToList()
+                    For Each open As Form In Windows.Forms.Application.OpenForms.Cast(Of Form).ToList()
                         open.Dispose()
                     Next
                 End Try
@@ -42,13 +42,13 @@ Public Class UI
     ''' <summary>Lets the forms of this thread handle what is waiting for them.</summary>
     Public Shared Sub Pump(Optional ByVal times As Integer = 5)
         For i As Integer = 1 To times
-            Application.DoEvents()
+            Windows.Forms.Application.DoEvents()
             Thread.Sleep(20)
         Next
     End Sub
 
     Private Shared Sub CloseMessageBoxes(ByVal sender As Object, ByVal e As EventArgs)
-        For Each open As Form In Application.OpenForms.Cast(Of Form).ToList()
+        For Each open As Form In Windows.Forms.Application.OpenForms.Cast(Of Form).ToList()
             If open.GetType().Name <> "MessageBoxForm" Then Continue For
             Dim text As Object = open.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(open)
             Messages.Add(open.Text & ": " & Convert.ToString(text))
