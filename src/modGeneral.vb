@@ -336,7 +336,7 @@ Module modGeneral
         For THEROW As Integer = startRow To endRow
             currentyear = gYear - range
             grid.SetText(col, THEROW, currentyear)
-            range += 1
+            range -= 1
         Next
 
         strYear = Nothing

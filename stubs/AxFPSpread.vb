@@ -411,19 +411,31 @@ Namespace AxFPSpread
                 Dim gridRow As DataGridViewRow = Rows(m_PrintRow)
                 m_PrintRow += 1
                 If Not gridRow.Visible Then Continue While
+                ' As on screen, a cell's text runs on over the empty cells to its right.
+                Dim shown As List(Of DataGridViewColumn) = Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).OrderBy(Function(c) c.DisplayIndex).ToList()
                 Dim x As Single = bounds.Left
-                For Each column As DataGridViewColumn In Columns
-                    If Not column.Visible OrElse x >= bounds.Right Then Continue For
-                    Dim box As New RectangleF(x, y, Math.Min(column.Width, bounds.Right - x), lineHeight)
-                    Dim color As Color = gridRow.Cells(column.Index).Style.BackColor
+                For i As Integer = 0 To shown.Count - 1
+                    If x >= bounds.Right Then Exit For
+                    Dim box As New RectangleF(x, y, Math.Min(shown(i).Width, bounds.Right - x), lineHeight)
+                    Dim color As Color = gridRow.Cells(shown(i).Index).Style.BackColor
                     If Not color.IsEmpty AndAlso color <> Drawing.Color.White Then
                         Using brush As New SolidBrush(color)
                             e.Graphics.FillRectangle(brush, box)
                         End Using
                     End If
                     e.Graphics.DrawRectangle(Pens.Gray, box.X, box.Y, box.Width, box.Height)
-                    e.Graphics.DrawString(Convert.ToString(gridRow.Cells(column.Index).Value), Font, Brushes.Black, box)
-                    x += column.Width
+                    x += shown(i).Width
+                Next
+                x = bounds.Left
+                For i As Integer = 0 To shown.Count - 1
+                    Dim text As String = Convert.ToString(gridRow.Cells(shown(i).Index).Value)
+                    Dim width As Single = shown(i).Width
+                    For j As Integer = i + 1 To shown.Count - 1
+                        If Convert.ToString(gridRow.Cells(shown(j).Index).Value) <> "" Then Exit For
+                        width += shown(j).Width
+                    Next
+                    If text <> "" AndAlso x < bounds.Right Then e.Graphics.DrawString(text, Font, Brushes.Black, New RectangleF(x, y, Math.Min(width, bounds.Right - x), lineHeight))
+                    x += shown(i).Width
                 Next
                 y += lineHeight
             End While

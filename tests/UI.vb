@@ -52,7 +52,8 @@ Public Class UI
             If open.GetType().Name <> "MessageBoxForm" Then Continue For
             Dim text As Object = open.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(open)
             Messages.Add(open.Text & ": " & Convert.ToString(text))
-            Dim hasYesNo As Boolean = open.Controls.OfType(Of Button).Any(Function(b) b.DialogResult = DialogResult.Yes)
+            Dim buttons As Object = open.GetType().GetField("msgbox_buttons", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(open)
+            Dim hasYesNo As Boolean = buttons IsNot Nothing AndAlso CType(buttons, MessageBoxButtons).ToString().StartsWith("YesNo")
             open.DialogResult = If(hasYesNo, Answer, DialogResult.OK)
         Next
     End Sub
