@@ -41,7 +41,9 @@ Namespace Jet
             Dim table As New DataTable
             Using command As SqliteCommand = CreateCommand(connection, sql, values), reader As SqliteDataReader = command.ExecuteReader()
                 For i As Integer = 0 To reader.FieldCount - 1
+                    ' Jet names a column that is an expression without an alias Expr1000, Expr1001, ...
                     Dim name As String = reader.GetName(i)
+                    If Not Regex.IsMatch(name, "^[A-Za-z_][A-Za-z0-9_]*$") Then name = "Expr" & (1000 + i)
                     While table.Columns.Contains(name)
                         name &= "_"
                     End While
