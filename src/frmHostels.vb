@@ -122,7 +122,7 @@ Public Class frmHostels
 
             Dim i As Short = 4
             While rs.EOF = False
-                gridhostels.SetText(4, i, rs.Fields("Physical_Building"))
+                gridhostels.SetText(1, i, rs.Fields("Physical_Building"))
                 rs.MoveNext()
                 i = i + 1
             End While

@@ -150,8 +150,6 @@ Public Class frmPage2
         End If
 
         SavePage()
-        ' Resetting the colour clears the unsaved-changes mark.
-        cmdSave.BackColor = System.Drawing.SystemColors.Control
     End Sub
     Private Sub SavePage()
 
@@ -284,6 +282,8 @@ Public Class frmPage2
               " MISTelephone = '" & safesql(vCMisPhoneNo) & "',MISFacsimile = '" & safesql(vCMisFaxNo) & "',MISEmail= '" & safesql(vCMisEmail) & "',MISYear = '" & safesql(vYear) & "',SurveyYear = '" & gYear & "'," & _
               " GISLongitude = '" & safesql(vGISLong) & "', GISLatitude = '" & safesql(vGISLat) & "' " & _
               " where CollegeEmisNumber = " & gCollegeEMIS & " and CampusEMISnumber = " & gCampusEMIS)
+            ' Resetting the colour clears the unsaved-changes mark once the page is saved.
+            cmdSave.BackColor = System.Drawing.SystemColors.Control
 
         Catch ex As Exception
             ErrorMessage("frmPage2", Err.Description, "SavePage Routine", Err.Number)

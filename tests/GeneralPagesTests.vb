@@ -1,0 +1,81 @@
+''' <summary>Jobs 8 to 10: General information, Hostels and the Staff summary.</summary>
+Public Class GeneralPagesTests
+    <Fact>
+    Public Sub GeneralInformationIsCheckedSavedAndShownAgain()
+        Survey.CampusSite()
+        Dim reopened As String = Nothing
+        UI.Run(Sub()
+                   Forms.frmMainMenu.EditMode = "Edit"
+                   Forms.frmMainMenu.Show()
+                   Forms.frmMainMenu.cmdGeneral.PerformClick()
+                   Dim page = Forms.frmPage2
+                   Dim grid = page.gridGeneralInfo
+                   Assert.Equal("Sample Campus", Survey.Cell(grid, 6, 7))
+                   Survey.Type(grid, 6, 18, "12")
+                   Survey.Type(grid, 6, 19, "Main Road")
+                   Survey.Type(grid, 6, 20, "Pretoria")
+                   Survey.Type(grid, 6, 26, "A Manager")
+                   Survey.Type(grid, 13, 28, 1)
+                   Survey.Type(grid, 13, 33, 2)
+                   Survey.Type(grid, 5, 48, "MQA")
+                   Survey.Type(grid, 6, 48, 1)
+                   Survey.Type(grid, 7, 54, "40.5")
+                   Survey.Type(grid, 7, 55, "-25.7")
+                   page.cmdSave.PerformClick()
+                   Assert.Equal(Color.Yellow, page.cmdSave.BackColor)
+                   Survey.Type(grid, 7, 54, "28.2")
+                   page.cmdSave.PerformClick()
+                   Assert.NotEqual(Color.Yellow, page.cmdSave.BackColor)
+                   page.cmdPrevious.PerformClick()
+                   Assert.Equal(New String() {"frmMainMenu"}, Survey.Shown())
+                   Forms.frmMainMenu.cmdGeneral.PerformClick()
+                   grid = Forms.frmPage2.gridGeneralInfo
+                   Survey.Type(grid, 5, 48, "MQA")
+                   reopened = String.Join(",", Survey.Cell(grid, 6, 18), Survey.Cell(grid, 6, 19), Survey.Cell(grid, 6, 20), Survey.Cell(grid, 6, 26), Survey.Cell(grid, 7, 54))
+               End Sub)
+        Assert.Equal(New String() {"User Message: Longitude value must be between 16 and 33"}, UI.Messages.ToArray())
+        Assert.Equal("12 Main Road", Survey.Scalar("select Physical_Street from tbl_GeneralInformation where CampusEmisNumber = 700000003"))
+        Assert.Equal(16L, Survey.Scalar("select SETAID from tbl_SETAAccreditation where CampusEmisNumber = 700000003"))
+        Assert.Equal("12,Main Road,Pretoria,A Manager,28.2", reopened)
+    End Sub
+End Class
+
+Public Class HostelTests
+    <Fact>
+    Public Sub AHostelIsAddedShownWhenClickedAndDeleted()
+        Survey.CampusSite()
+        Dim listed, detail, afterDelete As String
+        listed = Nothing : detail = Nothing : afterDelete = Nothing
+        UI.Run(Sub()
+                   Forms.frmMainMenu.EditMode = "Edit"
+                   Forms.frmMainMenu.Show()
+                   Forms.frmMainMenu.cmdHostel.PerformClick()
+                   Dim page = Forms.frmHostels
+                   page.cmdAdd.PerformClick()
+                   Dim info = page.gridGeneralInfo
+                   Survey.Type(info, 7, 2, 2)
+                   Survey.Type(info, 4, 9, "North House")
+                   Survey.Type(info, 4, 10, "5")
+                   Survey.Type(info, 4, 11, "Church Street")
+                   Survey.Type(info, 4, 12, "Pretoria")
+                   Survey.Type(info, 4, 15, "28.1")
+                   Survey.Type(info, 4, 16, "-25.6")
+                   UI.Answer = DialogResult.No
+                   page.cmdNext.PerformClick()
+                   Assert.Equal(New String() {"frmHostels"}, Survey.Shown())
+                   page.cmdSaveHostel.PerformClick()
+                   listed = Survey.Cell(page.gridhostels, 1, 4)
+                   page.cmdAdd.PerformClick()
+                   page.gridhostels.SetActiveCell(1, 4)
+                   page.gridhostels.GetType().GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(page.gridhostels, New Object() {New DataGridViewCellEventArgs(0, 3)})
+                   detail = String.Join(",", Survey.Cell(info, 4, 9), Survey.Cell(info, 4, 10), Survey.Cell(info, 4, 11), Survey.Cell(info, 4, 16))
+                   UI.Answer = DialogResult.Yes
+                   page.cmdDelete.PerformClick()
+                   afterDelete = Survey.Cell(page.gridhostels, 1, 4)
+               End Sub)
+        Assert.Equal("North House", listed)
+        Assert.Equal("North House,5,Church Street,-25.6", detail)
+        Assert.Equal("", afterDelete)
+        Assert.Equal(0L, Survey.Scalar("select count(*) from tbl_Hostels"))
+    End Sub
+End Class
