@@ -79,3 +79,30 @@ Public Class HostelTests
         Assert.Equal(0L, Survey.Scalar("select count(*) from tbl_Hostels"))
     End Sub
 End Class
+
+Public Class StaffSummaryTests
+    <Fact>
+    Public Sub BothGridsAreSavedAndReloadedAndStaffOpensTheStaffList()
+        Survey.CampusSite()
+        Dim reloaded As String = Nothing
+        UI.Run(Sub()
+                   Forms.frmMainMenu.EditMode = "Edit"
+                   Forms.frmMainMenu.Show()
+                   Forms.frmMainMenu.cmdStafffSummary.PerformClick()
+                   Dim page = Forms.frmPage4
+                   Survey.Type(page.gridPage4_2, 9, 7, 12)
+                   Survey.Type(page.gridLectureStaff, 5, 4, 3)
+                   page.cmdSave.PerformClick()
+                   page.cmdMenu.PerformClick()
+                   Forms.frmMainMenu.cmdStafffSummary.PerformClick()
+                   page = Forms.frmPage4
+                   reloaded = Survey.Cell(page.gridPage4_2, 9, 7) & "," & Survey.Cell(page.gridLectureStaff, 5, 4)
+                   page.cmdStaff.PerformClick()
+                   Assert.Equal(New String() {"frmSelectEducator"}, Survey.Shown())
+               End Sub)
+        Assert.Empty(UI.Messages)
+        Assert.Equal("12,3", reloaded)
+        Assert.Equal("2,2,2,1,2,12", String.Join(",", Survey.Query("select StaffCategoryCD, GenderCD, RemunerationCD, DurationCD, AppointmentNatureCD, Quantity from tbl_StaffCount").Rows(0).ItemArray))
+        Assert.Equal("2,1,2,3", String.Join(",", Survey.Query("select RemunerationCD, GenderCD, DegreeTypeCD, Quantity from tbl_LectureStaff").Rows(0).ItemArray))
+    End Sub
+End Class
