@@ -526,7 +526,7 @@ Public Class frmEducatorData
         ' this yellow colour before leaving the page.
         cmdSave.BackColor = Color.Yellow
         With gridgeneral
-            .GetText(4, 8, idtype)
+            .GetText(4, 9, idtype)
 
             ' Only one of the ID and passport cells is editable at a time. The other is locked and
             ' cleared, so the save never picks up a stale number from the cell it does not read.

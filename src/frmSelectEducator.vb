@@ -105,9 +105,10 @@ Public Class frmSelectEducator
             If UserQuestion(mssg) = False Then
                 Exit Sub
             End If
-            ' The staff row is not deleted. Setting CollegeEmisNumber to 0 drops it from the
-            ' GetEducators filter, and only tbl_staffdetail is changed.
-            cn.Execute("Update tbl_staffdetail set CollegeEmisNumber = 0 where IDNumber ='" & safesql(CStr(vIDNumber)) & "'")
+            ' The staff member is removed from every table that holds their ID number.
+            For Each vtable As String In New String() {"tbl_lecturercontactmonth", "tbl_lecturerqualificationsubject", "tbl_lecturerteachingfields", "tbl_lecturerteachingsubject", "tbl_staffdetail", "tbl_staffqualificationtype", "tbl_stafftraining"}
+                DeleteRec(vtable, 1, CStr(vIDNumber))
+            Next
             vIDNumber = ""
             GetEducators()
 

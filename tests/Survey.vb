@@ -73,8 +73,9 @@ Friend Module Survey
     Public Sub Type(ByVal grid As AxFPSpread.AxvaSpread, ByVal col As Integer, ByVal row As Integer, ByVal value As Object)
         grid.SetText(col, row, value)
         grid.CurrentCell = grid.Rows(row - 1).Cells(col - 1)
-        Dim raise = grid.GetType().GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        raise.Invoke(grid, New Object() {New KeyEventArgs(Keys.D1)})
+        For Each key As String In New String() {"OnKeyDown", "OnKeyUp"}
+            grid.GetType().GetMethod(key, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, New Object() {New KeyEventArgs(Keys.D1)})
+        Next
     End Sub
 
     Public Function Cell(ByVal grid As AxFPSpread.AxvaSpread, ByVal col As Integer, ByVal row As Integer) As String

@@ -9,10 +9,13 @@ Public Class UI
     Public Shared ReadOnly Messages As New List(Of String)
     ''' <summary>The answer given to a box that asks Yes or No.</summary>
     Public Shared Answer As DialogResult = DialogResult.Yes
+    ''' <summary>What is typed into the next input boxes, in turn.</summary>
+    Public Shared ReadOnly Inputs As New Queue(Of String)
 
     Public Shared Sub Run(ByVal steps As Action, Optional ByVal seconds As Integer = 120)
         Dim failure As Exception = Nothing
         Messages.Clear()
+        Inputs.Clear()
         Answer = DialogResult.Yes
         Dim worker As New Thread(
             Sub()
@@ -49,6 +52,10 @@ Public Class UI
 
     Private Shared Sub CloseMessageBoxes(ByVal sender As Object, ByVal e As EventArgs)
         For Each open As Form In Windows.Forms.Application.OpenForms.Cast(Of Form).ToList()
+            If open.GetType() Is GetType(Form) AndAlso open.Modal AndAlso Inputs.Count > 0 Then
+                open.Controls.OfType(Of TextBox).First().Text = Inputs.Dequeue()
+                open.DialogResult = DialogResult.OK
+            End If
             If open.GetType().Name <> "MessageBoxForm" Then Continue For
             Dim text As Object = open.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(open)
             Messages.Add(open.Text & ": " & Convert.ToString(text))
