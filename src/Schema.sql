@@ -6,7 +6,7 @@
 CREATE TABLE lst_Province (ProvinceCD INTEGER PRIMARY KEY, Province TEXT);
 CREATE TABLE lst_College (CollegeEmisNumber INTEGER, CollegeName TEXT, CampusEmisNumber INTEGER PRIMARY KEY, CampusName TEXT, SiteType INTEGER, ProvinceCD INTEGER);
 CREATE TABLE lst_Nationality (ID INTEGER PRIMARY KEY, Country TEXT);
-CREATE TABLE lst_OccupationalQualification (NQFID INTEGER PRIMARY KEY, NQFField INTEGER, QualificationTitle TEXT, NQFLevel INTEGER);
+CREATE TABLE lst_OccupationalQualification (NQFID INTEGER PRIMARY KEY, NQFField INTEGER, QualificationTitle TEXT, NQFLevel TEXT);
 CREATE TABLE lst_Subject (SubjectID INTEGER PRIMARY KEY AUTOINCREMENT, SubjectCode TEXT, Description TEXT, Programme TEXT);
 
 CREATE TABLE tbl_GeneralInformation (CollegeEmisNumber INTEGER, CampusEmisNumber INTEGER, CollegeName TEXT, CampusName TEXT, SiteType INTEGER, ProvinceCD INTEGER, SurveyYear INTEGER,
@@ -58,6 +58,6 @@ INSERT INTO tbl_GeneralInformation (CollegeEmisNumber, CampusEmisNumber, College
 -- Sample data: a country in each of the three annexure ranges (1-60, 61-120, 121-184).
 INSERT INTO lst_Nationality VALUES (1, 'Angola'), (2, 'Botswana'), (61, 'Lesotho'), (62, 'Malawi'), (121, 'Swaziland'), (122, 'Zimbabwe');
 -- Sample data: occupational qualifications and subjects of each programme.
-INSERT INTO lst_OccupationalQualification VALUES (1201, 6, 'Sample Occupational Qualification A', 2), (1234, 6, 'Sample Occupational Qualification B', 4), (4567, 2, 'Sample Occupational Qualification C', 3);
+INSERT INTO lst_OccupationalQualification VALUES (1201, 6, 'Sample Occupational Qualification A', 'Level 2'), (1234, 6, 'Sample Occupational Qualification B', 'Level 4'), (4567, 2, 'Sample Occupational Qualification C', 'Level 3');
 INSERT INTO lst_Subject (SubjectCode, Description, Programme) VALUES ('1001', 'Sample Report 191 Subject', 'Report 191'), ('2001', 'Sample Report 550 Subject', 'Report 550'),
   ('3001', 'Sample NC(V) Subject', 'NC(V)'), ('4001', 'Sample NSC Subject', 'NSC');

@@ -152,7 +152,9 @@ Namespace AxFPSpread
             Return letters
         End Function
 
+        ''' <summary>Row 0 and column 0 are the sheet's headings: what is written there is not kept.</summary>
         Private Function Cell(ByVal col As Integer, ByVal row As Integer) As DataGridViewCell
+            If col < 1 OrElse row < 1 Then Return New DataGridViewTextBoxCell
             Grow(col, row)
             Return Rows(row - 1).Cells(col - 1)
         End Function
@@ -300,9 +302,10 @@ Namespace AxFPSpread
 
         Public Property RowHidden As Boolean
             Get
-                Return Not Cell(1, m_Row).OwningRow.Visible
+                Return m_Row >= 1 AndAlso Not Cell(1, m_Row).OwningRow.Visible
             End Get
             Set(ByVal value As Boolean)
+                If m_Row < 1 Then Return
                 Dim gridRow As DataGridViewRow = Cell(1, m_Row).OwningRow
                 If value AndAlso CurrentCell IsNot Nothing AndAlso CurrentCell.RowIndex = gridRow.Index Then CurrentCell = Nothing
                 gridRow.Visible = Not value
@@ -311,9 +314,10 @@ Namespace AxFPSpread
 
         Public Property ColHidden As Boolean
             Get
-                Return Not Cell(m_Col, 1).OwningColumn.Visible
+                Return m_Col >= 1 AndAlso Not Cell(m_Col, 1).OwningColumn.Visible
             End Get
             Set(ByVal value As Boolean)
+                If m_Col < 1 Then Return
                 Dim column As DataGridViewColumn = Cell(m_Col, 1).OwningColumn
                 If value AndAlso CurrentCell IsNot Nothing AndAlso CurrentCell.ColumnIndex = column.Index Then CurrentCell = Nothing
                 column.Visible = Not value
@@ -322,10 +326,10 @@ Namespace AxFPSpread
 
         Public Property RowHeight(ByVal row As Integer) As Double
             Get
-                Return Cell(1, row).OwningRow.Height
+                Return If(row < 1, ColumnHeadersHeight, Cell(1, row).OwningRow.Height)
             End Get
             Set(ByVal value As Double)
-                Cell(1, row).OwningRow.Height = CInt(value)
+                If row >= 1 Then Cell(1, row).OwningRow.Height = CInt(value)
             End Set
         End Property
 

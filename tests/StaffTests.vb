@@ -81,3 +81,133 @@ Public Class StaffTests
         Next
     End Sub
 End Class
+
+Public Class EducatorPagesTests
+    Private Const Id As String = "8001015009087"
+
+    Private Shared Sub Educator()
+        Survey.CampusSite()
+        Survey.Execute("insert into tbl_StaffDetail (CollegeEmisNumber, CampusEmisNumber, IDNumber, Surname, Initials, CitizenStatusCD, SurveyYear) values (700000001, 700000003, '" & Id & "', 'Dube', 'A', 1, 2015)")
+    End Sub
+
+    <Fact>
+    Public Sub QualificationsOfBothPagesAreSavedAndShownAgain()
+        Educator()
+        Dim ticks As String = Nothing
+        UI.Run(Sub()
+                   Forms.frmSelectEducator.Show()
+                   Forms.frmSelectEducator.gridEducator.SetActiveCell(1, 1)
+                   Forms.frmSelectEducator.cmdSpecialisation.PerformClick()
+                   Dim first = Forms.frmLecQualifications1
+                   Survey.Type(first.gridQual, 1, 8, 3)
+                   Survey.Type(first.gridQual, 3, 8, 1)
+                   first.cmdSave.PerformClick()
+                   first.cmdNext.PerformClick()
+                   Dim second = Forms.frmLecQualifications2
+                   Survey.Type(second.gridQual, 1, 14, 39)
+                   Survey.Type(second.gridQual, 3, 14, 1)
+                   Survey.Type(second.gridQual, 2, 28, "Electrician")
+                   second.cmdSave.PerformClick()
+                   Assert.Contains("User Message: You need to enter a value for 4.27", UI.Messages)
+                   Survey.Type(second.gridQual, 3, 29, 2)
+                   second.cmdSave.PerformClick()
+                   second.cmdNext.PerformClick()
+                   ticks = Survey.Cell(Forms.frmLecQualifications1.gridQual, 3, 8)
+                   Forms.frmLecQualifications1.cmdNext.PerformClick()
+                   ticks &= "," & Survey.Cell(Forms.frmLecQualifications2.gridQual, 3, 14) & "," & Survey.Cell(Forms.frmLecQualifications2.gridQual, 2, 28) & "," & Survey.Cell(Forms.frmLecQualifications2.gridQual, 3, 29)
+               End Sub)
+        Assert.Equal("3,39", String.Join(",", Survey.Query("select QualificationTypeCD from tbl_StaffQualificationType order by 1").Rows.Cast(Of DataRow).Select(Function(r) r(0))))
+        Assert.Equal("1,1,Electrician,2", ticks)
+    End Sub
+
+    <Fact>
+    Public Sub AnOccupationalQualificationIsAddedOnlyWhenComplete()
+        Survey.CampusSite()
+        Dim listed As Boolean
+        UI.Run(Sub()
+                   Forms.frmPage12_1.Show()
+                   Forms.frmPage12_1.cmdAdd.PerformClick()
+                   Dim add = Forms.frmAddQualification
+                   add.txtTitle.Text = "Welder"
+                   add.txtNQFID.Text = "7777"
+                   add.cmdSave.PerformClick()
+                   Assert.Equal(New String() {"User Message: You must select the NQF field"}, UI.Messages.ToArray())
+                   add.cboField.SelectedIndex = 5
+                   add.cboLevel.SelectedIndex = 1
+                   add.cmdSave.PerformClick()
+                   listed = Forms.frmPage12_1.cboSelect.Items.Cast(Of Object).Any(Function(i) i.ToString() = "7777 Welder")
+               End Sub)
+        Assert.True(listed)
+        Assert.Equal("6,Welder,Level 3", String.Join(",", Survey.Query("select NQFField, QualificationTitle, NQFLevel from lst_OccupationalQualification where NQFID = 7777").Rows(0).ItemArray))
+    End Sub
+
+    <Fact>
+    Public Sub TeachingSubjectsMonthsAndFieldsAreSavedAndShownAgain()
+        Educator()
+        Dim shown As String = Nothing
+        UI.Run(Sub()
+                   Forms.frmSelectEducator.Show()
+                   Forms.frmSelectEducator.gridEducator.SetActiveCell(1, 1)
+                   Forms.frmSelectEducator.cmdLoad.PerformClick()
+                   Dim page = Forms.frmEducatorTeaching
+                   page.optCode.Checked = True
+                   page.txtsearch.Text = "1001"
+                   page.cmdGo.PerformClick()
+                   Assert.Equal("1001 Sample Report 191 Subject Report 191", Survey.Cell(page.gridSubjects, 2, 2))
+                   Survey.Type(page.gridSubjects, 3, 2, 4)
+                   Survey.Type(page.gridSubjects, 4, 2, 10)
+                   Survey.Type(page.gridmonths, 3, 3, 1)
+                   page.cmdSave.PerformClick()
+                   page.cmdNext.PerformClick()
+                   Dim qualified = Forms.frmEducatorTeaching1
+                   qualified.optCode.Checked = True
+                   qualified.txtsearch.Text = "3001"
+                   qualified.cmdGo.PerformClick()
+                   Survey.Type(qualified.gridSubjects, 3, 4, 6)
+                   qualified.cmdSave.PerformClick()
+                   qualified.cmdPrevious.PerformClick()
+                   Forms.frmSelectEducator.gridEducator.SetActiveCell(1, 1)
+                   Forms.frmSelectEducator.cmdLoad2.PerformClick()
+                   Dim fields = Forms.frmEducatorTeaching2
+                   Survey.Type(fields.gridFields, 4, 9, 1)
+                   Survey.Type(fields.gridFields, 6, 9, 12)
+                   fields.cmdSave.PerformClick()
+                   fields.cmdPrevious.PerformClick()
+                   Forms.frmSelectEducator.gridEducator.SetActiveCell(1, 1)
+                   Forms.frmSelectEducator.cmdLoad.PerformClick()
+                   page = Forms.frmEducatorTeaching
+                   shown = String.Join(",", Survey.Cell(page.gridSubjects, 3, 2), Survey.Cell(page.gridSubjects, 4, 2), Survey.Cell(page.gridmonths, 3, 3))
+               End Sub)
+        Assert.Equal("4,10,1", shown)
+        Assert.Equal("1001,4,10", String.Join(",", Survey.Query("select SubjectCode, TeachingLevel, TeachingHours from tbl_LecturerTeachingSubject").Rows(0).ItemArray))
+        Assert.Equal(2L, Survey.Scalar("select MonthCD from tbl_LecturerContactMonth"))
+        Assert.Equal("3001,6", String.Join(",", Survey.Query("select SubjectCode, TeachingExperience from tbl_LecturerQualificationSubject").Rows(0).ItemArray))
+        Assert.Equal("5,12", String.Join(",", Survey.Query("select OrganisingFieldCD, TeachingHours from tbl_LecturerTeachingFields").Rows(0).ItemArray))
+    End Sub
+
+    <Fact>
+    Public Sub AddSubjectsSearchesAndAddsANewCodeOnly()
+        Survey.CampusSite()
+        Dim found As String = Nothing
+        UI.Run(Sub()
+                   Dim add = Forms.frmAddSubjects
+                   add.Show()
+                   add.OptSearch1.Checked = True
+                   add.txtSearch.Text = "NSC"
+                   add.cmdSubjects.PerformClick()
+                   found = Survey.Cell(add.gridSubjectList, 1, 1) & "|" & Survey.Cell(add.gridSubjectList, 1, 2)
+                   add.txtSubjectCode.Text = "1001"
+                   add.txtSubjectName.Text = "Copy"
+                   add.cboProgramme.Text = "NSC"
+                   add.cmdSaveSubject.PerformClick()
+                   add.txtSubjectCode.Text = "5001"
+                   add.txtSubjectName.Text = "Welding"
+                   add.cboProgramme.Text = "NC(V)"
+                   add.cmdSaveSubject.PerformClick()
+               End Sub)
+        Assert.Equal("4001|", found)
+        Assert.Contains("User Message: This subject code already exists and cannot be used again.", UI.Messages)
+        Assert.Equal(1L, Survey.Scalar("select count(*) from lst_Subject where SubjectCode = '1001'"))
+        Assert.Equal("Welding,NC(V)", String.Join(",", Survey.Query("select Description, Programme from lst_Subject where SubjectCode = '5001'").Rows(0).ItemArray))
+    End Sub
+End Class
