@@ -84,6 +84,11 @@ Friend Module Survey
         Return Convert.ToString(value)
     End Function
 
+    ''' <summary>A form's control, or a default instance, by name.</summary>
+    Public Function Member(ByVal owner As Object, ByVal name As String) As Object
+        Return owner.GetType().GetProperty(name, Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(owner)
+    End Function
+
     Public Function Shown() As String()
         Return Windows.Forms.Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible).Select(Function(f) f.Name).ToArray()
     End Function
