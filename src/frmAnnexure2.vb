@@ -2,6 +2,8 @@ Imports ADODB
 
 Public Class frmAnnexure2
     Sub frmAnnexure2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' The connection may have been closed by the page shown before this one.
+        OpenCon()
         ' Rows 1 and 2 hold the EMIS number and title for the printout, so the cursor starts at
         ' row 6, column 2, the first count cell.
         gridQual.SetActiveCell(2, 6)

@@ -3,6 +3,8 @@ Imports ADODB
 Public Class frmAnnexure3
 
     Public Sub frmAnnexure3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' The connection may have been closed by the page shown before this one.
+        OpenCon()
         ' Cell (2, 6) is the first count cell.
         gridQual.SetActiveCell(2, 6)
 

@@ -6,6 +6,8 @@ Public Class frmAnnexure4
     ''' while printing.
     ''' </summary>
     Sub frmAnnexure4_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' The connection may have been closed by the page shown before this one.
+        OpenCon()
 
         Dim j As Short
 

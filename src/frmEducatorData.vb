@@ -12,6 +12,8 @@ Public Class frmEducatorData
     Private newid
 
     Public Sub frmEducatorData_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' The connection may have been closed by the page shown before this one.
+        OpenCon()
         ' In Edit mode the grid is filled from the database. For a new educator only the ID is
         ' known, so it goes into both the ID and passport cells.
         If m_mode = "Edit" Then

@@ -6,6 +6,8 @@ Public Class frmEducatorTeaching2
     Dim rs As ADODB.Recordset
     Dim vedid As String
     Public Sub frmEducatorTeaching2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' The connection may have been closed by the page shown before this one.
+        OpenCon()
         Dim intCount As Short
         Dim x As Short
         Try

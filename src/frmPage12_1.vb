@@ -178,7 +178,7 @@ Public Class frmPage12_1
                 gridPage12_2.GetText(3, k, gridcheck)
                 gridfocus = vname
 
-                If gridcheck IsNot Nothing AndAlso String.IsNullOrEmpty(gridcheck) Then
+                If gridcheck Is Nothing OrElse String.IsNullOrEmpty(gridcheck) Then
 
                     With gridPage12_2
                         vlength = gridfocus.Length

@@ -1,6 +1,8 @@
 Public Class frmPage14
     Private rs As ADODB.Recordset
     Public Sub frmPage14_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+        ' The connection may have been closed by the page shown before this one.
+        OpenCon()
         ' Row 2, column 6 is the first data cell.
         gridPage9_1.SetActiveCell(2, 6)
         Try

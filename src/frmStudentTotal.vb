@@ -4,6 +4,8 @@ Imports ADODB
 Public Class frmStudentTotal
 
     Public Sub frmStudentTotal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' The connection may have been closed by the page shown before this one.
+        OpenCon()
         Try
 
             'column widths are set to 0 so that the columns can be hidden

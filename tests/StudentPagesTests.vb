@@ -37,3 +37,97 @@ Public Class StudentPagesTests
         Assert.Equal("7", shown)
     End Sub
 End Class
+
+Public Class StudentPageRulesTests
+    <Fact>
+    Public Sub AgeTotalsThatDoNotMatchTable317AreRefusedAndColouredRed()
+        Survey.CampusSite()
+        Survey.Execute("insert into tbl_StudentRegistration values (700000001, 700000003, 1, 1, 1, 2015, 7)")
+        UI.Run(Sub()
+                   Forms.frmMainMenu.EditMode = "Edit"
+                   Forms.frmMainMenu.Show()
+                   Forms.frmMainMenu.cmdLearner8.PerformClick()
+                   Dim page = Forms.frmPage9_10_1
+                   page.gridPage9_1.Row = 33 : page.gridPage9_1.Col = 2
+                   Assert.Equal(Color.Red, page.gridPage9_1.BackColor)
+                   Survey.Type(page.gridPage9_1, 2, 10, 7)
+                   page.cmdSave.PerformClick()
+                   page.cmdNext.PerformClick()
+                   Assert.Equal(New String() {"frmPage9_10_1"}, Survey.Shown())
+                   Assert.Equal(0L, Survey.Scalar("select count(*) from tbl_StudentAgeEnrolment"))
+                   Survey.Type(page.gridPage9_1, 2, 33, 7)
+                   page.cmdSave.PerformClick()
+                   Assert.Equal(Color.Lime, page.gridPage9_1.BackColor)
+                   page.cmdNext.PerformClick()
+                   Assert.Equal(New String() {"frmPage14"}, Survey.Shown())
+               End Sub)
+        Assert.Equal(New String() {"WARNING: THE TOTALS NEED TO MATCH BEFORE YOU CAN PROCEED TO THE NEXT FORM."}, UI.Messages.ToArray())
+        Assert.Equal(7L, Survey.Scalar("select Quantity from tbl_StudentAgeEnrolment"))
+    End Sub
+
+    <Fact>
+    Public Sub QualificationsAreAddedRemovedAndSavedAndTheNextPagesStillOpen()
+        Survey.CampusSite()
+        Dim lines As String = Nothing
+        UI.Run(Sub()
+                   Forms.frmMainMenu.EditMode = "Edit"
+                   Forms.frmMainMenu.Show()
+                   Forms.frmMainMenu.cmdLearner13.PerformClick()
+                   Dim page = Forms.frmPage12_1
+                   page.cboSelect.SelectedIndex = 1
+                   page.cmdOK.PerformClick()
+                   page.cboSelect.SelectedIndex = 2
+                   page.cmdOK.PerformClick()
+                   Survey.Type(page.gridPage12_2, 6, 13, 9)
+                   Survey.Type(page.gridPage12_2, 6, 14, 4)
+                   page.cmdSave.PerformClick()
+                   page.cmdMenu.PerformClick()
+                   Forms.frmMainMenu.cmdLearner13.PerformClick()
+                   page = Forms.frmPage12_1
+                   page.txtRow.Text = "1"
+                   page.cmdRemove.PerformClick()
+                   page.cmdSave.PerformClick()
+                   page.cmdMenu.PerformClick()
+                   Forms.frmMainMenu.cmdLearner13.PerformClick()
+                   lines = String.Join("|", Enumerable.Range(13, 2).Select(Function(r) Survey.Cell(Forms.frmPage12_1.gridPage12_2, 2, r) & "," & Survey.Cell(Forms.frmPage12_1.gridPage12_2, 6, r)))
+                   Forms.frmPage12_1.cmdMenu.PerformClick()
+                   Forms.frmMainMenu.cmdLearner11.PerformClick()
+                   Forms.frmPage14.cmdDisabilities.PerformClick()
+               End Sub)
+        Assert.Equal("4567,4|,", lines)
+        Assert.Equal(New String() {"Dialog: frmDisabilities"}, UI.Messages.ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub ForeignStudentsAreSavedByCountryAndTotalledAgainstEnrolment()
+        Survey.CampusSite()
+        Survey.Execute("insert into tbl_StudentEnrolment values (700000001, 700000003, 1, 1, 2015, 1, 3), (700000001, 700000003, 1, 1, 2015, 2, 2)")
+        Dim shown As String = Nothing
+        Dim total As Color
+        UI.Run(Sub()
+                   Forms.frmMainMenu.EditMode = "Edit"
+                   Forms.frmMainMenu.Show()
+                   Forms.frmMainMenu.cmdLearner15.PerformClick()
+                   Dim first = Forms.frmAnnexure2
+                   first.gridQual.SetText(1, 6, "Angola")
+                   Survey.Type(first.gridQual, 2, 6, 2)
+                   first.cmdSave.PerformClick()
+                   first.cmdNext.PerformClick()
+                   Forms.frmAnnexure3.cmdNext.PerformClick()
+                   Dim last = Forms.frmAnnexure4
+                   last.gridQual.SetText(1, 6, "Zimbabwe")
+                   Survey.Type(last.gridQual, 2, 6, 1)
+                   last.gridQual.SetText(4, 32, "South African students")
+                   last.gridQual.SetText(5, 32, 3)
+                   last.cmdSave.PerformClick()
+                   last.gridQual.Row = 38 : last.gridQual.Col = 5
+                   total = last.gridQual.BackColor
+                   last.cmdMenu.PerformClick()
+                   Forms.frmMainMenu.cmdLearner15.PerformClick()
+                   shown = Survey.Cell(Forms.frmAnnexure2.gridQual, 2, 6)
+               End Sub)
+        Assert.Equal("1:2,122:1", String.Join(",", Survey.Query("select Nationality, NumberOfStudents from tbl_AnnexureA order by 1").Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1))))
+        Assert.Equal(Color.Red, total)
+        Assert.Equal("2", shown)
+    End Sub
+End Class

@@ -56,7 +56,13 @@ Public Class UI
                 open.Controls.OfType(Of TextBox).First().Text = Inputs.Dequeue()
                 open.DialogResult = DialogResult.OK
             End If
-            If open.GetType().Name <> "MessageBoxForm" Then Continue For
+            If open.GetType().Name <> "MessageBoxForm" Then
+                If open.Modal AndAlso open.Visible Then
+                    Messages.Add("Dialog: " & open.Name)
+                    open.DialogResult = DialogResult.OK
+                End If
+                Continue For
+            End If
             Dim text As Object = open.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(open)
             Messages.Add(open.Text & ": " & Convert.ToString(text))
             Dim buttons As Object = open.GetType().GetField("msgbox_buttons", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(open)
