@@ -123,6 +123,7 @@ Public Class StudentPageRulesTests
                    last.gridQual.Row = 38 : last.gridQual.Col = 5
                    total = last.gridQual.BackColor
                    last.cmdMenu.PerformClick()
+                   Forms.frmAnnexure2.gridQual.SetText(1, 6, "Angola")
                    Forms.frmMainMenu.cmdLearner15.PerformClick()
                    shown = Survey.Cell(Forms.frmAnnexure2.gridQual, 2, 6)
                End Sub)
