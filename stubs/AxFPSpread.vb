@@ -438,7 +438,12 @@ Namespace AxFPSpread
                         If Convert.ToString(gridRow.Cells(shown(j).Index).Value) <> "" Then Exit For
                         width += shown(j).Width
                     Next
-                    If text <> "" AndAlso x < bounds.Right Then e.Graphics.DrawString(text, Font, Brushes.Black, New RectangleF(x, y, Math.Min(width, bounds.Right - x), lineHeight))
+                    ' Drawn at a point, cut to the room it has: Mono's printing drops text laid out in a low rectangle.
+                    width = Math.Min(width, bounds.Right - x)
+                    While text <> "" AndAlso e.Graphics.MeasureString(text, Font).Width > width
+                        text = text.Substring(0, text.Length - 1)
+                    End While
+                    If text <> "" Then e.Graphics.DrawString(text, Font, Brushes.Black, x, y + 2)
                     x += shown(i).Width
                 Next
                 y += lineHeight
