@@ -19,3 +19,30 @@ Public Class PrintTests
         Assert.All(printed, Sub(text) Assert.Contains("700000003", text))
     End Sub
 End Class
+
+Public Class StaffPrintTests
+    Private Const Id As String = "8001015009087"
+
+    <Fact>
+    Public Sub PrintSurveyOfOneEducatorPrintsTheirPages()
+        Survey.CampusSite()
+        Survey.Execute("insert into tbl_StaffDetail (CollegeEmisNumber, CampusEmisNumber, IDNumber, Surname, Initials, CitizenStatusCD, SurveyYear) values (700000001, 700000003, '" & Id & "', 'Dube', 'A', 1, 2015)")
+        Dim before = Printouts.Existing()
+        UI.Run(Sub()
+                   Dim list = Forms.frmSelectEducator
+                   list.Show()
+                   list.gridEducator.GetType().GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(list.gridEducator, New Object() {New DataGridViewCellEventArgs(0, 0)})
+                   list.cmdPrintSurvey.PerformClick()
+               End Sub, 300)
+        Dim printed = Printouts.NewOnes(before, 6, 120)
+        Assert.Equal(6, printed.Count)
+        Assert.All(printed.Take(4), Sub(text) Assert.Contains(Id, text))
+        Assert.Contains("Lecturer Teaching Details", printed(4))
+        Assert.Empty(UI.Messages)
+    End Sub)
+        Finally
+            Environment.SetEnvironmentVariable("PRINTER", Nothing)
+        End Try
+        Assert.Equal(New String() {"Print: Print full survey does not print on electronic doucuments. Please change your default printer and print on paper"}, UI.Messages.ToArray())
+    End Sub
+End Class
