@@ -39,10 +39,5 @@ Public Class StaffPrintTests
         Assert.All(printed.Take(4), Sub(text) Assert.Contains(Id, text))
         Assert.Contains("Lecturer Teaching Details", printed(4))
         Assert.Empty(UI.Messages)
-    End Sub)
-        Finally
-            Environment.SetEnvironmentVariable("PRINTER", Nothing)
-        End Try
-        Assert.Equal(New String() {"Print: Print full survey does not print on electronic doucuments. Please change your default printer and print on paper"}, UI.Messages.ToArray())
     End Sub
 End Class
