@@ -344,7 +344,7 @@ Public Class frmEducatorData
             coursename = Nothing : gridgeneral.GetText(2, gval, coursename)
             coursehours = Nothing : gridgeneral.GetText(5, gval, coursehours)
             serviceprovider = Nothing : gridgeneral.GetText(7, gval, serviceprovider)
-            If coursename Is Nothing OrElse String.IsNullOrEmpty(coursename) = False Then
+            If coursename IsNot Nothing AndAlso String.IsNullOrEmpty(coursename) = False Then
                 With cn
                     ' Val turns blank or non-numeric hours into 0, for example Val("") = 0 and
                     ' Val("12h") = 12.

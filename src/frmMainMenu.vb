@@ -94,6 +94,7 @@ Public Class frmMainMenu
     End Sub
 
     Private Sub cmdContinue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdContinue.Click
+        If Not Validation() Then Exit Sub
         Try
             Dim intRightstemp As Short
             Dim intSeqnotemp As Short

@@ -42,6 +42,8 @@ Public Class SiteTests
                    Forms.frmSelectCollege.cmdAdd.PerformClick()
                    Dim menu = Forms.frmMainMenu
                    Assert.False(menu.GroupBox3.Enabled)
+                   menu.cmdContinue.PerformClick()
+                   Assert.Equal(New String() {"User Message: Please indicate your site as the central office or a campus."}, UI.Messages.ToArray())
                    menu.optCampus.Checked = True
                    menu.cboProvince.SelectedIndex = menu.cboProvince.FindStringExact("Gauteng")
                    colleges = String.Join(",", menu.cboCollege.Items.Cast(Of Object))

@@ -50,6 +50,7 @@ Public Class StaffTests
                End Sub)
         Assert.Equal("Dube  B," & Id, listed)
         Assert.Equal("Dube," & Id & ",1980/01/01,First aid,8", reopened)
+        Assert.Equal("First aid", String.Join(",", Survey.Query("select CourseName from tbl_StaffTraining").Rows.Cast(Of DataRow).Select(Function(r) r(0))))
     End Sub
 
     <Fact>
