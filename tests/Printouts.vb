@@ -2,7 +2,7 @@ Imports System.IO
 
 ''' <summary>The PDFs that the cups-pdf default printer writes to $HOME/PDF, read back as text.</summary>
 Friend Module Printouts
-    Public ReadOnly Folder As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+    Public ReadOnly Folder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
 
     Public Function Existing() As HashSet(Of String)
         Return New HashSet(Of String)(If(Directory.Exists(Folder), Directory.GetFiles(Folder, "*.pdf"), New String() {}))
