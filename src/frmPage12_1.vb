@@ -67,7 +67,7 @@ Public Class frmPage12_1
 
                 ' The dropdown list is opened so the matched item is visible while typing.
                 cboSelect.DroppedDown = True
-                ' With wParam -1 the search covers the whole list from the top for an item that
+                ' The search covers the whole list from the top for an item that
                 ' starts with Search. Items read "NQFID Title", so typing a code scrolls to it.
                 Ret = cboSelect.FindString(Search)
 

@@ -19,4 +19,10 @@ Public Class ListTests
         Assert.Equal("1234 Sample Occupational Qualification B", selected)
         Assert.True(dropped)
     End Sub
+
+    <Fact>
+    Public Sub TheDataSavedBoxShowsWithoutTheWindowsHook()
+        UI.Run(Sub() modExtendedMsgBox.DataSaved())
+        Assert.Equal(New String() {"Data Saved: Your Information has been Saved."}, UI.Messages.ToArray())
+    End Sub
 End Class
