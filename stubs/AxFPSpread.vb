@@ -336,12 +336,12 @@ Namespace AxFPSpread
         ' The user's typing, clicks and Enter reach the program as the grid's own events.
         Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
             MyBase.OnKeyDown(e)
-            RaiseEvent KeyDownEvent(Me, New _DSpreadEvents_KeyDownEvent(CShort(e.KeyCode), CShort(CInt(e.Modifiers) >> 16)))
+            EditorKeyDown(Me, e)
         End Sub
 
         Protected Overrides Sub OnKeyUp(ByVal e As KeyEventArgs)
             MyBase.OnKeyUp(e)
-            RaiseEvent KeyUpEvent(Me, New _DSpreadEvents_KeyUpEvent(CShort(e.KeyCode), CShort(CInt(e.Modifiers) >> 16)))
+            EditorKeyUp(Me, e)
         End Sub
 
         Protected Overrides Sub OnEditingControlShowing(ByVal e As DataGridViewEditingControlShowingEventArgs)
@@ -354,6 +354,7 @@ Namespace AxFPSpread
             AddHandler e.Control.TextChanged, AddressOf EditorTextChanged
         End Sub
 
+        ''' <summary>A key in the grid or in the cell being edited.</summary>
         Private Sub EditorKeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
             RaiseEvent KeyDownEvent(Me, New _DSpreadEvents_KeyDownEvent(CShort(e.KeyCode), CShort(CInt(e.Modifiers) >> 16)))
         End Sub
