@@ -66,8 +66,7 @@ Public Class HostelTests
                    page.cmdSaveHostel.PerformClick()
                    listed = Survey.Cell(page.gridhostels, 1, 4)
                    page.cmdAdd.PerformClick()
-                   page.gridhostels.SetActiveCell(1, 4)
-                   page.gridhostels.GetType().GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(page.gridhostels, New Object() {New DataGridViewCellEventArgs(0, 3)})
+                   Survey.Click(page.gridhostels, 1, 4)
                    detail = String.Join(",", Survey.Cell(info, 4, 9), Survey.Cell(info, 4, 10), Survey.Cell(info, 4, 11), Survey.Cell(info, 4, 16))
                    UI.Answer = DialogResult.Yes
                    page.cmdDelete.PerformClick()

@@ -31,7 +31,7 @@ Public Class StaffPrintTests
         UI.Run(Sub()
                    Dim list = Forms.frmSelectEducator
                    list.Show()
-                   list.gridEducator.GetType().GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(list.gridEducator, New Object() {New DataGridViewCellEventArgs(0, 0)})
+                   Survey.Click(list.gridEducator, 1, 1)
                    list.cmdPrintSurvey.PerformClick()
                End Sub, 300)
         Dim printed = Printouts.NewOnes(before, 6, 120)

@@ -78,6 +78,12 @@ Friend Module Survey
         Next
     End Sub
 
+    ''' <summary>Clicks a grid cell as a user does: it becomes the active cell and the grid's click is raised.</summary>
+    Public Sub Click(ByVal grid As AxFPSpread.AxvaSpread, ByVal col As Integer, ByVal row As Integer)
+        grid.SetActiveCell(col, row)
+        grid.GetType().GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, New Object() {New DataGridViewCellEventArgs(col - 1, row - 1)})
+    End Sub
+
     Public Function Cell(ByVal grid As AxFPSpread.AxvaSpread, ByVal col As Integer, ByVal row As Integer) As String
         Dim value As Object = Nothing
         grid.GetText(col, row, value)
