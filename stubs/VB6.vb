@@ -41,8 +41,11 @@ Namespace Microsoft.VisualBasic.Compatibility.VB6
             End If
         End Sub
 
+        ''' <summary>The entry's text; "" for an index outside the list, as for VB6's List(-1).</summary>
         Public Function GetItemString(ByVal list As Control, ByVal index As Integer) As String
-            Return Convert.ToString(ItemsOf(list)(index))
+            Dim items As IList = ItemsOf(list)
+            If index < 0 OrElse index >= items.Count Then Return ""
+            Return Convert.ToString(items(index))
         End Function
 
         Public Function GetHInstance() As IntPtr

@@ -56,6 +56,8 @@ Public Class GridTests
         Dim hidden As Boolean
         UI.Run(Sub()
                    Forms.frmPage14.Show()
+                   Survey.Type(Forms.frmPage14.gridPage9_1, 12, 5, "FarRight")
+                   Survey.Type(Forms.frmPage14.gridPage9_1, 1, 58, "LowRow")
                    Forms.frmPage14.cmdPrintPage.PerformClick()
                    Forms.frmPage14.gridPage9_1.Row = 1
                    hidden = Forms.frmPage14.gridPage9_1.RowHidden
@@ -63,6 +65,8 @@ Public Class GridTests
         Dim printed = Printouts.NewOnes(before, 1)
         Assert.Single(printed)
         Assert.Contains("Campus EMIS NUMBER: 700000003", printed(0))
+        Assert.Contains("FarRight", printed(0))
+        Assert.Contains("LowRow", printed(0))
         Assert.True(hidden)
     End Sub
 End Class

@@ -62,11 +62,15 @@ Public Class SelectDatabaseTests
     <Fact>
     Public Sub ANetworkPathIsOpenedAndShownAtTheNextStart()
         Dim file As String = Survey.NewDatabase()
+        IO.File.Copy(file, Path.Combine(Directory.CreateDirectory(DataFolder).FullName, "College A.mdb"))
         Dim remembered As String = Nothing
         UI.Run(Sub()
                    Dim screen = Forms.frmSelectDatabase
                    screen.Show()
-                   screen.chNetwork.Checked = True
+                   screen.chkExisting.CheckState = CheckState.Checked
+                   screen.lstFiles.SelectedIndex = 0
+                   screen.chNetwork.CheckState = CheckState.Checked
+                   Assert.True(screen.txtpath.Enabled)
                    screen.txtpath.Text = file
                    screen.cmdContinue.PerformClick()
                    Assert.Equal(New String() {"frmSelectCollege"}, Survey.Shown())
