@@ -55,8 +55,9 @@ INSERT INTO lst_College VALUES (700000001, 'Sample TVET College', 700000002, 'Sa
 -- Every listed site has its general information row; Continue in the main menu stamps it with the year.
 INSERT INTO tbl_GeneralInformation (CollegeEmisNumber, CampusEmisNumber, CollegeName, CampusName, SiteType, ProvinceCD)
   SELECT CollegeEmisNumber, CampusEmisNumber, CollegeName, CampusName, SiteType, ProvinceCD FROM lst_College;
--- Sample data: a country in each of the three annexure ranges (1-60, 61-120, 121-184).
-INSERT INTO lst_Nationality VALUES (1, 'Angola'), (2, 'Botswana'), (61, 'Lesotho'), (62, 'Malawi'), (121, 'Swaziland'), (122, 'Zimbabwe');
+-- Sample data: countries in each of the three annexure ranges (1-60, 61-120, 121-184), and South
+-- Africa, whose count the last annexure page reads from its cell (5,32).
+INSERT INTO lst_Nationality VALUES (1, 'Angola'), (2, 'Botswana'), (61, 'Lesotho'), (62, 'Malawi'), (121, 'Swaziland'), (122, 'Zimbabwe'), (179, 'South Africa');
 -- Sample data: occupational qualifications and subjects of each programme.
 INSERT INTO lst_OccupationalQualification VALUES (1201, 6, 'Sample Occupational Qualification A', 'Level 2'), (1234, 6, 'Sample Occupational Qualification B', 'Level 4'), (4567, 2, 'Sample Occupational Qualification C', 'Level 3');
 INSERT INTO lst_Subject (SubjectCode, Description, Programme) VALUES ('1001', 'Sample Report 191 Subject', 'Report 191'), ('2001', 'Sample Report 550 Subject', 'Report 550'),

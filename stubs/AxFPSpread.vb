@@ -2,8 +2,9 @@
 ' FPSpread enums and AxvaSpreadArray), which can't be had here: a WinForms control on DataGridView
 ' with the members the program calls. Cells are addressed 1-based as (col, row); Row and Col choose
 ' the cell that Text, BackColor, Lock, CellTag, RowHidden and ColHidden act on. The designers'
-' saved layout (OcxState) is missing, so a sheet starts blank at DefaultRows x DefaultCols and
-' grows to any cell the code addresses. PrintSheet prints the shown cells to the default printer.
+' saved layout (OcxState) is missing, so a sheet starts blank at DefaultRows x DefaultCols but for
+' the heading cells that the forms' resources hold, and grows to any cell the code addresses.
+' PrintSheet prints the shown cells to the default printer.
 Imports System.ComponentModel
 Imports System.Drawing.Printing
 
@@ -101,6 +102,7 @@ Namespace AxFPSpread
 
     Public Class AxvaSpread
         Inherits DataGridView
+        Implements ISupportInitialize
 
         Public Const DefaultRows As Integer = 60
         Public Const DefaultCols As Integer = 24
@@ -132,6 +134,25 @@ Namespace AxFPSpread
             DefaultCellStyle.BackColor = Color.White
             RowHeadersWidth = 46
             Grow(DefaultCols, DefaultRows)
+        End Sub
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        ''' <summary>
+        ''' The designer's initialisation ends: the heading cells of the saved layout, the form's
+        ''' text resource "&lt;grid name&gt;.Layout" with a "col,row,text" line a cell, are written and locked.
+        ''' </summary>
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+            Dim form As Form = FindForm()
+            If form Is Nothing Then Return
+            Dim layout As String = New ComponentResourceManager(form.GetType()).GetString(Name & ".Layout")
+            If layout Is Nothing Then Return
+            For Each line As String In layout.Split(New Char() {ControlChars.Cr, ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)
+                Dim parts As String() = line.Trim().Split(New Char() {","c}, 3)
+                SetText(CInt(parts(0)), CInt(parts(1)), parts(2))
+                Cell(CInt(parts(0)), CInt(parts(1))).ReadOnly = True
+            Next
         End Sub
 
         Private Sub Grow(ByVal col As Integer, ByVal row As Integer)

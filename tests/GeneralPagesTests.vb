@@ -17,7 +17,6 @@ Public Class GeneralPagesTests
                    Survey.Type(grid, 6, 26, "A Manager")
                    Survey.Type(grid, 13, 28, 1)
                    Survey.Type(grid, 13, 33, 2)
-                   Survey.Type(grid, 5, 48, "MQA")
                    Survey.Type(grid, 6, 48, 1)
                    Survey.Type(grid, 7, 54, "40.5")
                    Survey.Type(grid, 7, 55, "-25.7")
@@ -30,13 +29,13 @@ Public Class GeneralPagesTests
                    Assert.Equal(New String() {"frmMainMenu"}, Survey.Shown())
                    Forms.frmMainMenu.cmdGeneral.PerformClick()
                    grid = Forms.frmPage2.gridGeneralInfo
-                   Survey.Type(grid, 5, 48, "MQA")
-                   reopened = String.Join(",", Survey.Cell(grid, 6, 18), Survey.Cell(grid, 6, 19), Survey.Cell(grid, 6, 20), Survey.Cell(grid, 6, 26), Survey.Cell(grid, 7, 54))
+                   reopened = String.Join(",", Survey.Cell(grid, 6, 18), Survey.Cell(grid, 6, 19), Survey.Cell(grid, 6, 20), Survey.Cell(grid, 6, 26), Survey.Cell(grid, 7, 54), Survey.Cell(grid, 5, 48), Survey.Cell(grid, 6, 48))
+                   Forms.frmPage2.cmdSave.PerformClick()
                End Sub)
         Assert.Equal(New String() {"User Message: Longitude value must be between 16 and 33"}, UI.Messages.ToArray())
         Assert.Equal("12 Main Road", Survey.Scalar("select Physical_Street from tbl_GeneralInformation where CampusEmisNumber = 700000003"))
-        Assert.Equal(16L, Survey.Scalar("select SETAID from tbl_SETAAccreditation where CampusEmisNumber = 700000003"))
-        Assert.Equal("12,Main Road,Pretoria,A Manager,28.2", reopened)
+        Assert.Equal("5", String.Join(",", Survey.Query("select SETAID from tbl_SETAAccreditation where CampusEmisNumber = 700000003").Rows.Cast(Of DataRow).Select(Function(r) r(0))))
+        Assert.Equal("12,Main Road,Pretoria,A Manager,28.2,CHIETA,1", reopened)
     End Sub
 End Class
 

@@ -100,12 +100,10 @@ Public Class EducatorPagesTests
                    Forms.frmSelectEducator.gridEducator.SetActiveCell(1, 1)
                    Forms.frmSelectEducator.cmdSpecialisation.PerformClick()
                    Dim first = Forms.frmLecQualifications1
-                   Survey.Type(first.gridQual, 1, 8, 3)
                    Survey.Type(first.gridQual, 3, 8, 1)
                    first.cmdSave.PerformClick()
                    first.cmdNext.PerformClick()
                    Dim second = Forms.frmLecQualifications2
-                   Survey.Type(second.gridQual, 1, 14, 39)
                    Survey.Type(second.gridQual, 3, 14, 1)
                    Survey.Type(second.gridQual, 2, 28, "Electrician")
                    second.cmdSave.PerformClick()
@@ -113,12 +111,15 @@ Public Class EducatorPagesTests
                    Survey.Type(second.gridQual, 3, 29, 2)
                    second.cmdSave.PerformClick()
                    second.cmdNext.PerformClick()
-                   ticks = Survey.Cell(Forms.frmLecQualifications1.gridQual, 3, 8)
+                   ticks = Survey.Cell(Forms.frmLecQualifications1.gridQual, 1, 8) & ":" & Survey.Cell(Forms.frmLecQualifications1.gridQual, 3, 8)
+                   Forms.frmLecQualifications1.cmdSave.PerformClick()
                    Forms.frmLecQualifications1.cmdNext.PerformClick()
-                   ticks &= "," & Survey.Cell(Forms.frmLecQualifications2.gridQual, 3, 14) & "," & Survey.Cell(Forms.frmLecQualifications2.gridQual, 2, 28) & "," & Survey.Cell(Forms.frmLecQualifications2.gridQual, 3, 29)
+                   second = Forms.frmLecQualifications2
+                   ticks &= "," & Survey.Cell(second.gridQual, 1, 14) & ":" & Survey.Cell(second.gridQual, 3, 14) & "," & Survey.Cell(second.gridQual, 2, 28) & "," & Survey.Cell(second.gridQual, 3, 29)
+                   second.cmdSave.PerformClick()
                End Sub)
         Assert.Equal("3,39", String.Join(",", Survey.Query("select QualificationTypeCD from tbl_StaffQualificationType order by 1").Rows.Cast(Of DataRow).Select(Function(r) r(0))))
-        Assert.Equal("1,1,Electrician,2", ticks)
+        Assert.Equal("3:1,39:1,Electrician,2", ticks)
     End Sub
 
     <Fact>

@@ -1,20 +1,19 @@
 ''' <summary>Job 15: each student page keeps a typed count through Save and shows it again when reopened.</summary>
 Public Class StudentPagesTests
     <Theory>
-    <InlineData("cmdLearner6", "frmPage3", "gridenrolment", 4, 5, "tbl_StudentRegistration", "")>
-    <InlineData("cmdLearner3", "frmStudentTotal", "gridEnrolment", 3, 6, "tbl_StudentEnrolment", "")>
-    <InlineData("cmdLearner9", "frmPage5", "gridFTE", 3, 15, "tbl_StudentFTE", "")>
-    <InlineData("cmdLearner12", "frmPage6_1", "gridPage6_2", 3, 6, "tbl_StudentPopulationGroup191", "")>
-    <InlineData("cmdLearner1", "frmPage8", "gridNCV", 3, 6, "tbl_StudentPopulationGroupNCV", "")>
-    <InlineData("cmdLearner4", "frmPage9", "gridNCV", 3, 6, "tbl_StudentPopulationGroupNCV", "")>
-    <InlineData("cmdLearner7", "frmPage9_1", "gridPage8_2", 3, 6, "tbl_StudentPopulationGroupNCV", "")>
-    <InlineData("cmdLearner10", "frmOtherProgrammes", "gridNSC", 3, 5, "tbl_StudentPopulationGroupNSC", "")>
-    <InlineData("cmdLearner5", "frmPage9_10", "gridPage9_1", 2, 5, "tbl_StudentAgeLevel2", "")>
-    <InlineData("cmdLearner8", "frmPage9_10_1", "gridPage9_1", 2, 6, "tbl_StudentAgeEnrolment", "")>
-    <InlineData("cmdLearner2", "frmPage12_2", "gridPage12_1", 3, 6, "tbl_StudentPopulationGroupOcc", "")>
-    <InlineData("cmdLearner14", "frmPage13", "gridPage13_1", 5, 5, "tbl_StudentBoarders", "Eastern Cape")>
-    <InlineData("cmdLearner11", "frmPage14", "gridPage9_1", 2, 6, "tbl_SNEStudentEnrolment", "")>
-    Public Sub ATypedCountIsSavedAndShownAgain(ByVal button As String, ByVal page As String, ByVal grid As String, ByVal col As Integer, ByVal row As Integer, ByVal table As String, ByVal rowHeading As String)
+    <InlineData("cmdLearner6", "frmPage3", "gridenrolment", 4, 5, "tbl_StudentRegistration")>
+    <InlineData("cmdLearner3", "frmStudentTotal", "gridEnrolment", 3, 6, "tbl_StudentEnrolment")>
+    <InlineData("cmdLearner9", "frmPage5", "gridFTE", 3, 15, "tbl_StudentFTE")>
+    <InlineData("cmdLearner12", "frmPage6_1", "gridPage6_2", 3, 6, "tbl_StudentPopulationGroup191")>
+    <InlineData("cmdLearner1", "frmPage8", "gridNCV", 3, 6, "tbl_StudentPopulationGroupNCV")>
+    <InlineData("cmdLearner4", "frmPage9", "gridNCV", 3, 6, "tbl_StudentPopulationGroupNCV")>
+    <InlineData("cmdLearner7", "frmPage9_1", "gridPage8_2", 3, 6, "tbl_StudentPopulationGroupNCV")>
+    <InlineData("cmdLearner10", "frmOtherProgrammes", "gridNSC", 3, 5, "tbl_StudentPopulationGroupNSC")>
+    <InlineData("cmdLearner5", "frmPage9_10", "gridPage9_1", 2, 5, "tbl_StudentAgeLevel2")>
+    <InlineData("cmdLearner8", "frmPage9_10_1", "gridPage9_1", 2, 6, "tbl_StudentAgeEnrolment")>
+    <InlineData("cmdLearner2", "frmPage12_2", "gridPage12_1", 3, 6, "tbl_StudentPopulationGroupOcc")>
+    <InlineData("cmdLearner11", "frmPage14", "gridPage9_1", 2, 6, "tbl_SNEStudentEnrolment")>
+    Public Sub ATypedCountIsSavedAndShownAgain(ByVal button As String, ByVal page As String, ByVal grid As String, ByVal col As Integer, ByVal row As Integer, ByVal table As String)
         Survey.CampusSite()
         Dim shown As String = Nothing
         UI.Run(Sub()
@@ -23,8 +22,6 @@ Public Class StudentPagesTests
                    CType(Member(Forms.frmMainMenu, button), Button).PerformClick()
                    Dim form = CType(Member(Forms, page), Form)
                    Assert.True(form.Visible)
-                   ' A row whose heading is its key gets the heading that the grid's saved layout held.
-                   If rowHeading <> "" Then Member(form, grid).SetText(1, row, rowHeading)
                    Survey.Type(Member(form, grid), col, row, 7)
                    CType(Member(form, "cmdSave"), Button).PerformClick()
                    CType(Member(form, "cmdMenu"), Button).PerformClick()
@@ -33,12 +30,35 @@ Public Class StudentPagesTests
                    form = CType(Member(Forms, page), Form)
                    shown = Survey.Cell(Member(form, grid), col, row)
                End Sub)
-        Assert.Equal(7L, Survey.Scalar("select sum(" & If(table = "tbl_StudentBoarders", "MaleEnrolment", "Quantity") & ") from " & table))
+        Assert.Equal(7L, Survey.Scalar("select sum(Quantity) from " & table))
         Assert.Equal("7", shown)
     End Sub
 End Class
 
 Public Class StudentPageRulesTests
+    <Fact>
+    Public Sub BoardersAreKeptByProvinceAndCountryThroughReopeningAndASecondSave()
+        Survey.CampusSite()
+        Dim shown As String = Nothing
+        UI.Run(Sub()
+                   Forms.frmMainMenu.EditMode = "Edit"
+                   Forms.frmMainMenu.Show()
+                   Forms.frmMainMenu.cmdLearner14.PerformClick()
+                   Dim grid = Forms.frmPage13.gridPage13_1
+                   Survey.Type(grid, 5, 5, 7)
+                   Survey.Type(grid, 1, 15, "Lesotho")
+                   Survey.Type(grid, 5, 15, 3)
+                   Forms.frmPage13.cmdSave.PerformClick()
+                   Forms.frmPage13.cmdMenu.PerformClick()
+                   Forms.frmMainMenu.cmdLearner14.PerformClick()
+                   grid = Forms.frmPage13.gridPage13_1
+                   shown = String.Join("|", Enumerable.Range(5, 11).Select(Function(r) Survey.Cell(grid, 1, r) & ":" & Survey.Cell(grid, 5, r)))
+                   Forms.frmPage13.cmdSave.PerformClick()
+               End Sub)
+        Assert.Equal("Eastern Cape:7|Free State:|Gauteng:|KwaZulu Natal:|Limpopo:|Mpumalanga:|Northern Cape:|North West:|Western Cape:|:|Lesotho:3", shown)
+        Assert.Equal("2::7,10:Lesotho:3", String.Join(",", Survey.Query("select ProvinceCD, Country, MaleEnrolment from tbl_StudentBoarders order by 1").Rows.Cast(Of DataRow).Select(Function(r) String.Join(":", r.ItemArray))))
+    End Sub
+
     <Fact>
     Public Sub AgeTotalsThatDoNotMatchTable317AreRefusedAndColouredRed()
         Survey.CampusSite()
@@ -109,26 +129,23 @@ Public Class StudentPageRulesTests
                    Forms.frmMainMenu.Show()
                    Forms.frmMainMenu.cmdLearner15.PerformClick()
                    Dim first = Forms.frmAnnexure2
-                   first.gridQual.SetText(1, 6, "Angola")
                    Survey.Type(first.gridQual, 2, 6, 2)
                    first.cmdSave.PerformClick()
                    first.cmdNext.PerformClick()
                    Forms.frmAnnexure3.cmdNext.PerformClick()
                    Dim last = Forms.frmAnnexure4
-                   last.gridQual.SetText(1, 6, "Zimbabwe")
-                   Survey.Type(last.gridQual, 2, 6, 1)
-                   last.gridQual.SetText(4, 32, "South African students")
-                   last.gridQual.SetText(5, 32, 3)
+                   Survey.Type(last.gridQual, 2, 7, 1)
+                   Survey.Type(last.gridQual, 5, 32, 3)
                    last.cmdSave.PerformClick()
                    last.gridQual.Row = 38 : last.gridQual.Col = 5
                    total = last.gridQual.BackColor
                    last.cmdMenu.PerformClick()
-                   Forms.frmAnnexure2.gridQual.SetText(1, 6, "Angola")
                    Forms.frmMainMenu.cmdLearner15.PerformClick()
-                   shown = Survey.Cell(Forms.frmAnnexure2.gridQual, 2, 6)
+                   shown = Survey.Cell(Forms.frmAnnexure2.gridQual, 1, 6) & ":" & Survey.Cell(Forms.frmAnnexure2.gridQual, 2, 6)
+                   Forms.frmAnnexure2.cmdSave.PerformClick()
                End Sub)
-        Assert.Equal("1:2,122:1", String.Join(",", Survey.Query("select Nationality, NumberOfStudents from tbl_AnnexureA order by 1").Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1))))
+        Assert.Equal("1:2,122:1,179:3", String.Join(",", Survey.Query("select Nationality, NumberOfStudents from tbl_AnnexureA order by 1").Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1))))
         Assert.Equal(Color.Red, total)
-        Assert.Equal("2", shown)
+        Assert.Equal("Angola:2", shown)
     End Sub
 End Class
