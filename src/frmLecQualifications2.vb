@@ -110,6 +110,10 @@ Public Class frmLecQualifications2
                         gridRow = rs.Fields("qualificationtypeCD").Value - 26
                     Case 36 To 50
                         gridRow = rs.Fields("qualificationtypeCD").Value - 25
+                    Case Else
+                        ' The first qualification page's codes (below 31) fill nothing here.
+                        rs.MoveNext()
+                        Continue While
                 End Select
 
                 gridQual.SetText(3, gridRow, 1)
@@ -118,8 +122,8 @@ Public Class frmLecQualifications2
                 gridQual.BackColor = Color.Yellow
                 Dim y As Object = rs.Fields("TradeDescription").Value
                 If y Is Nothing OrElse String.IsNullOrEmpty(y) = False Then
-                    ' Every record writes rows 28 and 29, so the last record read decides what is
-                    ' shown.
+                    ' Every record of this page writes rows 28 and 29, so the last one read decides
+                    ' what is shown.
                     gridQual.SetText(2, 28, rs.Fields("TradeDescription").Value)
                 End If
                 gridQual.SetText(3, 29, rs.Fields("WorkplaceExperience").Value)

@@ -193,7 +193,7 @@ Public Class frmPage9_1
     End Sub
 
    
-    Private Sub frmPage9_1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub frmPage9_1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If closingFlag Then
             Application.Exit()
         End If

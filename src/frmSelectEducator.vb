@@ -105,10 +105,9 @@ Public Class frmSelectEducator
             If UserQuestion(mssg) = False Then
                 Exit Sub
             End If
-            ' The staff member is removed from every table that holds their ID number.
-            For Each vtable As String In New String() {"tbl_lecturercontactmonth", "tbl_lecturerqualificationsubject", "tbl_lecturerteachingfields", "tbl_lecturerteachingsubject", "tbl_staffdetail", "tbl_staffqualificationtype", "tbl_stafftraining"}
-                DeleteRec(vtable, 1, CStr(vIDNumber))
-            Next
+            ' The staff row is not deleted. Setting CollegeEmisNumber to 0 drops it from the
+            ' GetEducators filter, and only tbl_staffdetail is changed.
+            cn.Execute("Update tbl_staffdetail set CollegeEmisNumber = 0 where IDNumber ='" & safesql(CStr(vIDNumber)) & "'")
             vIDNumber = ""
             GetEducators()
 
@@ -122,7 +121,7 @@ Public Class frmSelectEducator
     Private Sub cmdLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLoad.Click
         vIDNumber = SelectedIdNum()
 
-        If vIDNumber <> 0 Then
+        If CStr(vIDNumber) <> "0" Then
 
             With frmEducatorTeaching
 
@@ -139,7 +138,7 @@ Public Class frmSelectEducator
 
     Private Sub cmdLoad2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLoad2.Click
         vIDNumber = SelectedIdNum()
-        If vIDNumber <> 0 Then
+        If CStr(vIDNumber) <> "0" Then
 
             With frmEducatorTeaching2
                 .EducatorId = vIDNumber
@@ -185,7 +184,7 @@ Public Class frmSelectEducator
 
     Private Sub cmdSpecialisation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSpecialisation.Click
         vIDNumber = SelectedIdNum()
-        If vIDNumber <> 0 Then
+        If CStr(vIDNumber) <> "0" Then
 
             With frmLecQualifications1
                 .EducatorId = vIDNumber
@@ -201,7 +200,7 @@ Public Class frmSelectEducator
 
     Private Sub cmdStaffteaching_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdStaffteaching.Click
         vIDNumber = SelectedIdNum()
-        If vIDNumber <> 0 Then
+        If CStr(vIDNumber) <> "0" Then
 
             With frmEducatorTeaching1
                 .EducatorId = vIDNumber
@@ -217,7 +216,7 @@ Public Class frmSelectEducator
         Dim vEduid As String
         vIDNumber = SelectedIdNum()
         ' An empty ID or 0 counts as no selection.
-        If (vIDNumber IsNot Nothing AndAlso String.IsNullOrEmpty(vIDNumber)) Or vIDNumber = 0 Then
+        If (vIDNumber IsNot Nothing AndAlso String.IsNullOrEmpty(vIDNumber)) Or CStr(vIDNumber) = "0" Then
             UserMessage("You must select a staff member to continue.")
 
         Else
@@ -382,7 +381,7 @@ Public Class frmSelectEducator
             ' the active row.
             If chAll.CheckState = CheckState.Unchecked Then
 
-                If vIDNumber <> 0 Then
+                If CStr(vIDNumber) <> "0" Then
 
                     With frmEducatorData
                         .EducatorId = vIDNumber
@@ -443,7 +442,7 @@ Public Class frmSelectEducator
                 For row As Integer = 1 To Val(txtNumber.Text)
                     vIDNumber = Nothing
                     gridEducator.GetText(2, row, vIDNumber)
-                    If vIDNumber <> 0 Then
+                    If CStr(vIDNumber) <> "0" Then
                         With frmEducatorData
                             .EducatorId = vIDNumber
                             .FormMode = "Edit"

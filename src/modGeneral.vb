@@ -322,9 +322,9 @@ Module modGeneral
         End If
     End Function
     ''' <summary>
-    ''' Writes consecutive years down one column, starting 15 years before gYear. With gYear 2015
-    ''' and rows 1 to 5 the column reads "&gt;=2000", 2001, 2002, 2003, "&lt;=2004". The last year
-    ''' is gYear - 15 + (endRow - startRow).
+    ''' Writes consecutive years down one column, starting 15 years before gYear and a year earlier
+    ''' each row. With gYear 2015 and rows 1 to 5 the column reads "&gt;=2000", 1999, 1998, 1997,
+    ''' "&lt;=1996". The last year is gYear - 15 - (endRow - startRow).
     ''' </summary>
     Public Sub SetYearNumbering(grid As AxFPSpread.AxvaSpread, startRow As Integer, endRow As Integer, col As Integer)
         Dim strYear As Object
@@ -336,7 +336,7 @@ Module modGeneral
         For THEROW As Integer = startRow To endRow
             currentyear = gYear - range
             grid.SetText(col, THEROW, currentyear)
-            range -= 1
+            range += 1
         Next
 
         strYear = Nothing

@@ -1,7 +1,7 @@
 ''' <summary>The grid-based rules of modGeneral that the pages rest on, and printing a page.</summary>
 Public Class GridTests
     <Fact>
-    Public Sub YearNumberingRunsFromFifteenYearsBack()
+    Public Sub YearNumberingRunsBackFromFifteenYearsBefore()
         Dim cells As String = Nothing
         UI.Run(Sub()
                    Dim grid As New AxFPSpread.AxvaSpread
@@ -10,7 +10,7 @@ Public Class GridTests
                    modGeneral.SetYearNumbering(grid, 2, 6, 3)
                    cells = String.Join(",", Enumerable.Range(2, 5).Select(Function(r) Survey.Cell(grid, 3, r)))
                End Sub)
-        Assert.Equal(">=2000,2001,2002,2003,<=2004", cells)
+        Assert.Equal(">=2000,1999,1998,1997,<=1996", cells)
     End Sub
 
     <Fact>

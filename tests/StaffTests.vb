@@ -54,12 +54,12 @@ Public Class StaffTests
     End Sub
 
     <Fact>
-    Public Sub DeleteRemovesTheEducatorFromEveryTableAndUpdateIdRenamesThemEverywhere()
+    Public Sub RemoveTakesTheEducatorOffThisCampusAndUpdateIdRenamesAPassportEverywhere()
         Survey.CampusSite()
         AddEducator(Id, "Dube")
-        AddEducator("7001015009088", "Khumalo")
+        AddEducator("P1234567", "Khumalo")
         For Each table In New String() {"tbl_StaffTraining", "tbl_StaffQualificationType", "tbl_LecturerQualificationSubject", "tbl_LecturerTeachingSubject", "tbl_LecturerContactMonth", "tbl_LecturerTeachingFields"}
-            Survey.Execute("insert into " & table & " (CollegeEmisNumber, CampusEmisNumber, SurveyYear, IDNumber) values (700000001, 700000003, 2015, '" & Id & "'), (700000001, 700000003, 2015, '7001015009088')")
+            Survey.Execute("insert into " & table & " (CollegeEmisNumber, CampusEmisNumber, SurveyYear, IDNumber) values (700000001, 700000003, 2015, '" & Id & "'), (700000001, 700000003, 2015, 'P1234567')")
         Next
         Dim listed As String = Nothing
         UI.Run(Sub()
@@ -77,8 +77,9 @@ Public Class StaffTests
                    listed = Survey.Cell(list.gridEducator, 2, 1) & "|" & Survey.Cell(list.gridEducator, 2, 2)
                End Sub)
         Assert.Equal("7001015009099|", listed)
-        For Each table In New String() {"tbl_StaffDetail", "tbl_StaffTraining", "tbl_StaffQualificationType", "tbl_LecturerQualificationSubject", "tbl_LecturerTeachingSubject", "tbl_LecturerContactMonth", "tbl_LecturerTeachingFields"}
-            Assert.Equal("7001015009099", String.Join(",", Survey.Query("select IDNumber from " & table).Rows.Cast(Of DataRow).Select(Function(r) r(0))))
+        Assert.Equal("7001015009099:700000001,8001015009087:0", String.Join(",", Survey.Query("select IDNumber, CollegeEmisNumber from tbl_StaffDetail order by 1").Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1))))
+        For Each table In New String() {"tbl_StaffTraining", "tbl_StaffQualificationType", "tbl_LecturerQualificationSubject", "tbl_LecturerTeachingSubject", "tbl_LecturerContactMonth", "tbl_LecturerTeachingFields"}
+            Assert.Equal("7001015009099," & Id, String.Join(",", Survey.Query("select IDNumber from " & table & " order by 1").Rows.Cast(Of DataRow).Select(Function(r) r(0))))
         Next
     End Sub
 End Class

@@ -37,6 +37,22 @@ End Class
 
 Public Class StudentPageRulesTests
     <Fact>
+    Public Sub ClosingPage310EndsTheProgram()
+        Survey.CampusSite()
+        Dim open As Integer = -1
+        UI.Run(Sub()
+                   Forms.frmMainMenu.EditMode = "Edit"
+                   Forms.frmMainMenu.Show()
+                   Forms.frmMainMenu.cmdLearner7.PerformClick()
+                   ' Set, as the program's moves between screens leave it.
+                   modGeneral.closingFlag = True
+                   Forms.frmPage9_1.Close()
+                   open = Windows.Forms.Application.OpenForms.Count
+               End Sub)
+        Assert.Equal(0, open)
+    End Sub
+
+    <Fact>
     Public Sub BoardersAreKeptByProvinceAndCountryThroughReopeningAndASecondSave()
         Survey.CampusSite()
         Dim shown As String = Nothing
