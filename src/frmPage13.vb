@@ -215,7 +215,8 @@ Public Class frmPage13
     Do While rs.EOF = False
       ' Province codes 1 to 9 map to the grid row that holds that province's name, the reverse of
       ' the name lookup in SaveBoarders. For example, code 2 goes to row 5 and code 1 to row 13.
-      ' Keep both mappings in step with the names in column 1. Country rows (code 10) fill no province row.
+      ' Keep both mappings in step with the names in column 1. Country records (code 10) fill no
+      ' province row.
       If rs.Fields("provincecd").Value >= 1 And rs.Fields("provincecd").Value <= 9 Then
         State = CShort(rs.Fields("provincecd").Value)
         Select Case State
