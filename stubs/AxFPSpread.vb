@@ -437,10 +437,9 @@ Namespace AxFPSpread
             Dim y As Single = bounds.Top
             Dim lineHeight As Single = Font.GetHeight(e.Graphics) + 4
             ' Mono places printed text in points whatever the page unit: the page is drawn in points,
-            ' scaled to hundredths of an inch, with the font enlarged by as much to keep its size.
+            ' scaled to hundredths of an inch; the scale leaves the text at the grid's font size.
             e.Graphics.PageUnit = GraphicsUnit.Point
             e.Graphics.ScaleTransform(0.72F, 0.72F)
-            Dim printFont As New Font(Font.FontFamily, Font.SizeInPoints / 0.72F, Font.Style)
             While m_PrintRow < RowCount AndAlso y + lineHeight <= bounds.Bottom
                 Dim gridRow As DataGridViewRow = Rows(m_PrintRow)
                 m_PrintRow += 1
@@ -470,15 +469,14 @@ Namespace AxFPSpread
                     Next
                     ' Drawn at a point, cut to the room it has: Mono's printing drops text laid out in a low rectangle.
                     width = Math.Min(width, bounds.Right - x)
-                    While text <> "" AndAlso e.Graphics.MeasureString(text, printFont).Width > width
+                    While text <> "" AndAlso e.Graphics.MeasureString(text, Font).Width > width
                         text = text.Substring(0, text.Length - 1)
                     End While
-                    If text <> "" Then e.Graphics.DrawString(text, printFont, Brushes.Black, x, y + 2)
+                    If text <> "" Then e.Graphics.DrawString(text, Font, Brushes.Black, x, y + 2)
                     x += shown(i).Width
                 Next
                 y += lineHeight
             End While
-            printFont.Dispose()
             e.HasMorePages = m_PrintRow < RowCount
         End Sub
     End Class

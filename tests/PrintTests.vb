@@ -40,4 +40,20 @@ Public Class StaffPrintTests
         Assert.Contains("Lecturer Teaching Details", printed(4))
         Assert.Empty(UI.Messages)
     End Sub
+
+    <Fact>
+    Public Sub PrintStaffListPrintsEachCellWholeAsTheScreenShowsIt()
+        Survey.CampusSite()
+        Survey.Execute("insert into tbl_StaffDetail (CollegeEmisNumber, CampusEmisNumber, IDNumber, Surname, Initials, PersalNo, EmployeeNumber, CitizenStatusCD, SurveyYear) values (700000001, 700000003, '" & Id & "', 'Mokoena', 'T', '12345678', 'EMP001', 1, 2015)")
+        Dim before = Printouts.Existing()
+        UI.Run(Sub()
+                   Forms.frmSelectEducator.Show()
+                   Forms.frmSelectEducator.cmdPrint.PerformClick()
+               End Sub)
+        Dim printed = Printouts.NewOnes(before, 1)
+        Assert.Single(printed)
+        ' pdftotext gives the two spaces between surname and initials as one.
+        Assert.Matches("Mokoena\s+T\b", printed(0))
+        Assert.Contains("12345678", printed(0))
+    End Sub
 End Class
