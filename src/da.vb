@@ -34,12 +34,14 @@ Module da
     End Sub
     Public Sub ExecuteNonResultQuery(ByVal query As String)
 
-        Dim dataAdapter As OleDbDataAdapter = New OleDbDataAdapter(query, connection)
+        Dim dataAdapter As OleDbDataAdapter
         Dim resultSet As DataTable = New DataTable
 
         Try
             'Open connection and retrieve records
             OpenConnection()
+            ' The adapter is made on the connection just opened, not on the one it replaced.
+            dataAdapter = New OleDbDataAdapter(query, connection)
             dataAdapter.FillSchema(resultSet, SchemaType.Source)
             ' FillSchema loads column types and keys from the source before the rows arrive.
             dataAdapter.Fill(resultSet)

@@ -73,7 +73,7 @@ Public Class frmAddQualification
                 txtNQFID.Text = ""
                 txtNQFID.Focus()
                 rs.Close()
-
+                CloseCon()
                 Exit Sub
             End If
             rs.Close()
@@ -154,9 +154,7 @@ Public Class frmAddQualification
             rs = New Recordset
             rs.Open("Select NQFField,NQFID,QualificationTitle,NQFLevel from lst_OccupationalQualification where NQFField >= 1 order by NQFID,QualificationTitle ", cn)
             While Not rs.EOF
-                If rs.Fields("NQFID").Value <> 0 Then frmPage12_1.cboSelect.Items.Add(rs.Fields("NQFID").Value & " " & rs.Fields("QualificationTitle").Value)
-
-                SetItemData(frmPage12_1.cboSelect, frmPage12_1.cboSelect.Items.Count - 1, rs.Fields("NQFID").Value)
+                If rs.Fields("NQFID").Value <> 0 Then frmPage12_1.cboSelect.Items.Add(rs.Fields("NQFID").Value & " " & rs.Fields("QualificationTitle").Value) : SetItemData(frmPage12_1.cboSelect, frmPage12_1.cboSelect.Items.Count - 1, rs.Fields("NQFID").Value)
 
                 rs.MoveNext()
             End While
@@ -164,7 +162,7 @@ Public Class frmAddQualification
             rs.Close()
 
             CloseCon()
-        Catch myerror As ApplicationException
+        Catch myerror As Exception
             MessageBox.Show(myerror.Message)
 
         End Try

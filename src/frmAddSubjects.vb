@@ -64,8 +64,8 @@ Public Class frmAddSubjects
         Try
 
             ' This both checks for a duplicate and inserts. On a duplicate it clears the code and
-            ' returns without inserting, but the lines below still run.
-            CheckDuplicationBeforeSave()
+            ' returns False without inserting, and the other fields are kept for a new code.
+            If Not CheckDuplicationBeforeSave() Then Exit Sub
 
 
             LoadSubjects()
@@ -187,7 +187,7 @@ Public Class frmAddSubjects
         End Try
 
     End Sub
-    Private Sub CheckDuplicationBeforeSave()
+    Private Function CheckDuplicationBeforeSave() As Boolean
 
         Try
             rs = New ADODB.Recordset()
@@ -197,17 +197,18 @@ Public Class frmAddSubjects
                 UserMessage("This subject code already exists and cannot be used again.")
                 txtSubjectCode.Text = ""
                 rs.Close()
-                Exit Sub
+                Exit Function
             End If
             rs.Close()
 
             cn.Execute("INSERT into lst_Subject(subjectcode,description,programme) VALUES('" & safesql(txtSubjectCode.Text) & "','" & safesql(txtSubjectName.Text) & "','" & safesql(cboProgramme.Text) & "')")
+            CheckDuplicationBeforeSave = True
 
         Catch ex As Exception
             ErrorMessage("frmAddSubjects", Err.Description, "CheckDuplicationBeforeSave Routine", Err.Number)
         End Try
 
-    End Sub
+    End Function
 
     ''' <summary>
     ''' Returns True on the first load record for gCollegeEMIS whose code equals CheckRec. It
@@ -295,8 +296,8 @@ Public Class frmAddSubjects
         Dim KeyAscii As Short = Asc(e.KeyChar)
 
         ' Keys.D0 to Keys.D9 equal the character codes of "0" to "9" (48 to 57), so only digit
-        ' characters reach the code box.
-        If (KeyAscii >= Keys.D0 And KeyAscii <= Keys.D9) Then
+        ' characters and Backspace reach the code box.
+        If (KeyAscii >= Keys.D0 And KeyAscii <= Keys.D9) Or KeyAscii = Keys.Back Then
 
         Else
             KeyAscii = 0

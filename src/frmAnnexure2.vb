@@ -19,7 +19,15 @@ Public Class frmAnnexure2
     End Sub
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
-        SaveAnnexure()
+        ' The delete and the inserts are kept or undone together.
+        cn.BeginTrans()
+        Try
+            SaveAnnexure()
+            cn.CommitTrans()
+        Catch
+            cn.RollbackTrans()
+            Throw
+        End Try
     End Sub
 
     Private Sub cmdNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNext.Click
@@ -66,13 +74,13 @@ Public Class frmAnnexure2
     End Sub
 
     ''' <summary>
-    ''' Replaces this campus's nationalities 1 to 60: everything is deleted first, then each filled
-    ''' count is inserted again.
+    ''' Replaces this campus's nationalities 1 to 60 for the year: they are deleted first, then each
+    ''' filled count is inserted again.
     ''' </summary>
     Sub SaveAnnexure()
         Dim rs As Object = New Recordset, rs1 As Object = New Recordset
         Dim natID, natValue As Object
-        cn.Execute("DELETE * FROM tbl_AnnexureA WHERE CollegeEmisNumber = " & gCollegeEMIS & " and CampusEMISNumber = " & gCampusEMIS & " and Nationality between 1 and 60 ")
+        cn.Execute("DELETE * FROM tbl_AnnexureA WHERE CollegeEmisNumber = " & gCollegeEMIS & " and CampusEMISNumber = " & gCampusEMIS & " and Nationality between 1 and 60 and gYear = " & gYear)
         ' Rows 6 to 35 hold two lists side by side: column 1 is the country and column 2 its
         ' count, column 4 the country and column 5 its count.
         For i As Object = 6 To 35
@@ -82,10 +90,9 @@ Public Class frmAnnexure2
             Dim CountryOfOrigin As Object = Nothing
             gridQual.GetText(1, i, CountryOfOrigin)
 
-            ' Quotes are doubled so a country name with an apostrophe stays one SQL literal. LIKE
-            ' '%name%' matches any nationality containing the text, and the count is inserted once
-            ' for each match.
-            rs.Open("select id from lst_Nationality where Country LIKE '%" & Replace(CStr(CountryOfOrigin), "'", "''") & "%'", cn)
+            ' Quotes are doubled so a country name with an apostrophe stays one SQL literal. Only
+            ' the nationality of exactly that name matches.
+            rs.Open("select id from lst_Nationality where Country = '" & Replace(CStr(CountryOfOrigin), "'", "''") & "'", cn)
             While Not rs.EOF
                 natID = Nothing
                 natID = rs.Fields("ID").Value
@@ -101,7 +108,7 @@ Public Class frmAnnexure2
             CountryOfOrigin = Nothing
             gridQual.GetText(4, i, CountryOfOrigin)
 
-            rs1.Open("select id from lst_Nationality where Country LIKE '%" & Replace(CStr(CountryOfOrigin), "'", "''") & "%'", cn)
+            rs1.Open("select id from lst_Nationality where Country = '" & Replace(CStr(CountryOfOrigin), "'", "''") & "'", cn)
             While Not rs1.EOF
                 natID = Nothing
                 natID = rs1.Fields("ID").Value
@@ -123,8 +130,9 @@ Public Class frmAnnexure2
         Dim cmd As New Command
         cmd.ActiveConnection = cn
         cmd.CommandText = "Insert into tbl_AnnexureA(CollegeEMISNumber,CampusEMISNumber,Nationality,gYear,NumberOfStudents) VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & natID & "," & gYear & ",?)"
-        ' The count goes in as a double parameter; the IDs are joined into the SQL text.
-        cmd.Parameters.Append(cmd.CreateParameter("NumberOfStudents", DataTypeEnum.adDouble, ParameterDirectionEnum.adParamInput, 0, natValue))
+        ' The count goes in as a double parameter, through Val so that text is a number; the IDs
+        ' are joined into the SQL text.
+        cmd.Parameters.Append(cmd.CreateParameter("NumberOfStudents", DataTypeEnum.adDouble, ParameterDirectionEnum.adParamInput, 0, Val(natValue)))
         cmd.Execute()
     End Sub
 
@@ -146,7 +154,7 @@ Public Class frmAnnexure2
         For i1 As Object = 6 To 35
             ' Reread for every row and column; a cell is filled only when the nationality's name
             ' equals the grid text exactly.
-            r.Open("Select Nationality, NumberOfStudents from tbl_AnnexureA WHERE CollegeEmisNumber = " & gCollegeEMIS & " and CampusEMISnumber = " & gCampusEMIS, cn)
+            r.Open("Select Nationality, NumberOfStudents from tbl_AnnexureA WHERE CollegeEmisNumber = " & gCollegeEMIS & " and CampusEMISnumber = " & gCampusEMIS & " and gYear = " & gYear, cn)
             'Get Country of origin
             CountryOfList = Nothing
             gridQual.GetText(1, i1, CountryOfList)
@@ -173,7 +181,7 @@ Public Class frmAnnexure2
             End While
             r.Close()
 
-            r.Open("Select Nationality, NumberOfStudents from tbl_AnnexureA WHERE CollegeEmisNumber = " & gCollegeEMIS & " and CampusEMISnumber = " & gCampusEMIS, cn)
+            r.Open("Select Nationality, NumberOfStudents from tbl_AnnexureA WHERE CollegeEmisNumber = " & gCollegeEMIS & " and CampusEMISnumber = " & gCampusEMIS & " and gYear = " & gYear, cn)
             'Get Country of origin
             CountryOfList = Nothing
             gridQual.GetText(4, i1, CountryOfList)

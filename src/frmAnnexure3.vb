@@ -87,10 +87,10 @@ Public Class frmAnnexure3
         Dim Nationality
         Dim Nat
 
-        ' Existing rows for this college and campus with Nationality IDs 61 to 120 are removed
-        ' first, so the loop below rewrites the whole block from the grid.
+        ' Existing rows for this college, campus and year with Nationality IDs 61 to 120 are
+        ' removed first, so the loop below rewrites the whole block from the grid.
         cn.Execute("DELETE * FROM tbl_AnnexureA WHERE CollegeEmisNumber = " & gCollegeEMIS & " and CampusEMISNumber = " & gCampusEMIS _
-             & " and Nationality between 61 and 120 ")
+             & " and Nationality between 61 and 120 and gYear = " & gYear)
 
         ' Grid rows 6 to 35 each hold two entries, name in column 1 with count in column 2 and
         ' name in column 4 with count in column 5, giving 60 in all.
@@ -102,10 +102,9 @@ Public Class frmAnnexure3
             Nationality = Nothing
             gridQual.GetText(1, findex, Nationality)
 
-            ' The grid name is matched with LIKE '%name%', so one name can match several countries
-            ' and each match gets its own row with the same count. Quotes are doubled so names
-            ' with apostrophes still parse.
-            Itemp.Open("select id from lst_Nationality where Country LIKE '%" & Replace(CStr(Nationality), "'", "''") & "%'", cn)
+            ' The grid name must equal the country's name. Quotes are doubled so names with
+            ' apostrophes still parse.
+            Itemp.Open("select id from lst_Nationality where Country = '" & Replace(CStr(Nationality), "'", "''") & "'", cn)
 
             While Not Itemp.EOF
 
@@ -129,7 +128,7 @@ Public Class frmAnnexure3
             Nationality = Nothing
             gridQual.GetText(4, findex, Nationality)
 
-            Itemp1.Open("select id from lst_Nationality where Country LIKE '%" & Replace(CStr(Nationality), "'", "''") & "%'", cn)
+            Itemp1.Open("select id from lst_Nationality where Country = '" & Replace(CStr(Nationality), "'", "''") & "'", cn)
 
             While Not Itemp1.EOF
 
@@ -154,8 +153,9 @@ Public Class frmAnnexure3
     Private Sub InsertAnnexureRow(ByVal ItemIntID As Object, ByVal Nat As Object)
         Dim cmd As New ADODB.Command
         Dim affected As Object = Nothing
-        ' The value order must match the column list in the insert below.
-        Dim values As Object = New Object() {gCollegeEMIS, gCampusEMIS, ItemIntID, gYear, Nat}
+        ' The value order must match the column list in the insert below. Val makes the count a
+        ' number.
+        Dim values As Object = New Object() {gCollegeEMIS, gCampusEMIS, ItemIntID, gYear, Val(Nat)}
         cmd.ActiveConnection = cn
         cmd.CommandText = "Insert into tbl_AnnexureA(CollegeEMISNumber,CampusEMISNumber,Nationality,gYear,NumberOfStudents) VALUES(?,?,?,?,?)"
         cmd.Execute(affected, values)
@@ -177,7 +177,7 @@ Public Class frmAnnexure3
         ' The saved rows are read again for each name cell, and a count is placed only where the
         ' country name equals the grid label exactly.
         For findex As Object = 6 To 35
-            adotemp1.Open("Select Nationality, NumberOfStudents from tbl_AnnexureA WHERE CollegeEmisNumber = " & gCollegeEMIS & " and CampusEMISnumber = " & gCampusEMIS, cn)
+            adotemp1.Open("Select Nationality, NumberOfStudents from tbl_AnnexureA WHERE CollegeEmisNumber = " & gCollegeEMIS & " and CampusEMISnumber = " & gCampusEMIS & " and gYear = " & gYear, cn)
 
             Nation = Nothing
             gridQual.GetText(1, findex, Nation)
@@ -205,7 +205,7 @@ Public Class frmAnnexure3
             End While
             adotemp1.Close()
 
-            adotemp1.Open("Select Nationality, NumberOfStudents from tbl_AnnexureA WHERE CollegeEmisNumber = " & gCollegeEMIS & " and CampusEMISnumber = " & gCampusEMIS, cn)
+            adotemp1.Open("Select Nationality, NumberOfStudents from tbl_AnnexureA WHERE CollegeEmisNumber = " & gCollegeEMIS & " and CampusEMISnumber = " & gCampusEMIS & " and gYear = " & gYear, cn)
 
             Nation = Nothing
             gridQual.GetText(4, findex, Nation)

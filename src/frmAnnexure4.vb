@@ -112,18 +112,19 @@ Public Class frmAnnexure4
         Dim strDelete As Object = Nothing
         Dim i As Object
         Call gridQual.getText(5, 32, strDelete)
-        ' Only nationality IDs 121 to 184 belong to this page, so rows for other nationalities
-        ' survive. 184 - 121 + 1 = 64, which is 32 grid rows times two country columns.
-        cn.Execute("DELETE * FROM tbl_AnnexureA WHERE CollegeEmisNumber = " & gCollegeEMIS & " and CampusEMISNumber = " & gCampusEMIS & " and Nationality between 121 and 184 ")
+        ' Only nationality IDs 121 to 184 of this year belong to this page, so rows for other
+        ' nationalities and years survive. 184 - 121 + 1 = 64, which is 32 grid rows times two
+        ' country columns.
+        cn.Execute("DELETE * FROM tbl_AnnexureA WHERE CollegeEmisNumber = " & gCollegeEMIS & " and CampusEMISNumber = " & gCampusEMIS & " and Nationality between 121 and 184 and gYear = " & gYear)
         ' Columns 1/2 and 4/5 each hold a country name and its count.
         For i = 6 To 37 Step 1
             nat = Nothing
             Call gridQual.getText(2, i, nat)
             strValue = Nothing
             Call gridQual.getText(1, i, strValue)
-            ' LIKE '%name%' can match several nationality IDs, and each match gets its own row
-            ' with the same count. Single quotes are doubled to keep the SQL literal intact.
-            rst.Open("select id from lst_Nationality where Country LIKE '%" & Replace(CStr(strValue), "'", "''") & "%'", cn)
+            ' Only the nationality whose name equals the grid text matches. Single quotes are
+            ' doubled to keep the SQL literal intact.
+            rst.Open("select id from lst_Nationality where Country = '" & Replace(CStr(strValue), "'", "''") & "'", cn)
             Do While rst.EOF = False
                 strNatPrevYear = rst.Fields("ID").Value
                 If (strNatPrevYear IsNot Nothing) And (nat IsNot Nothing) Then
@@ -136,7 +137,7 @@ Public Class frmAnnexure4
             Call gridQual.getText(5, i, nat)
             strValue = Nothing
             Call gridQual.getText(4, i, strValue)
-            rst1.Open("select id from lst_Nationality where Country LIKE '%" & Replace(CStr(strValue), "'", "''") & "%'", cn)
+            rst1.Open("select id from lst_Nationality where Country = '" & Replace(CStr(strValue), "'", "''") & "'", cn)
             Do While rst1.EOF = False
                 strNatPrevYear = rst1.Fields("ID").Value
                 If (strNatPrevYear IsNot Nothing) And (nat IsNot Nothing) Then
@@ -155,10 +156,10 @@ Public Class frmAnnexure4
     Private Sub InsertAnnexureRow(ByVal nationality As Object, ByVal students As Object)
         Dim cmd As New ADODB.Command
         cmd.ActiveConnection = cn
-        ' Only the student count is a parameter. The EMIS numbers, nationality and year are joined
-        ' into the SQL text.
+        ' Only the student count is a parameter, through Val so that text is a number. The EMIS
+        ' numbers, nationality and year are joined into the SQL text.
         cmd.CommandText = "Insert into tbl_AnnexureA(CollegeEMISNumber,CampusEMISNumber,Nationality,gYear,NumberOfStudents) VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & nationality & "," & gYear & ",?)"
-        cmd.Parameters.Append(cmd.CreateParameter("NumberOfStudents", ADODB.DataTypeEnum.adInteger, ADODB.ParameterDirectionEnum.adParamInput, , students))
+        cmd.Parameters.Append(cmd.CreateParameter("NumberOfStudents", ADODB.DataTypeEnum.adInteger, ADODB.ParameterDirectionEnum.adParamInput, , Val(students)))
         cmd.Execute()
     End Sub
 
@@ -174,7 +175,7 @@ Public Class frmAnnexure4
         Dim total As Object
         Dim strNatPrevYear As Object
 
-        rst2.Open("SELECT SUM(NumberOfStudents) FROM tbl_AnnexureA WHERE CollegeEmisNumber = " & gCollegeEMIS & " and CampusEMISnumber = " & gCampusEMIS & "", cn)
+        rst2.Open("SELECT SUM(NumberOfStudents) FROM tbl_AnnexureA WHERE CollegeEmisNumber = " & gCollegeEMIS & " and CampusEMISnumber = " & gCampusEMIS & " and gYear = " & gYear, cn)
         ' The unaliased SUM column is read by the name Jet gives it, Expr1000. Adding an alias in
         ' the query changes that name.
         total = rst2.Fields("Expr1000").value
@@ -186,10 +187,9 @@ Public Class frmAnnexure4
 
         For i = 6 To 37 Step 1
 
-            ' All of the campus's rows are read again for every grid row. Each row's country name
-            ' is looked up by ID and must equal the grid text exactly, unlike the LIKE match used
-            ' when saving.
-            rst.Open("Select Nationality, NumberOfStudents from tbl_AnnexureA WHERE CollegeEmisNumber = " & gCollegeEMIS & " and CampusEMISnumber = " & gCampusEMIS & "", cn)
+            ' All of the campus's rows for the year are read again for every grid row. Each row's
+            ' country name is looked up by ID and must equal the grid text exactly, as when saving.
+            rst.Open("Select Nationality, NumberOfStudents from tbl_AnnexureA WHERE CollegeEmisNumber = " & gCollegeEMIS & " and CampusEMISnumber = " & gCampusEMIS & " and gYear = " & gYear, cn)
 
             nat = Nothing
             Call gridQual.getText(1, i, nat)
@@ -221,7 +221,7 @@ Public Class frmAnnexure4
 
             'Code for Sa
             rst.Close()
-            rst.Open("Select Nationality, NumberOfStudents from tbl_AnnexureA WHERE CollegeEmisNumber = " & gCollegeEMIS & " and CampusEMISnumber = " & gCampusEMIS & "", cn)
+            rst.Open("Select Nationality, NumberOfStudents from tbl_AnnexureA WHERE CollegeEmisNumber = " & gCollegeEMIS & " and CampusEMISnumber = " & gCampusEMIS & " and gYear = " & gYear, cn)
 
             nat = Nothing
             Call gridQual.getText(4, i, nat)
@@ -270,7 +270,7 @@ Public Class frmAnnexure4
         Dim number As Object
         Call GetNationalSum()
 
-        rst.Open("SELECT SUM(NumberOfStudents) FROM tbl_AnnexureA WHERE CollegeEmisNumber = " & gCollegeEMIS & " and CampusEMISnumber = " & gCampusEMIS & "", cn)
+        rst.Open("SELECT SUM(NumberOfStudents) FROM tbl_AnnexureA WHERE CollegeEmisNumber = " & gCollegeEMIS & " and CampusEMISnumber = " & gCampusEMIS & " and gYear = " & gYear, cn)
 
         SouthTotal = Nothing
         SouthTotal = rst.Fields("Expr1000").Value
@@ -285,7 +285,7 @@ Public Class frmAnnexure4
 
         ' Red, and so an audit query, when the two global totals do not add up to the table sum,
         ' or when the count in cell (5, 32) differs from gTotalSouthAfricans.
-        If (gTotalForeignNationals + gTotalSouthAfricans) <> Val(SouthTotal) Or gTotalSouthAfricans <> CInt(number) Then
+        If (gTotalForeignNationals + gTotalSouthAfricans) <> Val(SouthTotal) Or gTotalSouthAfricans <> Val(number) Then
             gridQual.Row = 38
             gridQual.Col = 5
             gridQual.BackColor = Color.Red

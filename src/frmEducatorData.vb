@@ -122,7 +122,7 @@ Public Class frmEducatorData
         End Try
     End Function
 
-    Private Sub SaveStaffInformation()
+    Private Function SaveStaffInformation() As Boolean
         Dim strct As String
         Dim strmain As String
 
@@ -172,30 +172,30 @@ Public Class frmEducatorData
             If idnumber Is Nothing OrElse CStr(idnumber) = String.Empty Then
                 strct = "You must complete the ID number or Passport number to save"
                 UserMessage(strct)
-                Exit Sub
+                Exit Function
             End If
 
             ' The check runs over every required cell before returning, so all missing answers are
             ' highlighted at once rather than one per save attempt.
             If EducatorRequiredFields() = False Then
                 MsgBox("Please complete the highlighted fields to continue ")
-                Exit Sub
+                Exit Function
             End If
             If Len(dateofbirth) <> 10 Then
                 strct = "You must complete the date of birth in the format yyyymmdd to save"
                 UserMessage(strct)
-                Exit Sub
+                Exit Function
             End If
 
             If citizenstatus = 0 Then
                 strct = "You must answer 4.10 to save"
                 UserMessage(strct)
-                Exit Sub
+                Exit Function
             End If
             If siteType Is Nothing Or StaffCategory Is Nothing Then
                 strct = "You must answer 4.1 and 4.2 to save"
                 UserMessage(strct)
-                Exit Sub
+                Exit Function
             End If
 
 
@@ -243,35 +243,37 @@ Public Class frmEducatorData
             '17 remunerationcode
             gridgeneral.GetText(9, 22, remunerationcode)
             rs = New ADODB.Recordset
-            ' An existing row decides between update and insert. The update is keyed on the ID the
-            ' form was opened with, so the ID number itself can be changed to the value now in the
-            ' grid.
+            ' An existing row at this college decides between update and insert. The update is keyed
+            ' on that college and the ID the form was opened with, so the ID number itself can be
+            ' changed to the value now in the grid.
             rs.Open(" Select * FROM tbl_staffDetail WHERE CollegeEMISNumber = " & gCollegeEMIS & " and IDNumber = '" & safesql(vedid) & "'", cn)
             If rs.EOF = False Then
                 ' Code answers go through Val, so a blank cell is stored as 0 and text values are
                 ' quoted.
                 cn.Execute("Update tbl_staffDetail set IDnumber = '" & safesql(CStr(idnumber)) & "',CollegeEMISNumber = " & gCollegeEMIS & ",campusemisnumber = " & gCampusEMIS & ",surname = '" & safesql(CStr(Surname)) & "'," &
-               " CitizenstatusCD = " & Val(citizenstatus) & ",Title = '" & safesql(CStr(Title)) & "',Initials = '" & safesql(CStr(initials)) & "'," &
+               " CitizenstatusCD = " & Val(citizenstatus) & ",Sitetype = " & Val(siteType) & ",Title = '" & safesql(CStr(Title)) & "',Initials = '" & safesql(CStr(initials)) & "'," &
                 " PersalNo = '" & safesql(CStr(persal)) & "',Sacenumber = '" & safesql(CStr(sace)) & "', gendercd = " & Val(gender) & "," &
                " dateofbirth = '" & safesql(CStr(dateofbirth)) & "',populationgroupCD = " & Val(population) & ",cellphone = '" & safesql(CStr(Cellphone)) & "',homeTelephone = '" & safesql(CStr(hometelephone)) & "',HomelanguageCD = " & Val(homelanguage) & ",disabilityCD = " & Val(disability) & ",disabilityother = '" & safesql(CStr(disabilityother)) & "'," &
               " StaffCategoryCD=" & Val(StaffCategory) & ",personnelcategoryCD = " & Val(Personnelcategory) & ",AppointmentNatureCD= " & Val(AppointmentNatureCD) & ",remunerationCD = " & Val(remunerationcode) & ",DurationCD = " & Val(Durationcode) & "," &
-               " EmployeeNumber = '" & safesql(CStr(emp)) & "', Nationality = '" & safesql(CStr(nationality)) & "', surveyyear = " & gYear.ToString & " where IDNumber = '" & safesql(vedid) & "'")
+               " EmployeeNumber = '" & safesql(CStr(emp)) & "', Nationality = '" & safesql(CStr(nationality)) & "', surveyyear = " & gYear.ToString & " where CollegeEMISNumber = " & gCollegeEMIS & " and IDNumber = '" & safesql(vedid) & "'")
 
             Else
                 strmain = "CollegeEmisnumber,CampusEMISNumber,Sitetype,StaffCategoryCD,Title,Initials,Surname,IDNumber,citizenstatusCD,persalno,sacenumber,gendercd,dateofbirth,populationgroupcd,cellphone,hometelephone,homelanguagecd,disabilitycd,disabilityother,personnelcategorycd,appointmentnaturecd,RemunerationCD,durationcd,employeenumber,nationality,surveyyear"
                 strSqlword = gCollegeEMIS & "," & gCampusEMIS & "," & Val(siteType) & "," & Val(StaffCategory) & ",'" & safesql(CStr(Title)) & "','" & safesql(CStr(initials)) & "','" & safesql(CStr(Surname)) & "','" & safesql(CStr(idnumber)) & "'," & Val(citizenstatus) & ",'" & safesql(CStr(persal)) & "','" & safesql(CStr(sace)) & "'," & Val(gender) & ",'" & safesql(CStr(dateofbirth)) & "'," & Val(population) & ",'" & safesql(CStr(Cellphone)) & "','" & safesql(CStr(hometelephone)) & "'," & Val(homelanguage) & "," & Val(disability) & ",'" & safesql(CStr(disabilityother)) & "'," & Val(Personnelcategory) & "," & Val(AppointmentNatureCD) & "," & Val(remunerationcode) & "," & Val(Durationcode) & ",'" & safesql(CStr(emp)) & "','" & safesql(CStr(nationality)) & "'," & gYear.ToString
                 cn.Execute("insert into tbl_staffdetail(" & strmain & ") values (" & strSqlword & ")")
             End If
+            SaveStaffInformation = True
 
 
         Catch ex As Exception
             ErrorMessage("frmEducatordata", Err.Description, "SaveEducatorInformation Routine", Err.Number)
         End Try
 
-    End Sub
+    End Function
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
-        SaveStaffInformation()
+        ' Nothing more is saved, and the page stays unsaved, when the details were not saved.
+        If Not SaveStaffInformation() Then Exit Sub
         SaveStaffTraining() ' this is for the 4.15 grid
         ' This clears the unsaved-changes marker set in gridgeneral_KeyUpEvent.
         cmdSave.BackColor = SystemColors.Control
@@ -304,7 +306,7 @@ Public Class frmEducatorData
         ' how the yellow was created.
         If ColorTranslator.ToOle(cmdSave.BackColor) = ColorTranslator.ToOle(Color.Yellow) Then
             msg = "You have not yet saved your data changes." & vbCrLf & "Are you sure you want to continue without saving?"
-            If Not (UserQuestion(msg)) Then Exit Sub
+            If Not (UserQuestion(msg)) Then closingFlag = True : Exit Sub
         End If
 
         With frmSelectEducator

@@ -52,6 +52,7 @@ Public Class frmEducatorTeaching
                         gridSubjects.RowHeight(rowno) = 20
                     End If
                     gridSubjects.SetText(2, rowno, cboSubject.SelectedItem.ToString)
+                    cmdSave.BackColor = System.Drawing.Color.Yellow
                     subjectCode = Me.GetsubjectCode(VB6.GetItemData(cboSubject, cboSubject.SelectedIndex))
                     Exit For
                 End If
@@ -75,10 +76,10 @@ Public Class frmEducatorTeaching
             test = Nothing
 
             gridSubjects.GetText(2, rowno, test)
-            ' Scanning stops at the first empty line, so only lines above the first gap are
-            ' compared.
+            ' Empty lines, such as a gap left by Remove, are skipped and the lines below them are
+            ' still compared.
             If test = "" Then
-                Exit For
+                Continue For
             End If
             x = Mid$(test, 1, InStr(test, " ") - 1)
             If x = subjectCode Then
@@ -189,11 +190,11 @@ Public Class frmEducatorTeaching
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         Dim strProcName As String
         Try
-            ' The colour is reset before saving, so if the save throws, the unsaved marker is
-            ' already gone.
-            cmdSave.BackColor = System.Drawing.SystemColors.Control
             SaveLecturerTime()
             SaveTeachingSubjects()
+            ' The colour is reset once both saves have run, so a save that throws leaves the
+            ' unsaved marker.
+            cmdSave.BackColor = System.Drawing.SystemColors.Control
         Catch ex As Exception
             strProcName = "frmEducatrorTeaching"
             Call ErrorMessage(strProcName, Err.Description, "Save Routine", Err.Number)
@@ -249,6 +250,7 @@ Public Class frmEducatorTeaching
                     ' Despite the variable names, columns 3, 4, 5 and 6 are stored as level,
                     ' hours, experience and training years, in that order. This matches
                     ' GetTeachingSubjects.
+                    lvl = 0 : lvl1 = 0 : hrs = 0 : esector = 0
                     gridSubjects.GetInteger(3, rowno, lvl)
                     gridSubjects.GetInteger(4, rowno, lvl1)
                     gridSubjects.GetInteger(5, rowno, hrs)

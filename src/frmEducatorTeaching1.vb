@@ -66,6 +66,7 @@ Public Class frmEducatorTeaching1
                 gridSubjects.GetText(2, i, subjectC)
                 If String.IsNullOrEmpty(subjectC) Then
                     gridSubjects.SetText(2, i, cboSubject.SelectedItem.ToString)
+                    cmdSave.BackColor = System.Drawing.Color.Yellow
                     vsubjectcode = GetsubjectCode(VB6.GetItemData(cboSubject, cboSubject.SelectedIndex))
 
                     gridSubjects.SetText(5, i, vsubjectcode)
@@ -87,7 +88,7 @@ Public Class frmEducatorTeaching1
     Private Function SubjectExists(ByVal subjectCode As Object) As Boolean
         Dim i As Short
         Dim subjectC As Object
-        For i = 2 To 16
+        For i = 4 To 18
             subjectC = Nothing
 
             gridSubjects.GetText(5, i, subjectC)
@@ -201,9 +202,8 @@ Public Class frmEducatorTeaching1
 
     Private Sub cmdSave_Click(sender As System.Object, e As System.EventArgs) Handles cmdSave.Click
         Try
-            cmdSave.BackColor = System.Drawing.SystemColors.Control
-
             SaveQualifiedSubjects()
+            cmdSave.BackColor = System.Drawing.SystemColors.Control
 
         Catch ex As Exception
             ErrorMessage("frmEducatrorTeaching1", Err.Description, "Save Routine", Err.Number)
@@ -277,6 +277,7 @@ Public Class frmEducatorTeaching1
         ' This starts at row 4 to skip the header rows. Only rows with a code in column 5 are
         ' inserted.
         For i = 4 To gridSubjects.MaxRows
+            vTeachingExp = 0 : vTrainingyears = 0
             gridSubjects.GetInteger(3, i, vTeachingExp)
             gridSubjects.GetInteger(4, i, vTrainingyears)
             vsubjectcode = Nothing

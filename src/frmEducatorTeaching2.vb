@@ -42,9 +42,9 @@ Public Class frmEducatorTeaching2
         End Set
     End Property
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
-        cmdSave.BackColor = SystemColors.Control
         Try
             Call Saveteaching()
+            cmdSave.BackColor = SystemColors.Control
         Catch ex As Exception
             ErrorMessage("frmStaffQualification", Err.Description, "SavePage Routine", Err.Number)
 

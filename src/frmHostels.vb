@@ -37,7 +37,7 @@ Public Class frmHostels
 
             msgboxtext = "You will not be able to reverse this action. Are you sure you want to delete " & vname & "?"
             If UserWarning(msgboxtext) = True Then
-                cn.Execute("DELETE from tbl_hostels where Physical_Building ='" & safesql(CStr(vname)) & "'")
+                cn.Execute("DELETE from tbl_hostels where collegeemisnumber = " & CStr(gCollegeEMIS) & " and CampusEMisNumber = " & CStr(gCampusEMIS) & " and Physical_Building ='" & safesql(CStr(vname)) & "'")
                 gridhostels.ClearRange(1, 4, 1, 8, True)
                 Call ClearText()
                 Call GETHostels()
@@ -115,7 +115,7 @@ Public Class frmHostels
     End Sub
     Private Sub GETHostels()
         Try
-            gridhostels.ClearRange(4, 5, 4, 16, True)
+            gridhostels.ClearRange(1, 4, 1, 16, True)
             rs = New Recordset
 
             rs.Open("Select Physical_Building from tbl_Hostels WHERE collegeemisnumber = " & CStr(gCollegeEMIS) & " and CampusEMisNumber = " & CStr(gCampusEMIS), cn)
@@ -140,6 +140,8 @@ Public Class frmHostels
             If rs.EOF = False Then
                 gridGeneralInfo.SetText(7, 2, rs.Fields("Num_Of_Hostels").Value)
                 gridGeneralInfo.SetText(4, 9, rs.Fields("Physical_Building").Value)
+                gridGeneralInfo.SetText(4, 10, "")
+                gridGeneralInfo.SetText(4, 11, "")
 
                 If IsDBNull(rs.Fields("physical_street").Value) = False Then
                     indexspace = InStr(1, rs.Fields("Physical_street").Value, " ")
@@ -216,7 +218,7 @@ Public Class frmHostels
             End If
             rs.Open("Select * from tbl_Hostels WHERE collegeemisnumber = " & CStr(gCollegeEMIS) & " and CampusEMisNumber = " & CStr(gCampusEMIS) & " and physical_building =  '" & safesql(CStr(physicalbuildingNumber)) & "'", cn)
             If rs.EOF = False Then
-                cn.Execute("UPDATE tbl_Hostels set Num_Of_Hostels = '" & safesql(CStr(vname)) & "',physical_building ='" & safesql(CStr(physicalbuildingNumber)) & "',physical_Street = '" & safesql(CStr(streetname)) & " " & safesql(CStr(streettype)) & "',physical_city = '" & safesql(CStr(cityname)) & "',physical_code ='" & safesql(CStr(postalcode)) & "',telephone ='" & safesql(CStr(vphone)) & "',facsimile = '" & safesql(CStr(vfacsimile)) & "',GISlat = '" & GisLat & "',GISLong ='" & GisLong & "' WHERE physical_building = '" & safesql(CStr(physicalbuildingNumber)) & "'")
+                cn.Execute("UPDATE tbl_Hostels set Num_Of_Hostels = '" & safesql(CStr(vname)) & "',physical_building ='" & safesql(CStr(physicalbuildingNumber)) & "',physical_Street = '" & safesql(CStr(streetname)) & " " & safesql(CStr(streettype)) & "',physical_city = '" & safesql(CStr(cityname)) & "',physical_code ='" & safesql(CStr(postalcode)) & "',telephone ='" & safesql(CStr(vphone)) & "',facsimile = '" & safesql(CStr(vfacsimile)) & "',GISlat = '" & GisLat & "',GISLong ='" & GisLong & "' WHERE collegeemisnumber = " & CStr(gCollegeEMIS) & " and CampusEMisNumber = " & CStr(gCampusEMIS) & " and physical_building = '" & safesql(CStr(physicalbuildingNumber)) & "'")
             Else
                 cn.Execute("INSERT INTO tbl_Hostels (CollegeEmisNumber,CampusEMISnumber,SurveyYear,Num_Of_Hostels,Physical_Building,Physical_street,Physical_city,Physical_Code,Telephone, Facsimile,GISLat,GISlong)  VALUES (" & CStr(gCollegeEMIS) & "," & " " & CStr(gCampusEMIS) & ", " & " " & gYear & "," & Val(vname) & "," & " '" & safesql(CStr(physicalbuildingNumber)) & "'," & " '" & safesql(CStr(haultext)) & "'," & " '" & safesql(CStr(cityname)) & "'," & " '" & safesql(CStr(postalcode)) & "'," & " '" & safesql(CStr(vphone)) & "'," & " '" & safesql(CStr(vfacsimile)) & "'," & " '" & GisLat & "'," & " '" & GisLong & "' )")
             End If

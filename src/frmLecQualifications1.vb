@@ -101,6 +101,10 @@ Public Class frmLecQualifications1
                     iRow = rs.Fields("qualificationtypeCD").Value + 6
                 ElseIf sex >= 21 AndAlso sex <= 30 Then
                     iRow = rs.Fields("qualificationtypeCD").Value + 7
+                Else
+                    ' The second page's codes (31 and above) fill nothing here.
+                    rs.MoveNext()
+                    Continue While
                 End If
                 gridQual.SetText(3, iRow, 1)
                 gridQual.Col = 2
@@ -119,7 +123,7 @@ Public Class frmLecQualifications1
         Return
     End Sub
 
-    Private Sub SaveLecturerQualifications()
+    Private Function SaveLecturerQualifications() As Boolean
 
         Dim i As Short
         Dim iFieldType As Short
@@ -127,7 +131,9 @@ Public Class frmLecQualifications1
         Try
 
             ' All codes below 31 for this educator and year are deleted and the ticked ones
-            ' inserted again, so unticked types drop out. Codes of 31 and above are kept.
+            ' inserted again, so unticked types drop out. Codes of 31 and above are kept. The
+            ' delete and the inserts are kept or undone together.
+            cn.BeginTrans()
             cn.Execute("Delete from  tbl_staffqualificationtype where IDnumber = '" & Replace(vedid, "'", "''") & "' and qualificationtypeCD < 31 and surveyyear = " & gYear)
 
             Dim tradedescription As String = ""
@@ -150,20 +156,21 @@ Public Class frmLecQualifications1
                     cn.Execute("insert into tbl_StaffQualificationType(CollegeEMISNumber,CampusEmisNumber,surveyyear,IDNumber,qualificationTypeCD,tradedescription,qualificationother,workplaceexperience)VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & gYear & ",'" & Replace(vedid, "'", "''") & "'," & iFieldType & ",'" & tradedescription & "','" & qualificationother & "'," & workplaceexperience & ")")
                 End If
             Next
+            cn.CommitTrans()
         Catch exception As Exception
+            cn.RollbackTrans()
             MessageBox.Show(exception.ToString)
-            Return
+            Return False
         End Try
-        Return
-    End Sub
+        Return True
+    End Function
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         Dim exception As Exception
         Try
-            SaveLecturerQualifications()
-            ' Clearing the yellow marks the grid as saved. A mouse-down on the grid sets it yellow
-            ' again.
-            cmdSave.BackColor = System.Drawing.SystemColors.Control
+            ' Clearing the yellow marks the grid as saved, once the save has gone through. A
+            ' mouse-down on the grid sets it yellow again.
+            If SaveLecturerQualifications() Then cmdSave.BackColor = System.Drawing.SystemColors.Control
         Catch exception1 As Exception
             exception = exception1
             MsgBox(Err.Description)

@@ -121,7 +121,7 @@ Public Class frmLecQualifications2
                 gridQual.Row = gridRow
                 gridQual.BackColor = Color.Yellow
                 Dim y As Object = rs.Fields("TradeDescription").Value
-                If y Is Nothing OrElse String.IsNullOrEmpty(y) = False Then
+                If y Is Nothing OrElse String.IsNullOrEmpty(y.ToString()) = False Then
                     ' Every record of this page writes rows 28 and 29, so the last one read decides
                     ' what is shown.
                     gridQual.SetText(2, 28, rs.Fields("TradeDescription").Value)
@@ -136,7 +136,7 @@ Public Class frmLecQualifications2
             Exit Sub
         End Try
     End Sub
-    Private Sub SaveLecturerQualifications()
+    Private Function SaveLecturerQualifications() As Boolean
         Try
             Dim x As Short
             Dim y, yes As Object
@@ -146,9 +146,6 @@ Public Class frmLecQualifications2
 
             Dim vOther, vTrade As String
             vOther = "" : vTrade = ""
-            'delete the lecturer's existing qualifications
-            CreateCommand("Delete from  tbl_StaffQualificationType where IDnumber = ?" _
-                       & " and qualificationtypeCD > 30 and surveyyear = " & gYear, If(vedid, "")).Execute()
 
             'check if user noted teaching qualification but didn't add qualification description (vTradeDescription). If
             'this is the case then warn user to supply this information.
@@ -162,7 +159,7 @@ Public Class frmLecQualifications2
                 If Not vTradeDescription Is Nothing AndAlso String.IsNullOrEmpty(vTradeDescription) Then
                     UserMessage("You need to provide values for 4.26 and 4.27 if you have marked number 39")
                     cmdSave.BackColor = Color.Yellow
-                    Exit Sub
+                    Exit Function
                 End If
             End If
 
@@ -172,12 +169,18 @@ Public Class frmLecQualifications2
             gridQual.GetText(3, 14, y)
             gridQual.GetText(3, 29, vWorkplaceExperience)
             If y = "1" Then
-                If vWorkplaceExperience = 0 Then
+                If Val(vWorkplaceExperience) = 0 Then
                     UserMessage("You need to enter a value for 4.27")
                     cmdSave.BackColor = Color.Yellow
-                    Exit Sub
+                    Exit Function
                 End If
             End If
+
+            'delete the lecturer's existing qualifications, once the checks above have passed; the
+            'delete and the inserts are kept or undone together
+            cn.BeginTrans()
+            CreateCommand("Delete from  tbl_StaffQualificationType where IDnumber = ?" _
+                       & " and qualificationtypeCD > 30 and surveyyear = " & gYear, If(vedid, "")).Execute()
 
             'lecturer Qualifications
             For x = 5 To 25
@@ -213,11 +216,14 @@ Public Class frmLecQualifications2
                             CDbl(vWorkplaceExperience), If(vedid, "")).Execute()
                 End If
             Next x
+            cn.CommitTrans()
+            SaveLecturerQualifications = True
         Catch ex As Exception
+            cn.RollbackTrans()
             MsgBox(Err.Description)
-            Exit Sub
+            Exit Function
         End Try
-    End Sub
+    End Function
 
     ''' <summary>
     ''' Values bind by position, so their order must match the order of the ? marks. Strings get a
@@ -243,8 +249,7 @@ Public Class frmLecQualifications2
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         Try
             'Save qualifications
-            SaveLecturerQualifications()
-            cmdSave.BackColor = System.Drawing.SystemColors.Control
+            If SaveLecturerQualifications() Then cmdSave.BackColor = System.Drawing.SystemColors.Control
         Catch ex As Exception
             MsgBox(Err.Description)
             Exit Sub

@@ -62,6 +62,8 @@ Public Class frmMainMenu
 
     Private Sub cboCampus_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboCampus.SelectedIndexChanged
         Try
+            ' Clearing the campus list leaves no campus selected, and there is nothing to look up.
+            If cboCampus.SelectedIndex = -1 Then Exit Sub
             ' A campus lookup needs a college. Without one only the message is shown.
             If cboCollege.SelectedIndex = -1 Then
                 UserMessage("You must select a college before you can select a site")

@@ -138,7 +138,7 @@ Public Class frmOtherProgrammes
                 ' Empty or zero cells write no record, so after a reload those cells stay as the
                 ' grid left them.
                 If gridValue IsNot Nothing Then
-                    If gridValue <> 0 Then
+                    If Val(gridValue) <> 0 Then
 
 
                         cn.Execute("Insert into tbl_StudentPopulationGroupNSC(" & _
@@ -399,7 +399,7 @@ Public Class frmOtherProgrammes
                 gridlevel5.SetText(4, Dataline, rsEnrolment.Fields("InstitutionHE").Value)
                 gridlevel5.SetText(5, Dataline, rsEnrolment.Fields("maleenrolment").Value)
                 gridlevel5.SetText(6, Dataline, rsEnrolment.Fields("femaleenrolment").Value)
-                gridlevel5.SetText(7, 1, "1")    'flag to display saved data
+                gridlevel5.SetText(6, 1, "1")    'flag to display saved data
                 rsEnrolment.MoveNext()
                 Dataline = Dataline + 1
             Loop
@@ -408,7 +408,7 @@ Public Class frmOtherProgrammes
             gridlevel5.GetText(6, 1, chk)
             If chk IsNot Nothing Then
                 If chk = 0 Then
-                    gridlevel5.SetText(7, 1, "2")
+                    gridlevel5.SetText(6, 1, "2")
                 End If
             End If
 
@@ -465,7 +465,7 @@ Public Class frmOtherProgrammes
                 gridAET.GetText(col, row, gridValue)
 
                 If gridValue IsNot Nothing Then
-                    If gridValue <> 0 Then
+                    If Val(gridValue) <> 0 Then
 
 
                         cn.Execute("Insert into tbl_StudentPopulationGroupAET(" & _
@@ -622,6 +622,7 @@ Public Class frmOtherProgrammes
         e.Graphics.DrawString(text, font, brush, rectangleVIP)
 
         e.Graphics.DrawImage(bmpControls, 20, 90, bmpControls.Width, bmpControls.Height)
+        bmpControls.Dispose() : font.Dispose() : brush.Dispose() : pBlack.Dispose()
 
     End Sub
 

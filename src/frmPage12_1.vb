@@ -252,7 +252,8 @@ Public Class frmPage12_1
                             End With
                         Next rowno
                     Next colno
-                    ' Only one row is filled per OK click.
+                    ' Only one row is filled per OK click, and cmdRemove counts it.
+                    rowCount = rowCount + 1
                     Exit Sub
 
                 End If
@@ -294,9 +295,9 @@ Public Class frmPage12_1
             UserMessage("Please enter a grid line number to remove data.")
         ElseIf rowCount <= 0 Then
             UserMessage("There are no records to remove from the grid")
-        ElseIf CInt(txtRow.Text.Trim) <= 0 Then
+        ElseIf Val(txtRow.Text.Trim) <= 0 Then
             UserMessage("You have entered an invalid row number")
-        ElseIf CInt(txtRow.Text.Trim) > rowCount Then
+        ElseIf Val(txtRow.Text.Trim) > rowCount Then
             UserMessage("Please enter a grid line number between 1 and " + rowCount.ToString)
         Else
             SelectedRow = Val(txtRow.Text) + 12
@@ -412,8 +413,8 @@ Public Class frmPage12_1
                     .SetText(5, gridrow, rs.Fields("NQFLevel").Value)
                     .SetText(6, gridrow, rs.Fields("Quantity").Value)
 
-                    ' This counts the rows loaded here. cmdRemove accepts line numbers from 1 to
-                    ' rowCount.
+                    ' This counts the rows loaded here, and cmdOK counts the rows it adds. cmdRemove
+                    ' accepts line numbers from 1 to rowCount.
                     rowCount = rowCount + 1
 
                 End With
@@ -447,8 +448,8 @@ Public Class frmPage12_1
 
                 If rs.Fields("NQFID").Value <> 0 Then
                     cboSelect.Items.Add(rs.Fields("NQFID").Value & " " & rs.Fields("QualificationTitle").Value)
+                    VB6.SetItemData(cboSelect, cboSelect.Items.Count - 1, rs.Fields("NQFID").Value)
                 End If
-                VB6.SetItemData(cboSelect, cboSelect.Items.Count - 1, rs.Fields("NQFID").Value)
                 rs.MoveNext()
             End While
 
@@ -456,7 +457,7 @@ Public Class frmPage12_1
 
             CloseCon()
 
-        Catch ex As ApplicationException
+        Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
 
@@ -468,7 +469,7 @@ Public Class frmPage12_1
         'Check added to prevent duplicates.
 
         CheckForDuplicates = True
-        For rowno = 13 To 45
+        For rowno = 13 To 47
             gridfocus = Nothing
             gridPage12_2.GetText(2, rowno, gridfocus)
             ' An empty code cell becomes 0. vcode is never 0 at this point because cmdOK rejects

@@ -62,10 +62,10 @@ Public Class frmPage12_2
     End Sub
 
     Private Sub cmdSave_Click(sender As Object, e As EventArgs) Handles cmdSave.Click
-        cmdSave.BackColor = SystemColors.Control
         Try
             Checktotals()
             SaveOccupations()
+            cmdSave.BackColor = SystemColors.Control
         Catch ex As Exception
             ErrorMessage("frmPage12_1", Err.Description, "SavePage Routine", Err.Number)
         End Try
@@ -114,7 +114,7 @@ Public Class frmPage12_2
                 cellValue = Nothing
                 gridPage12_1.GetText(ColPosition, RowPosition, cellValue)
                 If Not cellValue Is Nothing Then
-                    If cellValue <> 0 Then
+                    If Val(cellValue) <> 0 Then
 
                         ' The insert's column list, not the variable names, decides where each
                         ' code lands: gender fills PopulationGroupCD and PopCode fills GenderCD.

@@ -55,7 +55,7 @@ Public Class frmPage13
       frmPage14.Show()
       Me.Close()
     End If
-    closingFlag = False
+    closingFlag = True
   End Sub
 
   Private Sub cmdPrintPage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrintPage.Click
@@ -67,11 +67,11 @@ Public Class frmPage13
   End Sub
 
   Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
-    ' This returns Save to the system button colour. Yellow marks unsaved edits, which
-    ' CheckSaveButton checks before the page is left.
-    cmdSave.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
     Try
       SaveBoarders()
+      ' This returns Save to the system button colour once the save has run. Yellow marks
+      ' unsaved edits, which CheckSaveButton checks before the page is left.
+      cmdSave.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
     Catch ex As Exception
       ErrorMessage("frmPage13", Err.Description, "SavePage Routine", Err.Number)
     End Try
@@ -103,14 +103,14 @@ Public Class frmPage13
       Dim varfemaleEnrol As Object = Nothing
 
       gridPage13_1.GetText(5, row, varMaleEnrol)
-      If varMaleEnrol <> 0 Then
+      If Val(varMaleEnrol) <> 0 Then
         male = Val(varMaleEnrol)
       Else
         male = 0
       End If
 
       gridPage13_1.GetText(6, row, varfemaleEnrol)
-      If varfemaleEnrol <> 0 Then
+      If Val(varfemaleEnrol) <> 0 Then
         female = Val(varfemaleEnrol)
       Else
         female = 0
@@ -175,7 +175,7 @@ Public Class frmPage13
 
 
       gridPage13_1.GetText(5, row, varMaleEnrol)
-      If varMaleEnrol <> 0 Then
+      If Val(varMaleEnrol) <> 0 Then
         male = Val(varMaleEnrol)
       Else
         male = 0

@@ -64,12 +64,15 @@ Public Class frmPage14
     End Sub
 
     Private Sub cmdSave_Click(sender As Object, e As System.EventArgs) Handles cmdSave.Click
-        ' The colour is reset before the save runs, so the yellow marker set by a key press in the
-        ' grid is cleared even if the save fails.
-        cmdSave.BackColor = SystemColors.Control
+        ' The delete and the inserts are kept or undone together. The colour is reset only after
+        ' the save, so the yellow marker set by a key press in the grid stays if the save fails.
+        cn.BeginTrans()
         Try
             SaveSNE()
+            cn.CommitTrans()
+            cmdSave.BackColor = SystemColors.Control
         Catch ex As Exception
+            cn.RollbackTrans()
             Call ErrorMessage("frmPage14", Err.Description, "SavePage Routine", Err.Number)
         End Try
     End Sub

@@ -495,7 +495,7 @@ Public Class frmPage2
             ' them, and a 2 locks and clears them. Any other value leaves their lock state as it
             ' is.
             If e.row = 16 Then
-                If vans = 1 Then
+                If Val(vans) = 1 Then
                     .Row = 17 : .Col = 12 : .Lock = False
                     .Row = 18 : .Col = 2 : .Lock = False
 
@@ -503,7 +503,7 @@ Public Class frmPage2
                     .Row = 20 : .Col = 11 : .Lock = False
                     .Row = 21 : .Col = 12 : .Lock = False
 
-                ElseIf vans = 2 Then
+                ElseIf Val(vans) = 2 Then
                     .Row = 17 : .Col = 12 : .Lock = True
                     .SetText(12, 17, "")
                     .Row = 18 : .Col = 2 : .Lock = True

@@ -69,11 +69,9 @@ Public Class frmPage3
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
 
         Try
+            Call SaveStudentTotals()
             ' Clearing the yellow set on grid key presses marks the page as saved.
             Me.cmdSave.BackColor = System.Drawing.SystemColors.Control
-
-
-            Call SaveStudentTotals()
         Catch ex As Exception
             ErrorMessage("frmPage3", Err.Description, "SavePage Routine", Err.Number)
         End Try
@@ -162,7 +160,7 @@ Public Class frmPage3
 
                 ' Empty and zero cells get no record, so a saved zero loads back as a blank cell.
                 If Not ival Is Nothing Then
-                    If ival <> 0 Then
+                    If Val(ival) <> 0 Then
                         cn.Execute("Insert into tbl_StudentRegistration(CollegeEmisNumber,CampusEmisnumber,ProgrammeRegistrationTypeCD,ProgrammeDurationTypeCD,GenderCD,SurveyYear,Quantity)VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & NewRegistrationTypeCode & "," & current_col & "," & NewGenderCode & "," & gYear & "," & Val(ival) & ")")
 
                     End If

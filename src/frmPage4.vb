@@ -78,11 +78,11 @@ Public Class frmPage4
         ' Staff counts are saved before lecturer counts, so if the first save throws, the second
         ' does not run.
         Try
+            SaveStaffData()
+            SaveDegreeData()
             ' Any key in either grid turns the button yellow, and saving returns it to the normal
             ' colour.
             cmdSave.BackColor = SystemColors.Control
-            SaveStaffData()
-            SaveDegreeData()
         Catch ex As Exception
             ErrorMessage("frmPage4", Err.Description, "SavePage Routine", Err.Number)
         End Try
@@ -173,7 +173,7 @@ Public Class frmPage4
                 'Only write record if anything has been entered
                 If quantity IsNot Nothing Then
                     ' Empty and zero cells both produce no row, so on reload they stay blank.
-                    If quantity <> 0 Then
+                    If Val(quantity) <> 0 Then
                         ' The column list and the value list pair up by position only, so
                         ' reordering one without the other writes codes into different fields.
                         cn.Execute("Insert into tbl_StaffCount(CollegeEmisNumber,CampusEmisnumber,StaffcategoryCD,GenderCD,RemunerationCD,DurationCD,AppointmentnatureCD,surveyyear,quantity)VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & Remuneration & "," & app & "," & gender & "," & replacement & "," & Duration & "," & gYear & "," & Val(quantity) & ")")
@@ -221,7 +221,7 @@ Public Class frmPage4
                 Me.gridLectureStaff.GetText(col, row, quantity)
                 'Only write record if anything has been entered
                 If quantity IsNot Nothing Then
-                    If quantity <> 0 Then
+                    If Val(quantity) <> 0 Then
                         cn.Execute("Insert into tbl_LectureStaff(CollegeEmisNumber,CampusEmisnumber,RemunerationCD,GenderCD,DegreetypeCD,SurveyYear,Quantity)VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & [rem] & "," & gender & "," & degree & "," & gYear & "," & Val(quantity) & ")")
                     End If
                 End If

@@ -70,14 +70,14 @@ Public Class frmPage5
 
         closingFlag = False
 
-        ' Moving forward depends only on the totals check.
+        ' Moving forward needs matching totals, and asks first when there are unsaved edits.
         Dim valid As Boolean = DoTotalsMatch("3.4", Nothing, gridFTE)
 
         If Not valid Then
 
             MessageBox.Show("THE TOTALS NEED TO MATCH BEFORE YOU CAN PROCEED TO THE NEXT FORM.", "WARNING", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
-        Else
+        ElseIf CheckSaveButton(cmdSave, Me) = True Then
             frmPage6_1.Show()
             Me.Close()
         End If
@@ -109,12 +109,11 @@ Public Class frmPage5
         Else
             SetCellBackground(gridFTE, 14, 34, Color.Lime)
 
-            ' The yellow marker from gridFTE_KeyDownEvent is cleared here, before the save runs.
-            cmdSave.BackColor = SystemColors.Control
-
             Try
                 SaveFTE()
                 Save191()
+                ' The yellow marker from gridFTE_KeyDownEvent is cleared once the save has run.
+                cmdSave.BackColor = SystemColors.Control
 
             Catch ex As Exception
                 ErrorMessage("frmPage5", Err.Description, "SavePage Routine", Err.Number)
@@ -180,7 +179,7 @@ Public Class frmPage5
                     gridFTE.GetText(row, col, datavalue)
 
                     If Not datavalue Is Nothing Then
-                        If datavalue <> 0 Then
+                        If Val(datavalue) <> 0 Then
                             sql = "Insert into tbl_StudentFTE(CollegeEmisNumber,CampusEmisnumber,ProgrammeRegistrationTypeCD,VocationalFieldFTECD,SurveyYear,Quantity)VALUES(" & gCollegeEMIS & _
                                     "," & gCampusEMIS & "," & fieldcode & "," & group & "," & gYear & "," & Val(datavalue) & ")"
 
@@ -212,7 +211,7 @@ Public Class frmPage5
                 gridFTE.GetText(row, 12, datavalue)
 
                 If Not datavalue Is Nothing Then
-                    If datavalue <> 0 Then
+                    If Val(datavalue) <> 0 Then
                         sql = "Insert into tbl_StudentFTE(CollegeEmisNumber,CampusEmisnumber,ProgrammeRegistrationTypeCD,VocationalFieldFTECD,SurveyYear,Quantity)VALUES(" & gCollegeEMIS & _
                                 "," & gCampusEMIS & "," & fieldcode & "," & group & "," & gYear & "," & Val(datavalue) & ")"
 
@@ -243,7 +242,7 @@ Public Class frmPage5
                     gridFTE.GetText(row, col, datavalue)
 
                     If Not datavalue Is Nothing Then
-                        If datavalue <> 0 Then
+                        If Val(datavalue) <> 0 Then
                             sql = "Insert into tbl_StudentFTE(CollegeEmisNumber,CampusEmisnumber,ProgrammeRegistrationTypeCD,VocationalFieldFTECD,SurveyYear,Quantity)VALUES(" & gCollegeEMIS & _
                                     "," & gCampusEMIS & "," & fieldcode & "," & group & "," & gYear & "," & Val(datavalue) & ")"
 
@@ -365,7 +364,7 @@ Public Class frmPage5
                     gridFTE.GetText(row, col, datavalue)
 
                     If Not datavalue Is Nothing Then
-                        If datavalue <> 0 Then
+                        If Val(datavalue) <> 0 Then
 
                             sql = "Insert into tbl_StudentPopulationGroup191(CollegeEmisNumber,CampusEmisnumber,programmeregistrationtypeCD,VocationalField191CD,PopulationGroupCD,GenderCD,SurveyYear,Quantity)VALUES(" & gCollegeEMIS & _
                                     "," & gCampusEMIS & "," & fieldcode & "," & vocational & "," & group & "," & gender & "," & gYear & "," & Val(datavalue) & ")"

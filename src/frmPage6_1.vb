@@ -79,7 +79,6 @@ Public Class frmPage6_1
     End Sub
 
     Private Sub cmdSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdSave.Click
-        cmdSave.BackColor = SystemColors.Control
         Try
             Checktotals()
             ' The row ranges must match the grid layout: rows 6 to 11, 17 to 22 and 28 to 33 for
@@ -87,6 +86,7 @@ Public Class frmPage6_1
             Save191(4, 6, 11, 5)
             Save191(5, 17, 22, 16)
             Save191(6, 28, 33, 27)
+            cmdSave.BackColor = SystemColors.Control
         Catch ex As Exception
             Dim cno As String = "frmPage6_1" : ErrorMessage(cno, Err.Description, "SavePage Routine", Err.Number)
         End Try
@@ -132,7 +132,7 @@ Public Class frmPage6_1
                 If n = 6 Then gridPage6_2.GetText(MainCol, row, qty)
                 ' Empty and zero cells write no row, so Get191 leaves those cells blank on reload.
                 If qty Is Nothing = False Then
-                    If qty <> 0 Then
+                    If Val(qty) <> 0 Then
                         cn.Execute("Insert into tbl_StudentPopulationGroup191(CollegeEmisNumber,CampusEmisnumber,ProgrammeRegistrationTypeCD,VocationalField191CD,PopulationGroupCD,GenderCD,SurveyYear,Quantity)VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & schVal & "," & i & "," & SubCol & "," & gender & "," & gYear & "," & Val(qty) & ")")
                     End If
                 End If

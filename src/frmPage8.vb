@@ -70,12 +70,12 @@ Public Class frmPage8
     End Sub
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
-        ' Clears the yellow that a grid keystroke sets to flag unsaved edits.
-        cmdSave.BackColor = System.Drawing.SystemColors.Control
         Try
             ' Recolours the grand total before saving, so the colour matches what is stored.
             Checktotals()
             SaveNCV(9)
+            ' Clears the yellow that a grid keystroke sets to flag unsaved edits.
+            cmdSave.BackColor = System.Drawing.SystemColors.Control
         Catch ex As Exception
             ErrorMessage("frmPage5", Err.Description, "SavePage Routine", Err.Number)
         End Try
@@ -118,7 +118,7 @@ Public Class frmPage8
                 gridNCV.GetText(row, col, v)
                 ' Blank and zero cells store no row, so they load back as blank.
                 If v IsNot Nothing Then
-                    If v <> 0 Then
+                    If Val(v) <> 0 Then
                         cn.Execute("Insert into tbl_StudentPopulationGroupNCV(CollegeEmisNumber,CampusEmisnumber,ProgrammeRegistrationTypeCD,programmeNCVCD,PopulationGroupCD,GenderCD,SurveyYear,Quantity)VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & course & "," & pop & "," & mins & "," & pg & "," & gYear & "," & Val(v) & ")")
                     End If
                 End If

@@ -69,12 +69,12 @@ Public Class frmPage9
     End Sub
 
     Private Sub cmdSave_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdSave.Click
-        ' Clears the yellow unsaved-changes mark set by the grid KeyDown.
-        cmdSave.BackColor = SystemColors.Control
         Try
             ' This only colours the total; a red total is still saved.
             Call Checktotals()
             SaveNCV(10)
+            ' Clears the yellow unsaved-changes mark set by the grid KeyDown.
+            cmdSave.BackColor = SystemColors.Control
         Catch ex As Exception
             ErrorMessage("frmPage5", Err.Description, "SavePage Routine", Err.Number)
         End Try
@@ -123,7 +123,7 @@ Public Class frmPage9
                 gridNCV.GetText(c, i, codeValue)
 
                 If Not codeValue Is Nothing Then
-                    If codeValue <> 0 Then
+                    If Val(codeValue) <> 0 Then
                         'insert
                         cn.Execute("Insert into tbl_StudentPopulationGroupNCV(CollegeEmisNumber,CampusEmisnumber,ProgrammeRegistrationTypeCD,programmeNCVCD,PopulationGroupCD,GenderCD,SurveyYear,Quantity)" & _
                                    "VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & p & "," & pgrp & "," & popGrp & "," & gender & "," & gYear & "," & Val(codeValue) & ")")

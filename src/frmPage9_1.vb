@@ -64,10 +64,10 @@ Public Class frmPage9_1
     End Sub
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
-        cmdSave.BackColor = System.Drawing.SystemColors.Control
         Try
             Checktotals()
             SaveNCV(11)
+            cmdSave.BackColor = System.Drawing.SystemColors.Control
         Catch ex As Exception
             ErrorMessage("frmPage9_1", Err.Description, "SavePage Routine", Err.Number)
         End Try
@@ -114,7 +114,7 @@ Public Class frmPage9_1
                 gridPage8_2.GetText(row, col, q)
                 If Not q Is Nothing Then
                     ' Blank and zero cells are not stored, so on reload they stay empty.
-                    If q <> 0 Then
+                    If Val(q) <> 0 Then
                         cn.Execute("Insert into tbl_StudentPopulationGroupNCV(CollegeEmisNumber,CampusEmisnumber,ProgrammeRegistrationTypeCD,programmeNCVCD,PopulationGroupCD,GenderCD,SurveyYear,Quantity)VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & ProgType & "," & v & "," & N2 & "," & N1 & "," & gYear & "," & Val(q) & ")")
                     End If
                 End If

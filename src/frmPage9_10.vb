@@ -71,10 +71,14 @@ Public Class frmPage9_10
     End Sub
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
-        cmdSave.BackColor = SystemColors.Control
+        ' The delete and the inserts are kept or undone together.
+        cn.BeginTrans()
         Try
             SaveNCV()
+            cn.CommitTrans()
+            cmdSave.BackColor = SystemColors.Control
         Catch ex As Exception
+            cn.RollbackTrans()
             ErrorMessage("frmPage9_10", Err.Description, "SavePage Routine", Err.Number)
         End Try
     End Sub
@@ -103,7 +107,7 @@ Public Class frmPage9_10
 
                 gridPage9_1.GetText(i, j, quant)
                 If quant IsNot Nothing Then
-                    If quant <> 0 Then
+                    If Val(quant) <> 0 Then
                         cn.Execute("Insert into tbl_StudentAgeLevel2(CollegeEmisNumber,CampusEmisnumber,ProgrammeNCVCD,Age,SurveyYear,Quantity)" & "VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & age & "," & ncv & "," & gYear & "," & Val(quant) & ")")
                     End If
                 End If

@@ -47,7 +47,7 @@ Public Class frmPage9_10_1
         closingFlag = False
         If DoTotalsMatch("3.17", , gridPage9_1) = False Then
             MessageBox.Show("THE TOTALS NEED TO MATCH BEFORE YOU CAN PROCEED TO THE NEXT FORM.", "WARNING", MessageBoxButtons.OK, MessageBoxIcon.Stop)
-        Else
+        ElseIf CheckSaveButton(cmdSave, Me) = True Then
             frmPage14.Show()
             Me.Close()
         End If
@@ -77,10 +77,14 @@ Public Class frmPage9_10_1
         If DoTotalsMatch("3.17", , gridPage9_1) = False Then
             Exit Sub
         End If
-        cmdSave.BackColor = System.Drawing.SystemColors.Control
+        ' The delete and the inserts are kept or undone together.
+        cn.BeginTrans()
         Try
             SaveAge()
+            cn.CommitTrans()
+            cmdSave.BackColor = System.Drawing.SystemColors.Control
         Catch ex As Exception
+            cn.RollbackTrans()
 
             ErrorMessage("frmPage9_10_1", Err.Description, "SavePage Routine", Err.Number)
         End Try
@@ -153,7 +157,7 @@ Public Class frmPage9_10_1
                 gridPage9_1.GetText(I, X, v)
                 ' Empty and zero cells are not stored, so they come back blank on the next load.
                 If Not v Is Nothing Then
-                    If v <> 0 Then
+                    If Val(v) <> 0 Then
                         ' The 2 to 7 code goes into ProgrammeTypeCD and the 1 or 2 code into
                         ' GenderCD, which is how GetAge reads them back. For example, column 5,
                         ' row 10 saves ProgrammeTypeCD 7, GenderCD 2, Age 19.

@@ -89,8 +89,8 @@ Public Class frmSelectCollege
             frmMainMenu.EditMode = "Edit"
             frmMainMenu.Show()
             Me.Close()
-            closingFlag = True
         End If
+        closingFlag = True
     End Sub
 
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click

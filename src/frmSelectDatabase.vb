@@ -178,6 +178,8 @@ Public Class frmSelectDatabase
                     End If
 
                 End If
+                ' The path opened, from the list or typed, is the one remembered.
+                dbpath = vpath
 
 
                 OpenCon()
@@ -223,6 +225,8 @@ Public Class frmSelectDatabase
 
     Private Function CheckHighlighted() As Boolean
         Dim count As Short
+        ' Only a database selected now counts, not one chosen before the options changed.
+        vdatabase = Nothing
         For count = 0 To lstFiles.Items.Count - 1
 
             If lstFiles.GetSelected(count) = True Then

@@ -224,17 +224,24 @@ Public Class frmSelectEducator
             vEduid = InputBox("Enter the correct ID number for " & veducator, "Staff member: " & vIDNumber, "")
             ' InputBox does not return Nothing, so this runs only when a non-blank ID was entered.
             If vEduid Is Nothing OrElse Not String.IsNullOrEmpty(vEduid) Then
-                ' Each statement commits on its own. If one fails, the tables already updated keep
-                ' the new ID. The survey tables change only for gYear rows.
-                cn.Execute("update tbl_lecturercontactmonth set Idnumber = '" & safesql(vEduid) & "' WHERE IDNumber = '" & safesql(vIDNumber) & "' and surveyyear = " & gYear)
-                cn.Execute("update tbl_lecturerqualificationsubject set Idnumber = '" & safesql(vEduid) & "' WHERE IDNumber = '" & safesql(vIDNumber) & "' and surveyyear = " & gYear)
-                cn.Execute("update  tbl_lecturerteachingfields set Idnumber = '" & safesql(vEduid) & "' WHERE IDNumber = '" & safesql(vIDNumber) & "' and surveyyear = " & gYear)
-                cn.Execute("update  tbl_lecturerteachingsubject set Idnumber = '" & safesql(vEduid) & "' WHERE IDNumber = '" & safesql(vIDNumber) & "' and surveyyear = " & gYear)
-                ' tbl_staffdetail is matched on ID across all years and is also stamped with
-                ' gYear.
-                cn.Execute("update  tbl_staffdetail set Idnumber = '" & safesql(vEduid) & "',surveyyear = " & gYear & " WHERE IDNumber = '" & safesql(vIDNumber) & "'")
-                cn.Execute("update  tbl_staffqualificationtype set Idnumber = '" & safesql(vEduid) & "' WHERE IDNumber = '" & safesql(vIDNumber) & "' and surveyyear = " & gYear)
-                cn.Execute("update tbl_stafftraining set Idnumber = '" & safesql(vEduid) & "' WHERE IDNumber = '" & safesql(vIDNumber) & "' and surveyyear = " & gYear)
+                ' The statements are kept or undone together, so no table keeps the new ID while
+                ' another keeps the old one. Every table is matched on the ID in all survey years,
+                ' so no earlier year's rows are left under the old ID.
+                cn.BeginTrans()
+                Try
+                    cn.Execute("update tbl_lecturercontactmonth set Idnumber = '" & safesql(vEduid) & "' WHERE IDNumber = '" & safesql(vIDNumber) & "'")
+                    cn.Execute("update tbl_lecturerqualificationsubject set Idnumber = '" & safesql(vEduid) & "' WHERE IDNumber = '" & safesql(vIDNumber) & "'")
+                    cn.Execute("update  tbl_lecturerteachingfields set Idnumber = '" & safesql(vEduid) & "' WHERE IDNumber = '" & safesql(vIDNumber) & "'")
+                    cn.Execute("update  tbl_lecturerteachingsubject set Idnumber = '" & safesql(vEduid) & "' WHERE IDNumber = '" & safesql(vIDNumber) & "'")
+                    ' tbl_staffdetail is also stamped with gYear.
+                    cn.Execute("update  tbl_staffdetail set Idnumber = '" & safesql(vEduid) & "',surveyyear = " & gYear & " WHERE IDNumber = '" & safesql(vIDNumber) & "'")
+                    cn.Execute("update  tbl_staffqualificationtype set Idnumber = '" & safesql(vEduid) & "' WHERE IDNumber = '" & safesql(vIDNumber) & "'")
+                    cn.Execute("update tbl_stafftraining set Idnumber = '" & safesql(vEduid) & "' WHERE IDNumber = '" & safesql(vIDNumber) & "'")
+                    cn.CommitTrans()
+                Catch ex As Exception
+                    cn.RollbackTrans()
+                    ErrorMessage("frmSelectEducator", Err.Description, "Update ID", Err.Number)
+                End Try
 
             Else
                 UserMessage("You have not entered a new ID number for the staff member")

@@ -91,10 +91,10 @@ Public Class frmStudentTotal
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         Try
-            cmdSave.BackColor = System.Drawing.SystemColors.Control
             SaveStudentTotals()
             GetNationalSum()
             SaveAgreements()
+            cmdSave.BackColor = System.Drawing.SystemColors.Control
         Catch Ex As Exception
             ErrorMessage("frmStudentTotal", Err.Description, "SavePage Routine", Err.Number)
         End Try
@@ -146,7 +146,7 @@ Public Class frmStudentTotal
                 ' Zero counts are never inserted. After the delete above, such a cell has no
                 ' stored row, and on the next load it gets no value.
                 If Not lQuantity Is Nothing Then
-                    If lQuantity <> 0 Then
+                    If Val(lQuantity) <> 0 Then
                         cn.Execute("Insert into tbl_StudentEnrolment(CollegeEmisNumber,CampusEmisnumber,ProgrammeTypeCD,GenderCD,SurveyYear,SACitizenOrForeignNational,Quantity)" & _
                                    "VALUES(" & _
                                     gCollegeEMIS & "," & _
@@ -203,7 +203,7 @@ Public Class frmStudentTotal
                 ' names.
                 gridEnrolment.GetText(row, Col, lQuantity)
                 If Not lQuantity Is Nothing Then
-                    If lQuantity <> 0 Then
+                    If Val(lQuantity) <> 0 Then
                         cn.Execute("Insert into tbl_StudentAgreements(CollegeEmisNumber,CampusEmisnumber,ProgrammeTypeCD,AgreementTypeCD,GenderCD,SurveyYear,Quantity)" & _
                                    "VALUES(" & _
                                     gCollegeEMIS & "," & _

@@ -114,8 +114,9 @@ Module modGeneral
                     .Row = row1
                     .Col = col
                     ' Only white cells are touched, so coloured cells, such as total cells marked
-                    ' red or lime, keep their lock state and text.
-                    If .BackColor.Equals(Color.White) Then
+                    ' red or lime, keep their lock state and text. The colours are compared by their
+                    ' RGB value through ToOle, as the control may return white as an unnamed colour.
+                    If ColorTranslator.ToOle(.BackColor) = ColorTranslator.ToOle(Color.White) Then
                         ' cellLock is compared as text. "False" unlocks and "True" locks, and any
                         ' other value, including "Nothing", leaves the lock as it is.
                         If cellLock = "False" Then
@@ -858,45 +859,45 @@ Module modGeneral
                 col_f = Nothing
                 col_Text = Nothing
                 grid.GetText(3, 34, col_Text)
-                ' col starts as Nothing, and Nothing + Integer gives the Integer, so the first
-                ' cell needs no separate assignment.
-                col += CInt(col_Text)
+                ' col starts as Nothing, and Nothing + a number gives the number, so the first
+                ' cell needs no separate assignment. Val reads an empty or non-numeric cell as 0.
+                col += Val(col_Text)
 
                 col_Text = Nothing
                 grid.GetText(6, 34, col_Text)
-                col += CInt(col_Text)
+                col += Val(col_Text)
 
                 col_Text = Nothing
                 grid.GetText(8, 34, col_Text)
-                col += CInt(col_Text)
+                col += Val(col_Text)
 
                 col_Text = Nothing
                 grid.GetText(10, 34, col_Text)
-                col += CInt(col_Text)
+                col += Val(col_Text)
 
                 col_Text = Nothing
                 grid.GetText(12, 34, col_Text)
-                col += CInt(col_Text)
+                col += Val(col_Text)
 
                 col_f_Text = Nothing
                 grid.GetText(5, 34, col_f_Text)
-                col_f += CInt(col_f_Text)
+                col_f += Val(col_f_Text)
 
                 col_f_Text = Nothing
                 grid.GetText(7, 34, col_f_Text)
-                col_f += CInt(col_f_Text)
+                col_f += Val(col_f_Text)
 
                 col_f_Text = Nothing
                 grid.GetText(9, 34, col_f_Text)
-                col_f += CInt(col_f_Text)
+                col_f += Val(col_f_Text)
 
                 col_f_Text = Nothing
                 grid.GetText(11, 34, col_f_Text)
-                col_f += CInt(col_f_Text)
+                col_f += Val(col_f_Text)
 
                 col_f_Text = Nothing
                 grid.GetText(13, 34, col_f_Text)
-                col_f += CInt(col_f_Text)
+                col_f += Val(col_f_Text)
 
 
                 If col <> _251 + _252 + _253 Or col_f <> _251f + _252f + _253f Then

@@ -54,6 +54,20 @@ Namespace ADODB
             Return Nothing
         End Function
 
+        ''' <summary>Statements on this connection wait for CommitTrans, or RollbackTrans undoes them.</summary>
+        Public Function BeginTrans() As Integer
+            Jet.JetEngine.Execute(Engine, "BEGIN")
+            Return 1
+        End Function
+
+        Public Sub CommitTrans()
+            Jet.JetEngine.Execute(Engine, "COMMIT")
+        End Sub
+
+        Public Sub RollbackTrans()
+            Jet.JetEngine.Execute(Engine, "ROLLBACK")
+        End Sub
+
         Friend ReadOnly Property Engine As SqliteConnection
             Get
                 If m_Connection Is Nothing Then Throw New InvalidOperationException("Operation is not allowed when the object is closed.")
