@@ -77,7 +77,10 @@ Public Class frmEducatorData
 
             gridgeneral.SetText(2, 10, vedid)
 
-            rs.Open("Select * from tbl_StaffDetail WHERE IDNumber = '" & safesql(vedid) & "'", cn)
+            ' The row kept at this college is read; an ID kept only at another college is read from
+            ' there.
+            rs.Open("Select * from tbl_StaffDetail WHERE CollegeEMISNumber = " & gCollegeEMIS & " and IDNumber = '" & safesql(vedid) & "'", cn)
+            If rs.EOF Then rs.Close() : rs.Open("Select * from tbl_StaffDetail WHERE IDNumber = '" & safesql(vedid) & "'", cn)
 
             ' If no row matches, the grid keeps only the ID set above and every other answer stays
             ' blank.

@@ -34,9 +34,9 @@ Namespace Jet.OleDb
             m_Connection = selectConnection
         End Sub
 
-        ''' <summary>Adds the statement's columns to the table, without rows.</summary>
+        ''' <summary>Adds the statement's columns to the table, without rows; what the statement changes is undone.</summary>
         Public Function FillSchema(ByVal dataTable As DataTable, ByVal schemaType As SchemaType) As DataTable
-            For Each column As DataColumn In Run().Columns
+            For Each column As DataColumn In Run(True).Columns
                 If Not dataTable.Columns.Contains(column.ColumnName) Then dataTable.Columns.Add(column.ColumnName, column.DataType)
             Next
             Return dataTable
@@ -49,15 +49,18 @@ Namespace Jet.OleDb
             Return result.Rows.Count
         End Function
 
-        Private Function Run() As DataTable
-            If m_Connection.Engine IsNot Nothing AndAlso m_Connection.Engine.State = ConnectionState.Open Then
-                Return JetEngine.Query(m_Connection.Engine, m_Query)
-            End If
-            m_Connection.Open()
+        Private Function Run(Optional ByVal schemaOnly As Boolean = False) As DataTable
+            Dim opened As Boolean = m_Connection.Engine Is Nothing OrElse m_Connection.Engine.State <> ConnectionState.Open
+            If opened Then m_Connection.Open()
             Try
-                Return JetEngine.Query(m_Connection.Engine, m_Query)
+                If schemaOnly Then JetEngine.Execute(m_Connection.Engine, "SAVEPOINT schema")
+                Try
+                    Return JetEngine.Query(m_Connection.Engine, m_Query)
+                Finally
+                    If schemaOnly Then JetEngine.Execute(m_Connection.Engine, "ROLLBACK TO schema") : JetEngine.Execute(m_Connection.Engine, "RELEASE schema")
+                End Try
             Finally
-                m_Connection.Close()
+                If opened Then m_Connection.Close()
             End Try
         End Function
 

@@ -14,6 +14,13 @@ Public Class DataTests
     End Sub
 
     <Fact>
+    Public Sub AStatementWithoutRowsRunsOnceOnTheConnectionItOpens()
+        Survey.CampusSite()
+        UI.Run(Sub() da.ExecuteNonResultQuery("insert into tbl_Hostels (CollegeEmisNumber, CampusEmisNumber, Physical_Building) values (700000001, 700000003, 'North House')"))
+        Assert.Equal(1L, Survey.Scalar("select count(*) from tbl_Hostels"))
+    End Sub
+
+    <Fact>
     Public Sub AFailingQueryIsLoggedBesideTheProgramAndShown()
         Survey.CampusSite()
         Dim log As String = Path.Combine(Survey.ProgramFolder, "Log", "Error.txt")

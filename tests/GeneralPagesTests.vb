@@ -43,6 +43,11 @@ Public Class HostelTests
     <Fact>
     Public Sub AHostelIsAddedShownWhenClickedAndDeleted()
         Survey.CampusSite()
+        ' Five hostels listed before it, the first with no street, and one of the same name at the central office.
+        For i As Integer = 1 To 5
+            Survey.Execute("insert into tbl_Hostels (CollegeEmisNumber, CampusEmisNumber, Physical_Building, Physical_Street) values (700000001, 700000003, 'Hostel " & i & "', " & If(i = 1, "null", "'1 Long Street'") & ")")
+        Next
+        Survey.Execute("insert into tbl_Hostels (CollegeEmisNumber, CampusEmisNumber, Physical_Building, Physical_Street) values (700000001, 700000002, 'North House', '1 Other Road')")
         Dim listed, detail, afterDelete As String
         listed = Nothing : detail = Nothing : afterDelete = Nothing
         UI.Run(Sub()
@@ -55,7 +60,7 @@ Public Class HostelTests
                    Survey.Type(info, 7, 2, 2)
                    Survey.Type(info, 4, 9, "North House")
                    Survey.Type(info, 4, 10, "5")
-                   Survey.Type(info, 4, 11, "Church Street")
+                   Survey.Type(info, 4, 11, "Main Road")
                    Survey.Type(info, 4, 12, "Pretoria")
                    Survey.Type(info, 4, 15, "28.1")
                    Survey.Type(info, 4, 16, "-25.6")
@@ -63,18 +68,23 @@ Public Class HostelTests
                    page.cmdNext.PerformClick()
                    Assert.Equal(New String() {"frmHostels"}, Survey.Shown())
                    page.cmdSaveHostel.PerformClick()
-                   listed = Survey.Cell(page.gridhostels, 1, 4)
+                   Survey.Type(info, 4, 11, "Church Street")
+                   page.cmdSaveHostel.PerformClick()
+                   listed = Survey.Cell(page.gridhostels, 1, 9)
                    page.cmdAdd.PerformClick()
-                   Survey.Click(page.gridhostels, 1, 4)
+                   Survey.Click(page.gridhostels, 1, 9)
                    detail = String.Join(",", Survey.Cell(info, 4, 9), Survey.Cell(info, 4, 10), Survey.Cell(info, 4, 11), Survey.Cell(info, 4, 16))
+                   Survey.Click(page.gridhostels, 1, 4)
+                   detail &= "|" & String.Join(",", Survey.Cell(info, 4, 9), Survey.Cell(info, 4, 10), Survey.Cell(info, 4, 11))
+                   Survey.Click(page.gridhostels, 1, 9)
                    UI.Answer = DialogResult.Yes
                    page.cmdDelete.PerformClick()
-                   afterDelete = Survey.Cell(page.gridhostels, 1, 4)
+                   afterDelete = Survey.Cell(page.gridhostels, 1, 8) & "|" & Survey.Cell(page.gridhostels, 1, 9)
                End Sub)
         Assert.Equal("North House", listed)
-        Assert.Equal("North House,5,Church Street,-25.6", detail)
-        Assert.Equal("", afterDelete)
-        Assert.Equal(0L, Survey.Scalar("select count(*) from tbl_Hostels"))
+        Assert.Equal("North House,5,Church Street,-25.6|Hostel 1,,", detail)
+        Assert.Equal("Hostel 5|", afterDelete)
+        Assert.Equal("700000002:1 Other Road", String.Join(",", Survey.Query("select CampusEmisNumber, Physical_Street from tbl_Hostels where Physical_Building = 'North House'").Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1))))
     End Sub
 End Class
 

@@ -17,7 +17,7 @@ Public Class GridTests
     Public Sub TotalsOfTable317AreColouredLimeWhenTheyMatchAndRedWhenNot()
         Survey.CampusSite()
         Survey.Execute("insert into tbl_StudentRegistration values (700000001, 700000003, 1, 1, 1, 2015, 4), (700000001, 700000003, 2, 1, 1, 2015, 3), (700000001, 700000003, 13, 1, 2, 2015, 5)")
-        Dim matched, mismatched As Boolean
+        Dim matched, mismatched, lettered As Boolean
         Dim colours As New List(Of Color)
         UI.Run(Sub()
                    Dim grid As New AxFPSpread.AxvaSpread
@@ -29,7 +29,12 @@ Public Class GridTests
                    mismatched = modGeneral.DoTotalsMatch("3.17", , grid)
                    grid.Col = 9 : colours.Add(grid.BackColor)
                    grid.Col = 2 : colours.Add(grid.BackColor)
+                   ' A letter in a total of table 3.4 counts as nothing.
+                   Dim letters As New AxFPSpread.AxvaSpread
+                   letters.SetText(3, 34, "x")
+                   lettered = modGeneral.DoTotalsMatch("3.4", , letters)
                End Sub)
+        Assert.False(lettered)
         Assert.True(matched)
         Assert.False(mismatched)
         Assert.Equal(New Color() {Color.Lime, Color.Red, Color.Lime}, colours.ToArray())

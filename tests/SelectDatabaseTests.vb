@@ -49,6 +49,7 @@ Public Class SelectDatabaseTests
                    screen.lstFiles.Items.Add("College A")
                    screen.chkExisting.Checked = True
                    ModDatabaseConnection.vdatabase = Nothing
+                   screen.txtpath.Text = ""
                    screen.cmdContinue.PerformClick()
                    Assert.Contains("User Message: Please select a database.", UI.Messages)
                    screen.txtpath.Text = missing

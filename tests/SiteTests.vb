@@ -27,6 +27,8 @@ Public Class SiteTests
                    Forms.frmSelectCollege.Show()
                    Forms.frmSelectCollege.cmdContinue.PerformClick()
                    Assert.Equal(New String() {"frmSelectCollege"}, Survey.Shown())
+                   ' Closing the screen still ends the program.
+                   Assert.True(modGeneral.closingFlag)
                End Sub)
         Assert.Contains("User Message: Please select a college or campus to continue", UI.Messages)
     End Sub

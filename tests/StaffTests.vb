@@ -15,6 +15,8 @@ Public Class StaffTests
     <Fact>
     Public Sub ANewEducatorIsCheckedSavedListedAndShownAgain()
         Survey.CampusSite()
+        ' Removed from a campus before, so the ID is known and opens for editing.
+        Survey.Execute("insert into tbl_StaffDetail (CollegeEmisNumber, CampusEmisNumber, IDNumber, Surname, Initials, CitizenStatusCD, SurveyYear) values (0, 700000002, '" & Id & "', 'Dube', 'B', 1, 2014)")
         Dim listed, reopened As String
         listed = Nothing : reopened = Nothing
         UI.Run(Sub()
@@ -35,13 +37,22 @@ Public Class StaffTests
                    Survey.Type(grid, 9, 16, 2)
                    Survey.Type(grid, 9, 22, 1)
                    Survey.Type(grid, 2, 13, "1980")
-                   page.cmdSave.PerformClick()
-                   Assert.Contains("User Message: You must complete the date of birth in the format yyyymmdd to save", UI.Messages)
-                   Survey.Type(grid, 2, 13, "1980/01/01")
                    Survey.Type(grid, 2, 26, "First aid")
                    Survey.Type(grid, 5, 26, 8)
                    page.cmdSave.PerformClick()
+                   Assert.Contains("User Message: You must complete the date of birth in the format yyyymmdd to save", UI.Messages)
+                   Assert.Equal(0L, Survey.Scalar("select count(*) from tbl_StaffTraining"))
+                   Assert.Equal(Color.Yellow, page.cmdSave.BackColor)
+                   Survey.Type(grid, 2, 13, "1980/01/01")
+                   page.cmdSave.PerformClick()
                    listed = Survey.Cell(Forms.frmSelectEducator.gridEducator, 1, 1) & "," & Survey.Cell(Forms.frmSelectEducator.gridEducator, 2, 1)
+                   Survey.Type(grid, 9, 3, 1)
+                   UI.Answer = DialogResult.No
+                   page.cmdPrevious.PerformClick()
+                   Assert.True(page.Visible)
+                   Assert.True(modGeneral.closingFlag)
+                   UI.Answer = DialogResult.Yes
+                   page.cmdSave.PerformClick()
                    page.cmdPrevious.PerformClick()
                    Forms.frmSelectEducator.gridEducator.SetActiveCell(1, 1)
                    Forms.frmSelectEducator.cmdEdit.PerformClick()
@@ -51,6 +62,7 @@ Public Class StaffTests
         Assert.Equal("Dube  B," & Id, listed)
         Assert.Equal("Dube," & Id & ",1980/01/01,First aid,8", reopened)
         Assert.Equal("First aid", String.Join(",", Survey.Query("select CourseName from tbl_StaffTraining").Rows.Cast(Of DataRow).Select(Function(r) r(0))))
+        Assert.Equal("0:,700000001:1", String.Join(",", Survey.Query("select CollegeEmisNumber, SiteType from tbl_StaffDetail order by 1").Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1))))
     End Sub
 
     <Fact>
@@ -59,8 +71,10 @@ Public Class StaffTests
         AddEducator(Id, "Dube")
         AddEducator("P1234567", "Khumalo")
         For Each table In New String() {"tbl_StaffTraining", "tbl_StaffQualificationType", "tbl_LecturerQualificationSubject", "tbl_LecturerTeachingSubject", "tbl_LecturerContactMonth", "tbl_LecturerTeachingFields"}
-            Survey.Execute("insert into " & table & " (CollegeEmisNumber, CampusEmisNumber, SurveyYear, IDNumber) values (700000001, 700000003, 2015, '" & Id & "'), (700000001, 700000003, 2015, 'P1234567')")
+            Survey.Execute("insert into " & table & " (CollegeEmisNumber, CampusEmisNumber, SurveyYear, IDNumber) values (700000001, 700000003, 2015, '" & Id & "'), (700000001, 700000003, 2015, 'P1234567'), (700000001, 700000003, 2014, 'P1234567')")
         Next
+        ' A new ID that the last table refuses.
+        Survey.Execute("create trigger refuse before update on tbl_StaffTraining when new.IDNumber = 'P7654321' begin select raise(abort, 'refused'); end")
         Dim listed As String = Nothing
         UI.Run(Sub()
                    OpenStaffList()
@@ -75,11 +89,15 @@ Public Class StaffTests
                    UI.Inputs.Enqueue("7001015009099")
                    list.cmdUpdateID.PerformClick()
                    listed = Survey.Cell(list.gridEducator, 2, 1) & "|" & Survey.Cell(list.gridEducator, 2, 2)
+                   list.gridEducator.SetActiveCell(1, 1)
+                   UI.Inputs.Enqueue("P7654321")
+                   list.cmdUpdateID.PerformClick()
                End Sub)
+        Assert.Contains(UI.Messages, Function(m) m.StartsWith("Error") AndAlso m.Contains("refused"))
         Assert.Equal("7001015009099|", listed)
         Assert.Equal("7001015009099:700000001,8001015009087:0", String.Join(",", Survey.Query("select IDNumber, CollegeEmisNumber from tbl_StaffDetail order by 1").Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1))))
         For Each table In New String() {"tbl_StaffTraining", "tbl_StaffQualificationType", "tbl_LecturerQualificationSubject", "tbl_LecturerTeachingSubject", "tbl_LecturerContactMonth", "tbl_LecturerTeachingFields"}
-            Assert.Equal("7001015009099," & Id, String.Join(",", Survey.Query("select IDNumber from " & table & " order by 1").Rows.Cast(Of DataRow).Select(Function(r) r(0))))
+            Assert.Equal("7001015009099,7001015009099," & Id, String.Join(",", Survey.Query("select IDNumber from " & table & " order by 1").Rows.Cast(Of DataRow).Select(Function(r) r(0))))
         Next
     End Sub
 End Class
@@ -95,7 +113,9 @@ Public Class EducatorPagesTests
     <Fact>
     Public Sub QualificationsOfBothPagesAreSavedAndShownAgain()
         Educator()
+        Survey.Execute("insert into tbl_StaffQualificationType values (700000001, 700000003, 2015, '" & Id & "', 31, '', '0', 0)")
         Dim ticks As String = Nothing
+        Dim refused As Color
         UI.Run(Sub()
                    Forms.frmSelectEducator.Show()
                    Forms.frmSelectEducator.gridEducator.SetActiveCell(1, 1)
@@ -109,6 +129,8 @@ Public Class EducatorPagesTests
                    Survey.Type(second.gridQual, 2, 28, "Electrician")
                    second.cmdSave.PerformClick()
                    Assert.Contains("User Message: You need to enter a value for 4.27", UI.Messages)
+                   Assert.Equal(Color.Yellow, second.cmdSave.BackColor)
+                   Assert.Equal(1L, Survey.Scalar("select count(*) from tbl_StaffQualificationType where QualificationTypeCD = 31"))
                    Survey.Type(second.gridQual, 3, 29, 2)
                    second.cmdSave.PerformClick()
                    second.cmdNext.PerformClick()
@@ -118,8 +140,14 @@ Public Class EducatorPagesTests
                    second = Forms.frmLecQualifications2
                    ticks &= "," & Survey.Cell(second.gridQual, 1, 14) & ":" & Survey.Cell(second.gridQual, 3, 14) & "," & Survey.Cell(second.gridQual, 2, 28) & "," & Survey.Cell(second.gridQual, 3, 29)
                    second.cmdSave.PerformClick()
+                   ' A save that the database refuses keeps what was stored, and the page unsaved.
+                   Survey.Execute("create trigger refuse before insert on tbl_StaffQualificationType begin select raise(abort, 'refused'); end")
+                   Survey.Click(second.gridQual, 3, 14)
+                   second.cmdSave.PerformClick()
+                   refused = second.cmdSave.BackColor
                End Sub)
-        Assert.Equal("3,39", String.Join(",", Survey.Query("select QualificationTypeCD from tbl_StaffQualificationType order by 1").Rows.Cast(Of DataRow).Select(Function(r) r(0))))
+        Assert.Equal(Color.Yellow, refused)
+        Assert.Equal("3,31,39", String.Join(",", Survey.Query("select QualificationTypeCD from tbl_StaffQualificationType order by 1").Rows.Cast(Of DataRow).Select(Function(r) r(0))))
         Assert.Equal("3:1,39:1,Electrician,2", ticks)
     End Sub
 
@@ -147,16 +175,35 @@ Public Class EducatorPagesTests
     <Fact>
     Public Sub TeachingSubjectsMonthsAndFieldsAreSavedAndShownAgain()
         Educator()
-        Dim shown As String = Nothing
+        ' Thirteen subjects the educator is qualified in fill lines 1 to 13 of 4.23.
+        For code As Integer = 3101 To 3113
+            Survey.Execute("insert into lst_Subject (SubjectCode, Description, Programme) values ('" & code & "', 'Subject " & code & "', 'NC(V)')")
+            Survey.Execute("insert into tbl_LecturerQualificationSubject values (700000001, 700000003, 2015, '" & Id & "', '" & code & "', 1, 1)")
+        Next
+        Dim shown, subjects As String
+        shown = Nothing : subjects = Nothing
+        Dim refused As Color
         UI.Run(Sub()
                    Forms.frmSelectEducator.Show()
                    Forms.frmSelectEducator.gridEducator.SetActiveCell(1, 1)
                    Forms.frmSelectEducator.cmdLoad.PerformClick()
                    Dim page = Forms.frmEducatorTeaching
                    page.optCode.Checked = True
-                   page.txtsearch.Text = "1001"
-                   page.cmdGo.PerformClick()
+                   ' A subject picked again below a removed line is still refused.
+                   For Each code In New String() {"1001", "2001"}
+                       page.txtsearch.Text = code
+                       page.cmdGo.PerformClick()
+                   Next
+                   Assert.Equal(Color.Yellow, page.cmdSave.BackColor)
+                   page.txtRow.Text = "1"
+                   page.cmdRemove.PerformClick()
+                   For Each code In New String() {"2001", "1001"}
+                       page.txtsearch.Text = code
+                       page.cmdGo.PerformClick()
+                   Next
+                   Assert.Contains("User Message: The subject you have selected has already been assigned as a teaching subject.", UI.Messages)
                    Assert.Equal("1001 Sample Report 191 Subject Report 191", Survey.Cell(page.gridSubjects, 2, 2))
+                   Assert.Equal("", Survey.Cell(page.gridSubjects, 2, 4))
                    Survey.Type(page.gridSubjects, 3, 2, 4)
                    Survey.Type(page.gridSubjects, 4, 2, 10)
                    Survey.Type(page.gridmonths, 3, 3, 1)
@@ -164,9 +211,13 @@ Public Class EducatorPagesTests
                    page.cmdNext.PerformClick()
                    Dim qualified = Forms.frmEducatorTeaching1
                    qualified.optCode.Checked = True
-                   qualified.txtsearch.Text = "3001"
-                   qualified.cmdGo.PerformClick()
-                   Survey.Type(qualified.gridSubjects, 3, 4, 6)
+                   For i As Integer = 1 To 2
+                       qualified.txtsearch.Text = "3001"
+                       qualified.cmdGo.PerformClick()
+                   Next
+                   Assert.Contains("User Message: The subject you have selected has already been assigned as a subject.", UI.Messages)
+                   Assert.Equal("", Survey.Cell(qualified.gridSubjects, 5, 18))
+                   Survey.Type(qualified.gridSubjects, 3, 17, 6)
                    qualified.cmdSave.PerformClick()
                    qualified.cmdPrevious.PerformClick()
                    Forms.frmSelectEducator.gridEducator.SetActiveCell(1, 1)
@@ -180,11 +231,19 @@ Public Class EducatorPagesTests
                    Forms.frmSelectEducator.cmdLoad.PerformClick()
                    page = Forms.frmEducatorTeaching
                    shown = String.Join(",", Survey.Cell(page.gridSubjects, 3, 2), Survey.Cell(page.gridSubjects, 4, 2), Survey.Cell(page.gridmonths, 3, 3))
+                   subjects = String.Join("|", Survey.Query("select SubjectCode, TeachingLevel, TeachingHours from tbl_LecturerTeachingSubject order by 1").Rows.Cast(Of DataRow).Select(Function(r) String.Join(",", r.ItemArray)))
+                   ' A save that the database refuses leaves the page marked unsaved.
+                   Survey.Execute("create trigger refuse before insert on tbl_LecturerTeachingSubject begin select raise(abort, 'refused'); end")
+                   Survey.Type(page.gridSubjects, 3, 2, 5)
+                   page.cmdSave.PerformClick()
+                   refused = page.cmdSave.BackColor
                End Sub)
         Assert.Equal("4,10,1", shown)
-        Assert.Equal("1001,4,10", String.Join(",", Survey.Query("select SubjectCode, TeachingLevel, TeachingHours from tbl_LecturerTeachingSubject").Rows(0).ItemArray))
+        Assert.Equal(Color.Yellow, refused)
+        Assert.Equal("1001,4,10|2001,0,0", subjects)
         Assert.Equal(2L, Survey.Scalar("select MonthCD from tbl_LecturerContactMonth"))
-        Assert.Equal("3001,6", String.Join(",", Survey.Query("select SubjectCode, TeachingExperience from tbl_LecturerQualificationSubject").Rows(0).ItemArray))
+        Assert.Equal("3001,6", String.Join(",", Survey.Query("select SubjectCode, TeachingExperience from tbl_LecturerQualificationSubject where SubjectCode = '3001'").Rows(0).ItemArray))
+        Assert.Equal(14L, Survey.Scalar("select count(*) from tbl_LecturerQualificationSubject"))
         Assert.Equal("5,12", String.Join(",", Survey.Query("select OrganisingFieldCD, TeachingHours from tbl_LecturerTeachingFields").Rows(0).ItemArray))
     End Sub
 

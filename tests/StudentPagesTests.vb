@@ -16,22 +16,43 @@ Public Class StudentPagesTests
     Public Sub ATypedCountIsSavedAndShownAgain(ByVal button As String, ByVal page As String, ByVal grid As String, ByVal col As Integer, ByVal row As Integer, ByVal table As String)
         Survey.CampusSite()
         Dim shown As String = Nothing
+        Dim stored, kept As Object
+        Dim refused As Color
+        stored = Nothing : kept = Nothing
         UI.Run(Sub()
                    Forms.frmMainMenu.EditMode = "Edit"
                    Forms.frmMainMenu.Show()
                    CType(Member(Forms.frmMainMenu, button), Button).PerformClick()
                    Dim form = CType(Member(Forms, page), Form)
                    Assert.True(form.Visible)
+                   ' A letter typed in a count is no number and is not stored.
+                   Survey.Type(Member(form, grid), col, row, "x")
+                   CType(Member(form, "cmdSave"), Button).PerformClick()
+                   Assert.DoesNotContain(UI.Messages, Function(m) m.StartsWith("Error"))
                    Survey.Type(Member(form, grid), col, row, 7)
+                   UI.Answer = DialogResult.No
+                   CType(Member(form, "cmdNext"), Button).PerformClick()
+                   Assert.True(form.Visible)
+                   UI.Answer = DialogResult.Yes
                    CType(Member(form, "cmdSave"), Button).PerformClick()
                    CType(Member(form, "cmdMenu"), Button).PerformClick()
                    Assert.Equal(New String() {"frmMainMenu"}, Survey.Shown())
                    CType(Member(Forms.frmMainMenu, button), Button).PerformClick()
                    form = CType(Member(Forms, page), Form)
                    shown = Survey.Cell(Member(form, grid), col, row)
+                   stored = Survey.Scalar("select sum(Quantity) from " & table)
+                   ' A save that the database refuses leaves the page marked unsaved.
+                   Survey.Execute("create trigger refuse before insert on " & table & " begin select raise(abort, 'refused'); end")
+                   Survey.Type(Member(form, grid), col, row, 8)
+                   CType(Member(form, "cmdSave"), Button).PerformClick()
+                   refused = CType(Member(form, "cmdSave"), Button).BackColor
+                   kept = Survey.Scalar("select sum(Quantity) from " & table)
                End Sub)
-        Assert.Equal(7L, Survey.Scalar("select sum(Quantity) from " & table))
+        Assert.Equal("7", Convert.ToString(stored))
         Assert.Equal("7", shown)
+        Assert.Equal(Color.Yellow, refused)
+        ' These pages save in one transaction, so what was stored stays.
+        If {"frmPage9_10", "frmPage9_10_1", "frmPage14"}.Contains(page) Then Assert.Equal("7", Convert.ToString(kept))
     End Sub
 End Class
 
@@ -70,6 +91,10 @@ Public Class StudentPageRulesTests
                    grid = Forms.frmPage13.gridPage13_1
                    shown = String.Join("|", Enumerable.Range(5, 11).Select(Function(r) Survey.Cell(grid, 1, r) & ":" & Survey.Cell(grid, 5, r)))
                    Forms.frmPage13.cmdSave.PerformClick()
+                   Forms.frmPage13.cmdPrevious.PerformClick()
+                   Assert.Equal(New String() {"frmPage14"}, Survey.Shown())
+                   ' Closing the page shown still ends the program.
+                   Assert.True(modGeneral.closingFlag)
                End Sub)
         Assert.Equal("Eastern Cape:7|Free State:|Gauteng:|KwaZulu Natal:|Limpopo:|Mpumalanga:|Northern Cape:|North West:|Western Cape:|:|Lesotho:3", shown)
         Assert.Equal("2::7,10:Lesotho:3", String.Join(",", Survey.Query("select ProvinceCD, Country, MaleEnrolment from tbl_StudentBoarders order by 1").Rows.Cast(Of DataRow).Select(Function(r) String.Join(":", r.ItemArray))))
@@ -104,16 +129,23 @@ Public Class StudentPageRulesTests
     <Fact>
     Public Sub QualificationsAreAddedRemovedAndSavedAndTheNextPagesStillOpen()
         Survey.CampusSite()
+        ' Listed first, and left out of the list.
+        Survey.Execute("insert into lst_OccupationalQualification values (0, 6, 'Qualification without an ID', 'Level 1')")
         Dim lines As String = Nothing
         UI.Run(Sub()
                    Forms.frmMainMenu.EditMode = "Edit"
                    Forms.frmMainMenu.Show()
                    Forms.frmMainMenu.cmdLearner13.PerformClick()
                    Dim page = Forms.frmPage12_1
-                   page.cboSelect.SelectedIndex = 1
-                   page.cmdOK.PerformClick()
-                   page.cboSelect.SelectedIndex = 2
-                   page.cmdOK.PerformClick()
+                   For Each index In New Integer() {1, 2, 0}
+                       page.cboSelect.SelectedIndex = index
+                       page.cmdOK.PerformClick()
+                   Next
+                   ' A line added here can be removed before it is saved; a letter is no line.
+                   page.txtRow.Text = "x"
+                   page.cmdRemove.PerformClick()
+                   page.txtRow.Text = "3"
+                   page.cmdRemove.PerformClick()
                    Survey.Type(page.gridPage12_2, 6, 13, 9)
                    Survey.Type(page.gridPage12_2, 6, 14, 4)
                    page.cmdSave.PerformClick()
@@ -131,13 +163,16 @@ Public Class StudentPageRulesTests
                    Forms.frmPage14.cmdDisabilities.PerformClick()
                End Sub)
         Assert.Equal("4567,4|,", lines)
-        Assert.Equal(New String() {"Dialog: frmDisabilities"}, UI.Messages.ToArray())
+        Assert.Equal(New String() {"User Message: Please enter only valid row numbers.", "User Message: You have entered an invalid row number", "Dialog: frmDisabilities"}, UI.Messages.ToArray())
     End Sub
 
     <Fact>
     Public Sub ForeignStudentsAreSavedByCountryAndTotalledAgainstEnrolment()
         Survey.CampusSite()
         Survey.Execute("insert into tbl_StudentEnrolment values (700000001, 700000003, 1, 1, 2015, 1, 3), (700000001, 700000003, 1, 1, 2015, 2, 2)")
+        ' Last year's count, and countries whose names hold a listed name.
+        Survey.Execute("insert into tbl_AnnexureA values (700000001, 700000003, 1, 2014, 9)")
+        Survey.Execute("insert into lst_Nationality values (3, 'Portuguese Angola'), (190, 'Nyasaland Malawi'), (130, 'Zimbabwe Rhodesia')")
         Dim shown As String = Nothing
         Dim total As Color
         UI.Run(Sub()
@@ -145,9 +180,13 @@ Public Class StudentPageRulesTests
                    Forms.frmMainMenu.Show()
                    Forms.frmMainMenu.cmdLearner15.PerformClick()
                    Dim first = Forms.frmAnnexure2
+                   Assert.Equal("", Survey.Cell(first.gridQual, 2, 6))
                    Survey.Type(first.gridQual, 2, 6, 2)
                    first.cmdSave.PerformClick()
                    first.cmdNext.PerformClick()
+                   Survey.Type(Forms.frmAnnexure3.gridQual, 2, 7, 4)
+                   Forms.frmAnnexure3.cmdSave.PerformClick()
+                   Forms.frmAnnexure3.cmdSave.PerformClick()
                    Forms.frmAnnexure3.cmdNext.PerformClick()
                    Dim last = Forms.frmAnnexure4
                    Survey.Type(last.gridQual, 2, 7, 1)
@@ -160,7 +199,8 @@ Public Class StudentPageRulesTests
                    shown = Survey.Cell(Forms.frmAnnexure2.gridQual, 1, 6) & ":" & Survey.Cell(Forms.frmAnnexure2.gridQual, 2, 6)
                    Forms.frmAnnexure2.cmdSave.PerformClick()
                End Sub)
-        Assert.Equal("1:2,122:1,179:3", String.Join(",", Survey.Query("select Nationality, NumberOfStudents from tbl_AnnexureA order by 1").Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1))))
+        Assert.Equal("1:2,62:4,122:1,179:3", String.Join(",", Survey.Query("select Nationality, NumberOfStudents from tbl_AnnexureA where gYear = 2015 order by 1").Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1))))
+        Assert.Equal(9L, Survey.Scalar("select NumberOfStudents from tbl_AnnexureA where gYear = 2014"))
         Assert.Equal(Color.Red, total)
         Assert.Equal("Angola:2", shown)
     End Sub
