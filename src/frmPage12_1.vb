@@ -252,7 +252,7 @@ Public Class frmPage12_1
                             End With
                         Next rowno
                     Next colno
-                    ' Only one row is filled per OK click, and cmdRemove counts it.
+                    ' Only one row is filled per OK click, and rowCount counts it for cmdRemove.
                     rowCount = rowCount + 1
                     Exit Sub
 
