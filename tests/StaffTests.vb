@@ -141,7 +141,7 @@ Public Class EducatorPagesTests
                    ticks &= "," & Survey.Cell(second.gridQual, 1, 14) & ":" & Survey.Cell(second.gridQual, 3, 14) & "," & Survey.Cell(second.gridQual, 2, 28) & "," & Survey.Cell(second.gridQual, 3, 29)
                    second.cmdSave.PerformClick()
                    ' A save that the database refuses keeps what was stored, and the page unsaved.
-                   Survey.Execute("create trigger refuse before insert on tbl_StaffQualificationType begin select raise(abort, 'refused'); end")
+                   Survey.RefuseInserts("tbl_StaffQualificationType")
                    Survey.Click(second.gridQual, 3, 14)
                    second.cmdSave.PerformClick()
                    refused = second.cmdSave.BackColor
@@ -233,7 +233,7 @@ Public Class EducatorPagesTests
                    shown = String.Join(",", Survey.Cell(page.gridSubjects, 3, 2), Survey.Cell(page.gridSubjects, 4, 2), Survey.Cell(page.gridmonths, 3, 3))
                    subjects = String.Join("|", Survey.Query("select SubjectCode, TeachingLevel, TeachingHours from tbl_LecturerTeachingSubject order by 1").Rows.Cast(Of DataRow).Select(Function(r) String.Join(",", r.ItemArray)))
                    ' A save that the database refuses leaves the page marked unsaved.
-                   Survey.Execute("create trigger refuse before insert on tbl_LecturerTeachingSubject begin select raise(abort, 'refused'); end")
+                   Survey.RefuseInserts("tbl_LecturerTeachingSubject")
                    Survey.Type(page.gridSubjects, 3, 2, 5)
                    page.cmdSave.PerformClick()
                    refused = page.cmdSave.BackColor

@@ -42,7 +42,7 @@ Public Class StudentPagesTests
                    shown = Survey.Cell(Member(form, grid), col, row)
                    stored = Survey.Scalar("select sum(Quantity) from " & table)
                    ' A save that the database refuses leaves the page marked unsaved.
-                   Survey.Execute("create trigger refuse before insert on " & table & " begin select raise(abort, 'refused'); end")
+                   Survey.RefuseInserts(table)
                    Survey.Type(Member(form, grid), col, row, 8)
                    CType(Member(form, "cmdSave"), Button).PerformClick()
                    refused = CType(Member(form, "cmdSave"), Button).BackColor

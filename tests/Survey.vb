@@ -60,6 +60,11 @@ Friend Module Survey
         Return If(table.Rows.Count = 0, Nothing, table.Rows(0)(0))
     End Function
 
+    ''' <summary>Makes the database refuse every insert into the table, as a failing database does.</summary>
+    Public Sub RefuseInserts(ByVal table As String)
+        Execute("create trigger refuse before insert on " & table & " begin select raise(abort, 'refused'); end")
+    End Sub
+
     Public Sub Execute(ByVal sql As String)
         Using connection As New SqliteConnection("Data Source=" & ModDatabaseConnection.vpath)
             connection.Open()
