@@ -163,6 +163,7 @@ Public Class frmAddQualification
 
             CloseCon()
         Catch myerror As Exception
+            CloseCon()
             MessageBox.Show(myerror.Message)
 
         End Try

@@ -458,6 +458,7 @@ Public Class frmPage12_1
             CloseCon()
 
         Catch ex As Exception
+            CloseCon()
             MessageBox.Show(ex.Message)
         End Try
 

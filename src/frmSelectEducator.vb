@@ -226,15 +226,14 @@ Public Class frmSelectEducator
             If vEduid Is Nothing OrElse Not String.IsNullOrEmpty(vEduid) Then
                 ' The statements are kept or undone together, so no table keeps the new ID while
                 ' another keeps the old one. Every table is matched on the ID in all survey years,
-                ' so no earlier year's rows are left under the old ID.
+                ' so no earlier year's rows are left under the old ID, and each row keeps its year.
                 cn.BeginTrans()
                 Try
                     cn.Execute("update tbl_lecturercontactmonth set Idnumber = '" & safesql(vEduid) & "' WHERE IDNumber = '" & safesql(vIDNumber) & "'")
                     cn.Execute("update tbl_lecturerqualificationsubject set Idnumber = '" & safesql(vEduid) & "' WHERE IDNumber = '" & safesql(vIDNumber) & "'")
                     cn.Execute("update  tbl_lecturerteachingfields set Idnumber = '" & safesql(vEduid) & "' WHERE IDNumber = '" & safesql(vIDNumber) & "'")
                     cn.Execute("update  tbl_lecturerteachingsubject set Idnumber = '" & safesql(vEduid) & "' WHERE IDNumber = '" & safesql(vIDNumber) & "'")
-                    ' tbl_staffdetail is also stamped with gYear.
-                    cn.Execute("update  tbl_staffdetail set Idnumber = '" & safesql(vEduid) & "',surveyyear = " & gYear & " WHERE IDNumber = '" & safesql(vIDNumber) & "'")
+                    cn.Execute("update  tbl_staffdetail set Idnumber = '" & safesql(vEduid) & "' WHERE IDNumber = '" & safesql(vIDNumber) & "'")
                     cn.Execute("update  tbl_staffqualificationtype set Idnumber = '" & safesql(vEduid) & "' WHERE IDNumber = '" & safesql(vIDNumber) & "'")
                     cn.Execute("update tbl_stafftraining set Idnumber = '" & safesql(vEduid) & "' WHERE IDNumber = '" & safesql(vIDNumber) & "'")
                     cn.CommitTrans()

@@ -70,6 +70,8 @@ Public Class StaffTests
         Survey.CampusSite()
         AddEducator(Id, "Dube")
         AddEducator("P1234567", "Khumalo")
+        ' Last year's row at another college keeps its year when the ID is renamed.
+        Survey.Execute("insert into tbl_StaffDetail (CollegeEmisNumber, CampusEmisNumber, IDNumber, Surname, Initials, CitizenStatusCD, SurveyYear) values (700000009, 700000009, 'P1234567', 'Khumalo', 'A', 1, 2014)")
         For Each table In New String() {"tbl_StaffTraining", "tbl_StaffQualificationType", "tbl_LecturerQualificationSubject", "tbl_LecturerTeachingSubject", "tbl_LecturerContactMonth", "tbl_LecturerTeachingFields"}
             Survey.Execute("insert into " & table & " (CollegeEmisNumber, CampusEmisNumber, SurveyYear, IDNumber) values (700000001, 700000003, 2015, '" & Id & "'), (700000001, 700000003, 2015, 'P1234567'), (700000001, 700000003, 2014, 'P1234567')")
         Next
@@ -95,7 +97,7 @@ Public Class StaffTests
                End Sub)
         Assert.Contains(UI.Messages, Function(m) m.StartsWith("Error") AndAlso m.Contains("refused"))
         Assert.Equal("7001015009099|", listed)
-        Assert.Equal("7001015009099:700000001,8001015009087:0", String.Join(",", Survey.Query("select IDNumber, CollegeEmisNumber from tbl_StaffDetail order by 1").Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1))))
+        Assert.Equal("7001015009099:700000001:2015,7001015009099:700000009:2014,8001015009087:0:2015", String.Join(",", Survey.Query("select IDNumber, CollegeEmisNumber, SurveyYear from tbl_StaffDetail order by 1, 2").Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1) & ":" & r(2))))
         For Each table In New String() {"tbl_StaffTraining", "tbl_StaffQualificationType", "tbl_LecturerQualificationSubject", "tbl_LecturerTeachingSubject", "tbl_LecturerContactMonth", "tbl_LecturerTeachingFields"}
             Assert.Equal("7001015009099,7001015009099," & Id, String.Join(",", Survey.Query("select IDNumber from " & table & " order by 1").Rows.Cast(Of DataRow).Select(Function(r) r(0))))
         Next
@@ -155,6 +157,7 @@ Public Class EducatorPagesTests
     Public Sub AnOccupationalQualificationIsAddedOnlyWhenComplete()
         Survey.CampusSite()
         Dim listed As Boolean
+        Dim saved As String = Nothing
         UI.Run(Sub()
                    Forms.frmPage12_1.Show()
                    Forms.frmPage12_1.cmdAdd.PerformClick()
@@ -167,9 +170,16 @@ Public Class EducatorPagesTests
                    add.cboLevel.SelectedIndex = 1
                    add.cmdSave.PerformClick()
                    listed = Forms.frmPage12_1.cboSelect.Items.Cast(Of Object).Any(Function(i) i.ToString() = "7777 Welder")
+                   saved = String.Join(",", Survey.Query("select NQFField, QualificationTitle, NQFLevel from lst_OccupationalQualification where NQFID = 7777").Rows(0).ItemArray)
+                   ' A list that can't be read on closing is reported, and the connection closed.
+                   Forms.frmPage12_1.cmdAdd.PerformClick()
+                   Survey.Execute("drop table lst_OccupationalQualification")
+                   Forms.frmAddQualification.cmdCancel.PerformClick()
                End Sub)
         Assert.True(listed)
-        Assert.Equal("6,Welder,Level 3", String.Join(",", Survey.Query("select NQFField, QualificationTitle, NQFLevel from lst_OccupationalQualification where NQFID = 7777").Rows(0).ItemArray))
+        Assert.Contains(UI.Messages, Function(m) m.Contains("lst_OccupationalQualification"))
+        Assert.Null(ModDatabaseConnection.cn)
+        Assert.Equal("6,Welder,Level 3", saved)
     End Sub
 
     <Fact>
