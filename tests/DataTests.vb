@@ -1,6 +1,6 @@
 Imports System.IO
 
-''' <summary>The queries of da.vb and modGeneral that the pages rest on, and the error log (job 17).</summary>
+''' <summary>The queries of da.vb and modGeneral that the pages rest on, and the error log.</summary>
 Public Class DataTests
     <Fact>
     Public Sub NationalSumSplitsSouthAfricanAndForeignEnrolments()

@@ -1,4 +1,4 @@
-''' <summary>Jobs 8 to 10: General information, Hostels and the Staff summary.</summary>
+''' <summary>General information, Hostels and the Staff summary.</summary>
 Public Class GeneralPagesTests
     <Fact>
     Public Sub GeneralInformationIsCheckedSavedAndShownAgain()

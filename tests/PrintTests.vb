@@ -1,4 +1,4 @@
-''' <summary>Job 16: the survey and the staff pages reach the printer, in the order the code prints them.</summary>
+''' <summary>The survey and the staff pages reach the printer, in the order the code prints them.</summary>
 Public Class PrintTests
     <Fact>
     Public Sub PrintSurveyPrintsEveryPageInOrder()

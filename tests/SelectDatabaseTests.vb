@@ -1,6 +1,6 @@
 Imports System.IO
 
-''' <summary>Jobs 1 to 5: the Select Database screen, a new database and About.</summary>
+''' <summary>The Select Database screen, a new database and About.</summary>
 Public Class SelectDatabaseTests
     Private ReadOnly DataFolder As String = Path.Combine(Survey.ProgramFolder, "Data2015")
 

@@ -1,4 +1,4 @@
-''' <summary>Jobs 6 and 7: choosing a stored site, and registering a new one from the main menu.</summary>
+''' <summary>Choosing a stored site, and registering a new one from the main menu.</summary>
 Public Class SiteTests
     <Fact>
     Public Sub TheYearsSitesAreListedAndContinueOpensTheChosenOneInEditMode()

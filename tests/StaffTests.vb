@@ -1,4 +1,4 @@
-''' <summary>Jobs 11 to 14: the staff list and the educator pages.</summary>
+''' <summary>The staff list and the educator pages.</summary>
 Public Class StaffTests
     Private Const Id As String = "8001015009087"
 

@@ -1,4 +1,4 @@
-''' <summary>Job 15: each student page keeps a typed count through Save and shows it again when reopened.</summary>
+''' <summary>Each student page keeps a typed count through Save and shows it again when reopened.</summary>
 Public Class StudentPagesTests
     <Theory>
     <InlineData("cmdLearner6", "frmPage3", "gridenrolment", 4, 5, "tbl_StudentRegistration")>
