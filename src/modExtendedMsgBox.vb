@@ -167,26 +167,26 @@ Module modExtendedMsgBox
 
     End Sub
 
-    Public Sub UserMessage(ByRef str_Renamed As String)
+    Public Sub UserMessage(ByRef message As String)
         'Serves to inform a user what is to be done next
-        MessageBox.Show(str_Renamed, "User Message", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        MessageBox.Show(message, "User Message", MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
 
-    Public Function UserQuestion(ByRef str_Renamed As String) As Boolean
+    Public Function UserQuestion(ByRef message As String) As Boolean
         'Used when the user needs to decide something is done or not
         Dim result As Integer
         UserQuestion = True
-        result = MessageBox.Show(str_Renamed, "User Question", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+        result = MessageBox.Show(message, "User Question", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         ' MessageBox returns DialogResult.No, value 7, which equals vbNo. Any other result gives
         ' True.
         If result = vbNo Then UserQuestion = False
     End Function
 
-    Public Function UserWarning(ByRef str_Renamed As String) As Boolean
+    Public Function UserWarning(ByRef message As String) As Boolean
         'Used to warn the user about a certain action on the system
         Dim result As Integer
         UserWarning = True
-        result = MessageBox.Show(str_Renamed, "User Warning", MessageBoxButtons.YesNo, MessageBoxIcon.Stop)
+        result = MessageBox.Show(message, "User Warning", MessageBoxButtons.YesNo, MessageBoxIcon.Stop)
         ' Same rule as UserQuestion: only No returns False.
         If result = vbNo Then UserWarning = False
     End Function

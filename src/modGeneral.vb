@@ -177,8 +177,8 @@ Module modGeneral
     ''' Doubles each single quote so the value can sit inside a single-quoted SQL literal. For
     ''' example, O'Neil becomes O''Neil. No other characters are changed.
     ''' </summary>
-    Public Function safesql(ByRef str_Renamed As String) As String
-        Return Replace(str_Renamed, "'", "''")
+    Public Function safesql(ByRef text As String) As String
+        Return Replace(text, "'", "''")
     End Function
     ''' <summary>
     ''' The caption uses gCampusEMIS as it is at the time of the call, so set it before building a
@@ -334,9 +334,9 @@ Module modGeneral
         grid.ClearRange(col, startRow, col, endRow, True)
         Dim range As Integer = 15
         Dim currentyear As Integer
-        For THEROW As Integer = startRow To endRow
+        For row As Integer = startRow To endRow
             currentyear = gYear - range
-            grid.SetText(col, THEROW, currentyear)
+            grid.SetText(col, row, currentyear)
             range += 1
         Next
 
@@ -918,9 +918,7 @@ Module modGeneral
     Public Sub SetCellBackground(grid As AxFPSpread.AxvaSpread, col As Integer, row As Integer, Color As Color)
         grid.Col = col
         grid.Row = row
-        Dim text_ As String = grid.Text.Trim()
         grid.BackColor = Color
-        Color = Nothing
     End Sub
 
 End Module
