@@ -127,14 +127,10 @@ Public Class frmAddQualification
     End Sub
 
     Private Sub txtNQFID_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtNQFID.KeyDown
-        Dim KeyCode As Short = e.KeyCode
-        Dim Shift As Short = e.KeyData \ &H10000
         cmdSave.BackColor = Color.Yellow
     End Sub
 
     Private Sub txtTitle_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtTitle.KeyDown
-        Dim KeyCode As Short = e.KeyCode
-        Dim Shift As Short = e.KeyData \ &H10000
         cmdSave.BackColor = Color.Yellow
     End Sub
 

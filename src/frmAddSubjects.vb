@@ -78,17 +78,11 @@ Public Class frmAddSubjects
             ' Reloads the teaching-load screen's list only for Report 191, NSC or NC(V). Any other
             ' state of that screen leaves its list unchanged.
             If frmEducatorTeaching1.optReport191.Checked Then
-                Dim frmAdd As frmEducatorTeaching1 = frmEducatorTeaching1
-                frmAdd.LoadSubjects("Report 191")
-                frmAdd = Nothing
+                frmEducatorTeaching1.LoadSubjects("Report 191")
             ElseIf frmEducatorTeaching1.optNSC.Checked Then
-                Dim frmAdd As frmEducatorTeaching1 = frmEducatorTeaching1
-                frmAdd.LoadSubjects("NSC")
-                frmAdd = Nothing
+                frmEducatorTeaching1.LoadSubjects("NSC")
             ElseIf frmEducatorTeaching1.optNCV.Checked Then
-                Dim frmAdd As frmEducatorTeaching1 = frmEducatorTeaching1
-                frmAdd.LoadSubjects("NC(V)")
-                frmAdd = Nothing
+                frmEducatorTeaching1.LoadSubjects("NC(V)")
             End If
 
 

@@ -67,9 +67,7 @@ Public Class frmAnnexure2
         Try
             PrintAll()
         Catch ex As Exception
-            Dim msg As String
-            msg = ex.ToString
-            MessageBox.Show(msg)
+            MessageBox.Show(ex.ToString)
         End Try
     End Sub
 

@@ -109,9 +109,7 @@ Public Class frmAnnexure4
         Dim strNatPrevYear As Object
         Dim strValue As Object
         Dim nat As Object
-        Dim strDelete As Object = Nothing
         Dim i As Object
-        Call gridQual.getText(5, 32, strDelete)
         ' Only nationality IDs 121 to 184 of this year belong to this page, so rows for other
         ' nationalities and years survive. 184 - 121 + 1 = 64, which is 32 grid rows times two
         ' country columns.

@@ -33,14 +33,11 @@ Public Class frmEducatorData
         gridgeneral.SetText(1, 2, " Personnel Details")
 
         Dim gRow As Short
-        Dim gSelectedRow As Short
 
-        gRow = 1
         ' This loop hides grid rows 1 and 2.
-        For gSelectedRow = 1 To 2
+        For gRow = 1 To 2
             gridgeneral.Row = gRow
             gridgeneral.RowHidden = True
-            gRow = gRow + 1
         Next
         gridgeneral.Height = 561
         Me.Text = Formcaption("Staff Details") & "-  ID number: " & vedid
@@ -496,24 +493,18 @@ Public Class frmEducatorData
 
     Sub PrintAll(ByVal val As Short)
         Dim gRow As Short
-        Dim gSelectedRow As Short
 
-        gRow = 1
         ' Rows 1 and 2 are unhidden so the printout carries the EMIS and staff ID header. They are
         ' hidden again afterwards to restore the screen layout.
-        For gSelectedRow = 1 To 2
+        For gRow = 1 To 2
             gridgeneral.Row = gRow
             gridgeneral.RowHidden = False
-            gRow = gRow + 1
         Next
         PrintGrid(gridgeneral)
-        gRow = 0
-        gRow = 1
-        For gSelectedRow = 1 To 2
+        For gRow = 1 To 2
             gridgeneral.Row = gRow
             ' This restores the hidden state that the form sets on Load.
             gridgeneral.RowHidden = True
-            gRow = gRow + 1
         Next
 
 

@@ -5,7 +5,6 @@ Public Class frmEducatorTeaching
     Private vedid As String
 
     Sub frmEducatorTeaching_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim strProcName As String
         ' setHeading runs outside the Try, so a failure writing the heading is not passed to
         ' ErrorMessage.
         setHeading()
@@ -17,8 +16,7 @@ Public Class frmEducatorTeaching
             Call GetLecturerTime()
             Call GetTeachingSubjects()
         Catch ex As Exception
-            strProcName = "frmEducatorTeaching"
-            Call ErrorMessage(strProcName, Err.Description, "Load Routine", Err.Number)
+            Call ErrorMessage("frmEducatorTeaching", Err.Description, "Load Routine", Err.Number)
         End Try
     End Sub
     WriteOnly Property EducatorId() As String
@@ -188,7 +186,6 @@ Public Class frmEducatorTeaching
     End Sub
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
-        Dim strProcName As String
         Try
             SaveLecturerTime()
             SaveTeachingSubjects()
@@ -196,8 +193,7 @@ Public Class frmEducatorTeaching
             ' unsaved marker.
             cmdSave.BackColor = System.Drawing.SystemColors.Control
         Catch ex As Exception
-            strProcName = "frmEducatrorTeaching"
-            Call ErrorMessage(strProcName, Err.Description, "Save Routine", Err.Number)
+            Call ErrorMessage("frmEducatrorTeaching", Err.Description, "Save Routine", Err.Number)
 
         End Try
 
@@ -205,8 +201,6 @@ Public Class frmEducatorTeaching
     Private Sub SaveLecturerTime()
         Dim rowno As Int16
         Dim test
-        Dim cn As ADODB.Connection
-        cn = ModDatabaseConnection.cn
         ' Save replaces rather than merges. Every month row for this lecturer, campus and year is
         ' deleted, then only the ticked months are written back.
         cn.Execute("Delete * from tbl_LecturerContactMonth  where collegeemisnumber = " & gCollegeEMIS & " and campusemisnumber = " & gCampusEMIS & " and surveyyear = " & gYear & " and IDnumber = '" & Replace(vedid, "'", "''") & "'")
@@ -235,8 +229,6 @@ Public Class frmEducatorTeaching
         Dim lvl1 As Int32
         Dim hrs As Int32
         Dim esector As Int32
-        Dim cn As ADODB.Connection
-        cn = ModDatabaseConnection.cn
         ' All subject rows for this lecturer are deleted first, so lines removed from the grid
         ' disappear from the table.
         cn.Execute("Delete * from tbl_LecturerTeachingSubject  where collegeemisnumber = " & gCollegeEMIS & " and campusemisnumber = " & gCampusEMIS & " and surveyyear = " & gYear & " and IDnumber = '" & Replace(vedid, "'", "''") & "'")
@@ -429,7 +421,6 @@ Public Class frmEducatorTeaching
     End Function
     Private Sub cmdPrintPage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrintPage.Click
         Dim rowno As Int16
-        Dim strProcName As String
         Try
             For rowno = 1 To 2
                 ' Rows 1 and 2 of the months grid are unhidden before capture, and nothing hides
@@ -439,8 +430,7 @@ Public Class frmEducatorTeaching
             Next rowno
             PrintAll()
         Catch ex As Exception
-            strProcName = "frmEducatorTraining"
-            Call ErrorMessage(strProcName, Err.Description, "Print Routine", Err.Number)
+            Call ErrorMessage("frmEducatorTraining", Err.Description, "Print Routine", Err.Number)
         End Try
     End Sub
     Sub PrintAll()

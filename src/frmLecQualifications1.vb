@@ -78,9 +78,6 @@ Public Class frmLecQualifications1
 
         Dim sex As Object
         Dim iRow As Short
-        Dim iCol As Short
-        Dim lngret As Integer
-        Dim lngRow As Integer
 
         Try
 
@@ -116,18 +113,15 @@ Public Class frmLecQualifications1
             End While
             rs.Close()
 
-        Catch exception As Exception
+        Catch ex As Exception
             MsgBox(Err.Description)
-            Return
         End Try
-        Return
     End Sub
 
     Private Function SaveLecturerQualifications() As Boolean
 
         Dim i As Short
         Dim iFieldType As Short
-        Dim max As Short
         Try
 
             ' All codes below 31 for this educator and year are deleted and the ticked ones
@@ -157,26 +151,22 @@ Public Class frmLecQualifications1
                 End If
             Next
             cn.CommitTrans()
-        Catch exception As Exception
+        Catch ex As Exception
             cn.RollbackTrans()
-            MessageBox.Show(exception.ToString)
+            MessageBox.Show(ex.ToString)
             Return False
         End Try
         Return True
     End Function
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
-        Dim exception As Exception
         Try
             ' Clearing the yellow marks the grid as saved, once the save has gone through. A
             ' mouse-down on the grid sets it yellow again.
             If SaveLecturerQualifications() Then cmdSave.BackColor = System.Drawing.SystemColors.Control
-        Catch exception1 As Exception
-            exception = exception1
+        Catch ex As Exception
             MsgBox(Err.Description)
-            Return
         End Try
-        Return
     End Sub
 
     Private Sub gridQual_MouseDownEvent(ByVal sender As System.Object, ByVal e As AxFPSpread._DSpreadEvents_MouseDownEvent) Handles gridQual.MouseDownEvent
@@ -184,7 +174,6 @@ Public Class frmLecQualifications1
     End Sub
 
     Public Sub PrintAll(ByVal value As Short)
-        Dim lPrint As Object
         Dim lRow As Short
         Dim lRow1 As Short
         For lRow = 1 To 2
@@ -193,11 +182,9 @@ Public Class frmLecQualifications1
         Next lRow
 
         If value = 1 Then
-            lPrint = True
-            gridQual.PrintSheet(lPrint)
+            gridQual.PrintSheet(True)
         Else
-            lPrint = False
-            gridQual.PrintSheet(lPrint)
+            gridQual.PrintSheet(False)
         End If
 
         lRow = 0

@@ -139,7 +139,7 @@ Public Class frmLecQualifications2
     Private Function SaveLecturerQualifications() As Boolean
         Try
             Dim x As Short
-            Dim y, yes As Object
+            Dim y As Object
             Dim vTradeDescription, vWorkplaceExperience As Object
             Dim vQualificationcode As Short
             Dim vTradeGroup As Short
@@ -165,7 +165,7 @@ Public Class frmLecQualifications2
 
             'check if user noted workplace experience but didn't add workplace experience category code (vWorkplaceExperience).
             'If this is the case then warn user to supply this information.
-            y = Nothing : yes = Nothing : vWorkplaceExperience = Nothing
+            y = Nothing : vWorkplaceExperience = Nothing
             gridQual.GetText(3, 14, y)
             gridQual.GetText(3, 29, vWorkplaceExperience)
             If y = "1" Then

@@ -98,10 +98,6 @@ Public Class frmMainMenu
     Private Sub cmdContinue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdContinue.Click
         If Not Validation() Then Exit Sub
         Try
-            Dim intRightstemp As Short
-            Dim intSeqnotemp As Short
-            Dim strcampus As String
-
             rs = New ADODB.Recordset()
             ' A general information row for this campus and survey year means the site is already
             ' recorded. In that case nothing is changed and the menus stay locked.
@@ -111,16 +107,6 @@ Public Class frmMainMenu
                 rs.Close()
             Else
                 rs.Close()
-                intRightstemp = GetItemData(cboProvince, cboProvince.SelectedIndex)
-                If optHO.Checked = True Then
-                    ' Site type 1 is the central office and 2 is a campus. The list queries and
-                    ' GetSite use the same mapping.
-                    intSeqnotemp = 1
-                Else
-                    intSeqnotemp = 2
-                End If
-                strcampus = cboCampus.Text
-
                 ' Stamps every existing general information row for this campus with the current
                 ' survey year. The check above has already shown there is no row for that year.
                 cn.Execute("Update tbl_generalinformation set surveyyear = '" & gYear.ToString & "' where campusemisnumber = " & Val(txtCamEmis.Text))

@@ -123,7 +123,6 @@ Public Class frmPage12_1
         vcode = 0
         Dim vlength As Integer
         Dim vNQF As Short
-        Dim gridfocus As String
         Dim rowno As Integer
         Dim colno As Integer
 
@@ -176,12 +175,11 @@ Public Class frmPage12_1
                 'Redeclare for 2007.v4
                 Dim gridcheck As Object = Nothing
                 gridPage12_2.GetText(3, k, gridcheck)
-                gridfocus = vname
 
                 If gridcheck Is Nothing OrElse String.IsNullOrEmpty(gridcheck) Then
 
                     With gridPage12_2
-                        vlength = gridfocus.Length
+                        vlength = vname.Length
                         ' Titles longer than 67 characters get a taller row.
                         ' GetQualificationEnrolled uses the same threshold, so rows look the same
                         ' after a reload.

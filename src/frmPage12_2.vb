@@ -73,8 +73,6 @@ Public Class frmPage12_2
     End Sub
 
     Private Sub cmdSave_KeyDown(sender As Object, e As KeyEventArgs) Handles cmdSave.KeyDown
-        Dim KeyCode As Int16 = CShort(e.KeyCode)
-        Dim Shift As Int16 = e.KeyData \ &H10000
         cmdSave.BackColor = Color.Yellow
     End Sub
 
@@ -173,11 +171,9 @@ Public Class frmPage12_2
     End Sub
 
     Sub PrintAll(ByVal value As Int16)
-        Dim ctr As Int16
         For i As Int16 = 1 To 2
             gridPage12_1.Row = i : gridPage12_1.RowHidden = False
         Next
-        ctr = 0
 
         If value = 1 Then
             gridPage12_1.PrintSheet(True)
@@ -187,8 +183,6 @@ Public Class frmPage12_2
 
             gridPage12_1.PrintSheet()
         End If
-
-        ctr = 0
 
         ' The heading rows are hidden again after printing.
         For i As Int16 = 1 To 2

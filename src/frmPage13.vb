@@ -84,7 +84,7 @@ Public Class frmPage13
   Private Sub SaveBoarders()
     'student boarders
     Dim male, female As Integer
-    Dim CountryName, State As String
+    Dim CountryName As String
     Dim provCD As Int16
     Dim CountryCD As String
     Dim row As Int16

@@ -153,12 +153,12 @@ Public Class frmPage2
     End Sub
     Private Sub SavePage()
 
-        Dim vCollege, vCampus, vGISLong, vGISLat, vsetacode, vCPhysBuild, vCPhysStr, vCPhysCity, vCPhysCode, vCPhysArea, vCPhonNo, vCEmail, vCPcode, vCpostArea As Object
+        Dim vCollege, vCampus, vGISLong, vGISLat, vCPhysBuild, vCPhysStr, vCPhysCity, vCPhysCode, vCPhysArea, vCPhonNo, vCEmail, vCPcode, vCpostArea As Object
         Dim vCFaxNo, vCwebsite, vCMisMgr, vCMisPhoneNo, vCMisFaxNo, vCMisEmail, vYear, vCMISMGrsysttemcode, vCMISMGRCProg, vCMISMGRother, vMisMrgrName As Object
         Dim vMunicipalArea, vCellphone, vMisManager As Object
 
-        Dim vansq7, vansq8, vansq9, vcode1, vcode2 As Object
-        Dim vans4, vans5, ans As Object
+        Dim vansq7, vansq8, vansq9 As Object
+        Dim vans5, ans As Object
         vCollege = Nothing
         vCampus = Nothing
         vCPcode = Nothing

@@ -3,7 +3,6 @@ Public Class frmPage6_1
     Private rs As ADODB.Recordset
 
     Sub frmPage6_1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim cno As String
         Try
             Dim i As Int16
             Me.Text = Formcaption("STUDENT ENROLMENT")
@@ -28,7 +27,7 @@ Public Class frmPage6_1
             Checktotals()
             gridPage6_2.Height = 562
         Catch ex As Exception
-            cno = "frmPage3" : ErrorMessage(cno, Err.Description, "GetPage Routine", Err.Number)
+            ErrorMessage("frmPage3", Err.Description, "GetPage Routine", Err.Number)
         End Try
     End Sub
     Private Sub cmdMenu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdMenu.Click
@@ -65,7 +64,7 @@ Public Class frmPage6_1
         Try
             PrintAll(1)
         Catch ex As Exception
-            Dim cno As String : cno = "frmPage6" : ErrorMessage(cno, Err.Description, "Print Routine", Err.Number)
+            ErrorMessage("frmPage6", Err.Description, "Print Routine", Err.Number)
         End Try
     End Sub
 
@@ -88,7 +87,7 @@ Public Class frmPage6_1
             Save191(6, 28, 33, 27)
             cmdSave.BackColor = SystemColors.Control
         Catch ex As Exception
-            Dim cno As String = "frmPage6_1" : ErrorMessage(cno, Err.Description, "SavePage Routine", Err.Number)
+            ErrorMessage("frmPage6_1", Err.Description, "SavePage Routine", Err.Number)
         End Try
 
     End Sub
@@ -100,7 +99,6 @@ Public Class frmPage6_1
     ''' </summary>
     Private Sub Save191(ByRef n As Int16, ByRef valRowStart As Int16, ByRef valRowEnd As Int16, ByRef rowSubtract As Int16)
         Dim qty As Object
-        Dim schVal As Int16
         Dim i As Int16
         Dim gender As Int16
         Dim MainCol As Int16 'Population Group
@@ -111,7 +109,6 @@ Public Class frmPage6_1
         cn.Execute("Delete * from tbl_StudentPopulationGroup191 where collegeemisnumber = " & gCollegeEMIS & " and campusemisnumber = " & gCampusEMIS & " and surveyyear = " & gYear & " and programmeregistrationtypeCd = " & n & "")
         For MainCol = 3 To 12
             For row = valRowStart To valRowEnd
-                schVal = n
                 i = row - rowSubtract
                 qty = Nothing
                 ' Columns alternate gender 1 then gender 2, and each pair is one population group.
@@ -133,7 +130,7 @@ Public Class frmPage6_1
                 ' Empty and zero cells write no row, so Get191 leaves those cells blank on reload.
                 If qty Is Nothing = False Then
                     If Val(qty) <> 0 Then
-                        cn.Execute("Insert into tbl_StudentPopulationGroup191(CollegeEmisNumber,CampusEmisnumber,ProgrammeRegistrationTypeCD,VocationalField191CD,PopulationGroupCD,GenderCD,SurveyYear,Quantity)VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & schVal & "," & i & "," & SubCol & "," & gender & "," & gYear & "," & Val(qty) & ")")
+                        cn.Execute("Insert into tbl_StudentPopulationGroup191(CollegeEmisNumber,CampusEmisnumber,ProgrammeRegistrationTypeCD,VocationalField191CD,PopulationGroupCD,GenderCD,SurveyYear,Quantity)VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & n & "," & i & "," & SubCol & "," & gender & "," & gYear & "," & Val(qty) & ")")
                     End If
                 End If
             Next

@@ -92,7 +92,6 @@ Public Class frmPage8
         ' which gives group 3, gender 2. Column 6 is programme 1 and column 24 is programme 19.
         For row = 3 To 12 ' The rows in the spread
             For col As Short = 6 To 24
-                Dim course As Short = n
                 Dim pg As Short
                 Dim pop As Short = col - 5
                 Select Case row - 3
@@ -119,7 +118,7 @@ Public Class frmPage8
                 ' Blank and zero cells store no row, so they load back as blank.
                 If v IsNot Nothing Then
                     If Val(v) <> 0 Then
-                        cn.Execute("Insert into tbl_StudentPopulationGroupNCV(CollegeEmisNumber,CampusEmisnumber,ProgrammeRegistrationTypeCD,programmeNCVCD,PopulationGroupCD,GenderCD,SurveyYear,Quantity)VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & course & "," & pop & "," & mins & "," & pg & "," & gYear & "," & Val(v) & ")")
+                        cn.Execute("Insert into tbl_StudentPopulationGroupNCV(CollegeEmisNumber,CampusEmisnumber,ProgrammeRegistrationTypeCD,programmeNCVCD,PopulationGroupCD,GenderCD,SurveyYear,Quantity)VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & n & "," & pop & "," & mins & "," & pg & "," & gYear & "," & Val(v) & ")")
                     End If
                 End If
             Next
@@ -187,7 +186,6 @@ Public Class frmPage8
             gridNCV.RowHidden = False
         Next k
         PrintGrid(gridNCV)
-        Dim m As Short = 0
 
         For k = 1 To 2
             gridNCV.Row = k

@@ -85,7 +85,7 @@ Public Class frmPage9
     ''' the rows inserted so far.
     ''' </summary>
     Private Sub SaveNCV(ByRef n As Int16)
-        Dim c, i, p, pgrp, gender, popGrp As Int16
+        Dim c, i, pgrp, gender, popGrp As Int16
 
         'delete tbl_pop
         cn.Execute("Delete * from tbl_StudentPopulationGroupNCV where collegeemisnumber = " & gCollegeEMIS & " and campusemisnumber = " & gCampusEMIS & " and surveyyear = " & gYear & " and programmeregistrationtypeCd = " & n)
@@ -93,7 +93,6 @@ Public Class frmPage9
             For i = 6 To 24
                 Dim codeValue As Object
 
-                p = n
                 ' Rows 6 to 24 hold programme codes 1 to 19. For example, row 6 is code 1.
                 pgrp = (i - 6) + 1
 
@@ -126,7 +125,7 @@ Public Class frmPage9
                     If Val(codeValue) <> 0 Then
                         'insert
                         cn.Execute("Insert into tbl_StudentPopulationGroupNCV(CollegeEmisNumber,CampusEmisnumber,ProgrammeRegistrationTypeCD,programmeNCVCD,PopulationGroupCD,GenderCD,SurveyYear,Quantity)" & _
-                                   "VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & p & "," & pgrp & "," & popGrp & "," & gender & "," & gYear & "," & Val(codeValue) & ")")
+                                   "VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & n & "," & pgrp & "," & popGrp & "," & gender & "," & gYear & "," & Val(codeValue) & ")")
 
                     End If
 

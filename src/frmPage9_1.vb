@@ -77,11 +77,9 @@ Public Class frmPage9_1
         ' All rows for this college, campus, year and registration type are removed first, so the
         ' inserts below replace the whole set and a cell cleared to zero leaves no stale row.
         cn.Execute("Delete * from tbl_StudentPopulationGroupNCV where collegeemisnumber = " & gCollegeEMIS & " and campusemisnumber = " & gCampusEMIS & " and surveyyear = " & gYear & " and programmeregistrationtypeCd = " & n)
-        Dim ProgType As Short
 
         For row As Short = 3 To 12
             For col As Short = 6 To 24
-                ProgType = n
                 ' Columns 6 to 24 map to programme codes 1 to 19.
                 Dim v As Short = col - 5
                 Dim N1 As Short
@@ -115,7 +113,7 @@ Public Class frmPage9_1
                 If Not q Is Nothing Then
                     ' Blank and zero cells are not stored, so on reload they stay empty.
                     If Val(q) <> 0 Then
-                        cn.Execute("Insert into tbl_StudentPopulationGroupNCV(CollegeEmisNumber,CampusEmisnumber,ProgrammeRegistrationTypeCD,programmeNCVCD,PopulationGroupCD,GenderCD,SurveyYear,Quantity)VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & ProgType & "," & v & "," & N2 & "," & N1 & "," & gYear & "," & Val(q) & ")")
+                        cn.Execute("Insert into tbl_StudentPopulationGroupNCV(CollegeEmisNumber,CampusEmisnumber,ProgrammeRegistrationTypeCD,programmeNCVCD,PopulationGroupCD,GenderCD,SurveyYear,Quantity)VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & n & "," & v & "," & N2 & "," & N1 & "," & gYear & "," & Val(q) & ")")
                     End If
                 End If
             Next col

@@ -80,8 +80,7 @@ Public Class frmSelectCollege
         gridcollege.GetText(2, n, col)
         gridcollege.GetText(4, n, camp)
         If camp Is Nothing OrElse String.IsNullOrEmpty(camp) Or camp Is Nothing OrElse String.IsNullOrEmpty(col) Then
-            Dim msgline As String = "Please select a college or campus to continue"
-            UserMessage(msgline)
+            UserMessage("Please select a college or campus to continue")
         Else
             ' CDbl throws if the grid text is not numeric.
             gCampusEMIS = CDbl(camp)

@@ -38,9 +38,7 @@ Public Class frmSelectDatabase
             ' With no databases listed the check is undone at once. That re-runs this handler's
             ' Unchecked branch, which disables the list and enables txtpath.
             If lstFiles.Items.Count = 0 Then
-                Dim vmessage As String
-                vmessage = "You have no existing databases on this computer."
-                UserMessage(vmessage)
+                UserMessage("You have no existing databases on this computer.")
                 chkExisting.CheckState = CheckState.Unchecked
             End If
         ElseIf chkExisting.CheckState = CheckState.Unchecked Then
@@ -137,9 +135,7 @@ Public Class frmSelectDatabase
             ' empty.
             If txtpath.Text Is Nothing Or Not String.IsNullOrEmpty(txtpath.Text) Then
                 If Not Testdatabase() Then
-                    Dim vmessage As String
-                    vmessage = "The database you have selected is not the correct database."
-                    UserMessage(vmessage)
+                    UserMessage("The database you have selected is not the correct database.")
                     txtpath.Text = ""
                     vpath = ""
                     Exit Sub
@@ -168,9 +164,7 @@ Public Class frmSelectDatabase
                 ' instead.
                 If Not CheckHighlighted() Then
                     If Not txtpath.Text Is Nothing And String.IsNullOrEmpty(txtpath.Text) Then
-                        Dim vmessage As String
-                        vmessage = "Please select a database."
-                        UserMessage(vmessage)
+                        UserMessage("Please select a database.")
                         Exit Sub
                     Else
                         vpath = txtpath.Text
@@ -184,9 +178,7 @@ Public Class frmSelectDatabase
 
                 OpenCon()
                 If Not Testdatabase() Then
-                    Dim vmessage As String
-                    vmessage = "The database you have selected is not an TVET database or it no longer exists."
-                    UserMessage(vmessage)
+                    UserMessage("The database you have selected is not an TVET database or it no longer exists.")
                     vpath = ""
                     Exit Sub
                 End If
@@ -206,9 +198,7 @@ Public Class frmSelectDatabase
             ' Reached by the network option too. An empty path stops here, before anything is
             ' written to the registry.
             If vpath Is Nothing Or String.IsNullOrEmpty(vpath) Then
-                Dim vmessage As String
-                vmessage = "Please select a database to continue."
-                UserMessage(vmessage)
+                UserMessage("Please select a database to continue.")
                 Exit Sub
             End If
             closingFlag = False

@@ -90,7 +90,7 @@ Public Class frmSelectEducator
     End Sub
 
     Private Sub cmdDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDelete.Click
-        Dim mssg, vstudrecord As String
+        Dim mssg As String
         Try
 
             vIDNumber = SelectedIdNum()
@@ -268,9 +268,8 @@ Public Class frmSelectEducator
         Return vSelectedId
     End Function
     Public Sub GetEducators()
-        Dim vresult As Int16, trow As Int16, count As Integer
-        Dim vname As Object, vYear As Integer
-        Dim vSurname As Object, vEduid As String
+        Dim trow As Int16, count As Integer
+        Dim vname As Object
         Dim rs2 As ADODB.Recordset
 
         Try
@@ -315,8 +314,7 @@ Public Class frmSelectEducator
 
             End While
         Catch ex As Exception
-            Dim str As String = "frmSelectSchool"
-            ErrorMessage(str, Err.Description, "Load Schools Routine", Err.Number)
+            ErrorMessage("frmSelectSchool", Err.Description, "Load Schools Routine", Err.Number)
         End Try
 
     End Sub
