@@ -12,10 +12,10 @@ Public Class frmAnnexure4
         Dim j As Short
 
         ' Column 2, row 6 is the first count cell: data rows run 6 to 37.
-        gridQual.setActiveCell(2, 6)
+        gridQual.SetActiveCell(2, 6)
 
-        gridQual.setText(1, 1, "EMIS NUMBER: " & gCampusEMIS)
-        gridQual.setText(1, 2, "Annexure A")
+        gridQual.SetText(1, 1, "EMIS NUMBER: " & gCampusEMIS)
+        gridQual.SetText(1, 2, "Annexure A")
 
         For j = 1 To 2
             gridQual.Row = j
@@ -117,9 +117,9 @@ Public Class frmAnnexure4
         ' Columns 1/2 and 4/5 each hold a country name and its count.
         For i = 6 To 37 Step 1
             nat = Nothing
-            Call gridQual.getText(2, i, nat)
+            Call gridQual.GetText(2, i, nat)
             strValue = Nothing
-            Call gridQual.getText(1, i, strValue)
+            Call gridQual.GetText(1, i, strValue)
             ' Only the nationality whose name equals the grid text matches. Single quotes are
             ' doubled to keep the SQL literal intact.
             rst.Open("select id from lst_Nationality where Country = '" & Replace(CStr(strValue), "'", "''") & "'", cn)
@@ -132,9 +132,9 @@ Public Class frmAnnexure4
             Loop
             'Code For South Africans
             nat = Nothing
-            Call gridQual.getText(5, i, nat)
+            Call gridQual.GetText(5, i, nat)
             strValue = Nothing
-            Call gridQual.getText(4, i, strValue)
+            Call gridQual.GetText(4, i, strValue)
             rst1.Open("select id from lst_Nationality where Country = '" & Replace(CStr(strValue), "'", "''") & "'", cn)
             Do While rst1.EOF = False
                 strNatPrevYear = rst1.Fields("ID").Value
@@ -176,7 +176,7 @@ Public Class frmAnnexure4
         rst2.Open("SELECT SUM(NumberOfStudents) FROM tbl_AnnexureA WHERE CollegeEmisNumber = " & gCollegeEMIS & " and CampusEMISnumber = " & gCampusEMIS & " and gYear = " & gYear, cn)
         ' The unaliased SUM column is read by the name Jet gives it, Expr1000. Adding an alias in
         ' the query changes that name.
-        total = rst2.Fields("Expr1000").value
+        total = rst2.Fields("Expr1000").Value
         frmProgressBar.Show()
         With frmProgressBar.ProgressBar1
             .Minimum = 0
@@ -190,12 +190,12 @@ Public Class frmAnnexure4
             rst.Open("Select Nationality, NumberOfStudents from tbl_AnnexureA WHERE CollegeEmisNumber = " & gCollegeEMIS & " and CampusEMISnumber = " & gCampusEMIS & " and gYear = " & gYear, cn)
 
             nat = Nothing
-            Call gridQual.getText(1, i, nat)
+            Call gridQual.GetText(1, i, nat)
 
             Do While rst.EOF = False
 
-                countryNat = rst.Fields("Nationality").value
-                strNatPrevYear = rst.Fields("NumberOfStudents").value
+                countryNat = rst.Fields("Nationality").Value
+                strNatPrevYear = rst.Fields("NumberOfStudents").Value
 
                 rst1.Open("select Country from lst_Nationality where ID = " & countryNat, cn)
 
@@ -222,12 +222,12 @@ Public Class frmAnnexure4
             rst.Open("Select Nationality, NumberOfStudents from tbl_AnnexureA WHERE CollegeEmisNumber = " & gCollegeEMIS & " and CampusEMISnumber = " & gCampusEMIS & " and gYear = " & gYear, cn)
 
             nat = Nothing
-            Call gridQual.getText(4, i, nat)
+            Call gridQual.GetText(4, i, nat)
 
             Do While rst.EOF = False
 
-                countryNat = rst.Fields("Nationality").value
-                strNatPrevYear = rst.Fields("NumberOfStudents").value
+                countryNat = rst.Fields("Nationality").Value
+                strNatPrevYear = rst.Fields("NumberOfStudents").Value
 
                 rst1.Open("select Country from lst_Nationality where ID = " & countryNat, cn)
 
@@ -279,7 +279,7 @@ Public Class frmAnnexure4
         End If
         gridQual.SetText(5, 38, SouthTotal)
         rst.Close()
-        Call gridQual.getText(5, 32, number)
+        Call gridQual.GetText(5, 32, number)
 
         ' Red, and so an audit query, when the two global totals do not add up to the table sum,
         ' or when the count in cell (5, 32) differs from gTotalSouthAfricans.

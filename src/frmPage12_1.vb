@@ -96,26 +96,26 @@ Public Class frmPage12_1
     Private Sub cmdMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdMenu.Click
 
         'If its not saved, Save First
-        Closingflag = False
-        ' Closingflag stays False while this form closes to navigate, so FormClosed does not end
+        closingFlag = False
+        ' closingFlag stays False while this form closes to navigate, so FormClosed does not end
         ' the application. It is set back to True afterwards so the close box still exits.
         If CheckSaveButton(cmdSave, Me) Then
             frmMainMenu.EditMode = "Edit"
             frmMainMenu.Show()
             Me.Close()
         End If
-        Closingflag = True
+        closingFlag = True
     End Sub
     Private Sub cmdNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNext.Click
 
-        Closingflag = False
+        closingFlag = False
         If CheckSaveButton(cmdSave, Me) Then
             'Show the next page
             frmPage12_2.Show()
             'Close the current form
             Me.Close()
         End If
-        Closingflag = True
+        closingFlag = True
     End Sub
     Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
         Dim vname As String = ""
@@ -269,14 +269,14 @@ Public Class frmPage12_1
     End Sub
     Private Sub cmdPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrevious.Click
 
-        Closingflag = False
+        closingFlag = False
         If CheckSaveButton(cmdSave, Me) Then
             'Show the previous page
             frmOtherProgrammes.Show()
             'Close the current form
             Me.Close()
         End If
-        Closingflag = True
+        closingFlag = True
     End Sub
     Private Sub cmdPrintPage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrintPage.Click
         Try
@@ -525,7 +525,7 @@ Public Class frmPage12_1
     Private Overloads Sub frmPage12_1_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
 
         'If it is supposed to close then end the program (Terminate all forms)
-        If closingflag Then
+        If closingFlag Then
             Application.Exit()
         End If
 
