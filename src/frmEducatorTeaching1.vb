@@ -132,9 +132,9 @@ Public Class frmEducatorTeaching1
         ' A code search matches the start of the code. A name search matches text anywhere in the
         ' description.
         If optCode.Checked Then 'code
-            rss.Open("Select subjectCode,subjectid,description,programme from lst_Subject where subjectcode like  '" & safesql(txtsearch.Text) & "%'", cn, 3, -1)
+            rss.Open("Select subjectCode,subjectid,description,programme from lst_Subject where subjectcode like  '" & safesql(txtsearch.Text) & "%'", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockUnspecified)
         Else 'name
-            rss.Open("Select subjectCode,subjectid,description,programme from lst_Subject where description like  '%" & safesql(txtsearch.Text) & "%'", cn, 3, -1)
+            rss.Open("Select subjectCode,subjectid,description,programme from lst_Subject where description like  '%" & safesql(txtsearch.Text) & "%'", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockUnspecified)
         End If
         ' The list is cleared even when nothing is found, so an empty result leaves no old matches
         ' behind.
@@ -215,7 +215,7 @@ Public Class frmEducatorTeaching1
         rs = New Recordset
         ' Unlike cmdGo, this does not set SelectedIndex, so loading a type adds nothing to the
         ' grid until the user picks an item.
-        rs.Open("Select * from lst_subject where programme = '" & subjectType & "' order by programme,description", cn, , )
+        rs.Open("Select * from lst_subject where programme = '" & subjectType & "' order by programme,description", cn)
         Do While rs.EOF = False
 
             cboSubject.Items.Add(New VB6.ListBoxItem(rs.Fields("subjectcode").Value & " " & rs.Fields("description").Value & " " & rs.Fields("programme").Value, CInt(rs.Fields("subjectid").Value)))
@@ -302,7 +302,7 @@ Public Class frmEducatorTeaching1
                 " tbl_LecturerQualificationSubject.TeachingExperience, tbl_LecturerQualificationSubject.TrainingYears, " & _
                 " lst_Subject.Description,lst_Subject.programme FROM lst_Subject " & _
                 " INNER JOIN tbl_LecturerQualificationSubject ON lst_Subject.SubjectCode = tbl_LecturerQualificationSubject.SubjectCode " & _
-                " Where collegeemisnumber = " & modGeneral.gCollegeEMIS & " and campusemisnumber = " & gCampusEMIS & " and surveyyear = " & gYear & " and IDnumber = '" & Replace(vedid, "'", "''") & "'", cn, , )
+                " Where collegeemisnumber = " & modGeneral.gCollegeEMIS & " and campusemisnumber = " & gCampusEMIS & " and surveyyear = " & gYear & " and IDnumber = '" & Replace(vedid, "'", "''") & "'", cn)
         ' i goes from 1 to 3 here and is raised before each write, so the first record lands on
         ' row 4.
         i = i + 2
@@ -322,7 +322,7 @@ Public Class frmEducatorTeaching1
     End Sub
     Private Function GetsubjectCode(ByRef vid As Integer) As String
         rs = New Recordset
-        rs.Open("Select subjectcode from lst_subject where subjectid =" & vid, cn, , )
+        rs.Open("Select subjectcode from lst_subject where subjectid =" & vid, cn)
         If Not rs.EOF Then
             GetsubjectCode = rs.Fields("subjectcode").Value
         Else

@@ -71,7 +71,7 @@ Public Class frmPage13
       SaveBoarders()
       ' This returns Save to the system button colour once the save has run. Yellow marks
       ' unsaved edits, which CheckSaveButton checks before the page is left.
-      cmdSave.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+      cmdSave.BackColor = System.Drawing.SystemColors.Control
     Catch ex As Exception
       ErrorMessage("frmPage13", Err.Description, "SavePage Routine", Err.Number)
     End Try

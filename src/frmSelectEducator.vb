@@ -278,9 +278,9 @@ Public Class frmSelectEducator
 
             rs = New ADODB.Recordset
             rs2 = New ADODB.Recordset
-            ' Cursor type 3 (adOpenStatic) is needed for RecordCount to give the real row count,
-            ' which sizes the grid.
-            rs.Open("Select IDNumber,Initials,Surname,PersalNo,employeenumber from tbl_staffdetail where collegeEmisNumber =" & gCollegeEMIS & " and campusemisnumber = " & gCampusEMIS & " order by surname", cn, 3, -1)
+            ' A static cursor is needed for RecordCount to give the real row count, which sizes
+            ' the grid.
+            rs.Open("Select IDNumber,Initials,Surname,PersalNo,employeenumber from tbl_staffdetail where collegeEmisNumber =" & gCollegeEMIS & " and campusemisnumber = " & gCampusEMIS & " order by surname", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockUnspecified)
             txtNumber.Text = rs.RecordCount
             count = 0
 
@@ -296,7 +296,7 @@ Public Class frmSelectEducator
             rs.Close()
             ' This is the same query with the same surname order, so the rows fill in the order
             ' that was counted.
-            rs2.Open("Select IDNumber,Initials,Surname,PersalNo,employeenumber from tbl_staffdetail where collegeEmisNumber =" & gCollegeEMIS & " and campusemisnumber = " & gCampusEMIS & " order by surname", cn, 3, -1)
+            rs2.Open("Select IDNumber,Initials,Surname,PersalNo,employeenumber from tbl_staffdetail where collegeEmisNumber =" & gCollegeEMIS & " and campusemisnumber = " & gCampusEMIS & " order by surname", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockUnspecified)
             While rs2.EOF = False
 
                 ' Column 1 shows the surname, two spaces, then the initials. Columns 2 to 4 hold
