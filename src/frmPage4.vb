@@ -112,11 +112,11 @@ Public Class frmPage4
         Dim col As Int16
         Dim row As Int16
         Dim quantity
-        Dim Remuneration As Int16
-        Dim Duration As Int16
-        Dim app As Int16
+        Dim staffCategory As Int16
+        Dim appointment As Int16
         Dim gender As Int16
-        Dim replacement As Int16
+        Dim remuneration As Int16
+        Dim duration As Int16
 
         'First delete existing rows
         cn.Execute("Delete * from tbl_StaffCount where collegeemisnumber = " & gCollegeEMIS & " and campusemisnumber = " & gCampusEMIS & " and surveyyear = " & CInt(gYear))
@@ -126,44 +126,44 @@ Public Class frmPage4
 
             For col = 4 To 11
 
-                'Remuneration category
+                'Staff category and gender
 
                 Select Case row - 4
                     Case 0, 1
-                        Remuneration = 1
-                        If row = 4 Then app = 1
-                        If row = 5 Then app = 2
+                        staffCategory = 1
+                        If row = 4 Then gender = 1
+                        If row = 5 Then gender = 2
                     Case 2, 3
-                        Remuneration = 2
-                        If row = 6 Then app = 1
-                        If row = 7 Then app = 2
+                        staffCategory = 2
+                        If row = 6 Then gender = 1
+                        If row = 7 Then gender = 2
                     Case 4, 5
-                        Remuneration = 3
-                        If row = 8 Then app = 1
-                        If row = 9 Then app = 2
+                        staffCategory = 3
+                        If row = 8 Then gender = 1
+                        If row = 9 Then gender = 2
                 End Select
 
                 'Select appointment nature
                 Select Case col - 4
                     Case 0, 2, 4, 6
-                        Duration = 1
+                        appointment = 1
                     Case 1, 3, 5, 7
-                        Duration = 2
+                        appointment = 2
                 End Select
-                'select Replacement
+                'select duration
                 Select Case col - 4
                     Case 0, 1, 4, 5
-                        replacement = 1
+                        duration = 1
                     Case 2, 3, 6, 7
-                        replacement = 2
+                        duration = 2
                 End Select
 
-                'col represents Gender
+                'col represents remuneration
                 Select Case col - 4
                     Case 0, 1, 2, 3
-                        gender = 1
+                        remuneration = 1
                     Case 4, 5, 6, 7
-                        gender = 2
+                        remuneration = 2
                 End Select
 
                 ' Reset for every cell so the Nothing test reflects only the cell just read.
@@ -174,9 +174,7 @@ Public Class frmPage4
                 If quantity IsNot Nothing Then
                     ' Empty and zero cells both produce no row, so on reload they stay blank.
                     If Val(quantity) <> 0 Then
-                        ' The column list and the value list pair up by position only, so
-                        ' reordering one without the other writes codes into different fields.
-                        cn.Execute("Insert into tbl_StaffCount(CollegeEmisNumber,CampusEmisnumber,StaffcategoryCD,GenderCD,RemunerationCD,DurationCD,AppointmentnatureCD,surveyyear,quantity)VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & Remuneration & "," & app & "," & gender & "," & replacement & "," & Duration & "," & gYear & "," & Val(quantity) & ")")
+                        cn.Execute("Insert into tbl_StaffCount(CollegeEmisNumber,CampusEmisnumber,StaffcategoryCD,GenderCD,RemunerationCD,DurationCD,AppointmentnatureCD,surveyyear,quantity)VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & staffCategory & "," & gender & "," & remuneration & "," & duration & "," & appointment & "," & gYear & "," & Val(quantity) & ")")
                     End If
                 End If
 
@@ -233,42 +231,42 @@ Public Class frmPage4
     Private Sub GetStaffData()
         rs = New ADODB.Recordset
 
-        Dim rowname As Int16
         Dim colname As Int16
+        Dim rowname As Int16
 
         rs.Open("Select * from tbl_staffcount where collegeemisnumber = " & gCollegeEMIS & " and campusemisnumber = " & gCampusEMIS & " and surveyyear = " & CInt(gYear), cn)
 
         'Loop through database values
         Do While Not rs.EOF
-            'column
+            'row
             Select Case rs.Fields("staffcategoryCD").Value
                 Case 1
-                    If rs.Fields("genderCd").Value = 1 Then colname = 4
-                    If rs.Fields("genderCd").Value = 2 Then colname = 5
+                    If rs.Fields("genderCd").Value = 1 Then rowname = 4
+                    If rs.Fields("genderCd").Value = 2 Then rowname = 5
                 Case 2
-                    If rs.Fields("genderCd").Value = 1 Then colname = 6
-                    If rs.Fields("genderCd").Value = 2 Then colname = 7
+                    If rs.Fields("genderCd").Value = 1 Then rowname = 6
+                    If rs.Fields("genderCd").Value = 2 Then rowname = 7
                 Case 3
-                    If rs.Fields("genderCd").Value = 1 Then colname = 8
-                    If rs.Fields("genderCd").Value = 2 Then colname = 9
+                    If rs.Fields("genderCd").Value = 1 Then rowname = 8
+                    If rs.Fields("genderCd").Value = 2 Then rowname = 9
             End Select
-            'row
+            'column
             Select Case rs.Fields("remunerationCD").Value
                 Case 1 'Governmnet
                     Select Case rs.Fields("DurationCD").Value
                         Case 1 'full
                             Select Case rs.Fields("appointmentnaturecd").Value
                                 Case 1
-                                    rowname = 4
+                                    colname = 4
                                 Case 2
-                                    rowname = 5
+                                    colname = 5
                             End Select
                         Case 2 'part
                             Select Case rs.Fields("appointmentnaturecd").Value
                                 Case 1
-                                    rowname = 6
+                                    colname = 6
                                 Case 2
-                                    rowname = 7
+                                    colname = 7
                             End Select
                     End Select
                 Case 2 'private
@@ -276,16 +274,16 @@ Public Class frmPage4
                         Case 1 'full
                             Select Case rs.Fields("appointmentnaturecd").Value
                                 Case 1
-                                    rowname = 8
+                                    colname = 8
                                 Case 2
-                                    rowname = 9
+                                    colname = 9
                             End Select
                         Case 2 'part
                             Select Case rs.Fields("appointmentnaturecd").Value
                                 Case 1
-                                    rowname = 10
+                                    colname = 10
                                 Case 2
-                                    rowname = 11
+                                    colname = 11
                             End Select
                     End Select
 
@@ -293,7 +291,7 @@ Public Class frmPage4
 
             ' A record whose codes match no case keeps rowname and colname from the previous
             ' record, or 0 for the first record.
-            Me.gridPage4_2.SetText(rowname, colname, rs.Fields("quantity").Value)
+            Me.gridPage4_2.SetText(colname, rowname, rs.Fields("quantity").Value)
 
             rs.MoveNext()
         Loop
@@ -304,26 +302,26 @@ Public Class frmPage4
     Private Sub GetDegreeData()
         rs = New ADODB.Recordset
 
-        Dim rowname As Int16
         Dim colname As Int16
+        Dim rowname As Int16
 
         rs.Open("Select * from tbl_lecturestaff where collegeemisnumber = " & gCollegeEMIS & " and campusemisnumber = " & gCampusEMIS & " and surveyyear = " & CInt(gYear), cn)
 
         'Loop through database values
         Do While Not rs.EOF
-            'row
+            'column
             Select Case rs.Fields("remunerationCD").Value
                 Case 1
-                    If rs.Fields("genderCd").Value = 1 Then rowname = 3
-                    If rs.Fields("genderCd").Value = 2 Then rowname = 4
+                    If rs.Fields("genderCd").Value = 1 Then colname = 3
+                    If rs.Fields("genderCd").Value = 2 Then colname = 4
                 Case 2
-                    If rs.Fields("genderCd").Value = 1 Then rowname = 5
-                    If rs.Fields("genderCd").Value = 2 Then rowname = 6
+                    If rs.Fields("genderCd").Value = 1 Then colname = 5
+                    If rs.Fields("genderCd").Value = 2 Then colname = 6
             End Select
-            'column
-            colname = Val(rs.Fields("degreetypecd").Value) + 2
+            'row
+            rowname = Val(rs.Fields("degreetypecd").Value) + 2
 
-            Me.gridLectureStaff.SetText(rowname, colname, rs.Fields("quantity").Value)
+            Me.gridLectureStaff.SetText(colname, rowname, rs.Fields("quantity").Value)
 
             rs.MoveNext()
         Loop
@@ -354,7 +352,7 @@ Public Class frmPage4
 
         ' header for the printout
         Dim eminumber As String = "Campus EMIS NUMBER: " & gCampusEMIS & " "
-        Dim somename As String = "Staff Count Information"
+        Dim title As String = "Staff Count Information"
 
         Dim stringFont As New Font("Arial", 8)
         Dim stringBrushBlack As New SolidBrush(Color.Black)
@@ -369,7 +367,7 @@ Public Class frmPage4
 
         e.Graphics.DrawRectangle(BlackPen, x, y, width, height)
         e.Graphics.DrawString(eminumber, stringFont, stringBrushBlack, drawRect)
-        e.Graphics.DrawString(somename, stringFont, stringBrushBlack, drawRect1)
+        e.Graphics.DrawString(title, stringFont, stringBrushBlack, drawRect1)
         e.Graphics.DrawImage(Image, 20, 90, Image.Width, Image.Height)
     End Sub
 
