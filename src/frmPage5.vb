@@ -142,15 +142,15 @@ Public Class frmPage5
     End Sub
 
     ''' <summary>
-    ''' Writes three blocks of grid rows 3, 6 and 9. College columns 15 to 21 use codes 4 to 6, the
-    ''' university column 12 uses codes 1 to 3, and circuit columns 5 to 7 use codes 9 to 11. GetFTE
+    ''' Writes three blocks of grid columns 3, 6 and 9. College rows 15 to 21 use codes 4 to 6, the
+    ''' university row 12 uses codes 1 to 3, and circuit rows 5 to 7 use codes 9 to 11. GetFTE
     ''' reverses this mapping.
     ''' </summary>
     Private Sub SaveFTE()
 
         Dim sql As String
         Dim datavalue
-        Dim col, row, fieldcode As Int16
+        Dim row, col, fieldcode As Int16
         Dim group As Int16
 
         ' Replaces all rows for this college, campus and year. Only non-zero cells are inserted
@@ -158,25 +158,25 @@ Public Class frmPage5
         cn.Execute("Delete * from tbl_StudentFTE where collegeemisnumber = " & gCollegeEMIS & " and campusemisnumber = " & gCampusEMIS & " and surveyyear = " & gYear)
 
         'get the data
-        For row = 3 To 11
-            For col = 15 To 21
-                ' Only rows 3, 6 and 9 hold data; the rows between them are skipped.
-                If row <> 4 And row <> 5 And row <> 7 And row <> 8 And row <> 10 And row <> 11 Then
+        For col = 3 To 11
+            For row = 15 To 21
+                ' Only columns 3, 6 and 9 hold data; the columns between them are skipped.
+                If col <> 4 And col <> 5 And col <> 7 And col <> 8 And col <> 10 And col <> 11 Then
 
                     'get the Rows and Columns
 
-                    If row = 3 Then fieldcode = row + 1
-                    If row = 6 Then fieldcode = row - 1
-                    If row = 9 Then fieldcode = row - 3
+                    If col = 3 Then fieldcode = col + 1
+                    If col = 6 Then fieldcode = col - 1
+                    If col = 9 Then fieldcode = col - 3
 
-                    ' Example: column 15 is group 0 and column 21 is group 6.
-                    group = col - 15
+                    ' Example: row 15 is group 0 and row 21 is group 6.
+                    group = row - 15
 
                     ' Reset so that a value from an earlier cell cannot carry over if GetText
                     ' leaves it unset.
                     datavalue = Nothing
 
-                    gridFTE.GetText(row, col, datavalue)
+                    gridFTE.GetText(col, row, datavalue)
 
                     If Not datavalue Is Nothing Then
                         If Val(datavalue) <> 0 Then
@@ -189,26 +189,26 @@ Public Class frmPage5
                     End If
                 End If
 
-            Next col
-        Next row
+            Next row
+        Next col
 
         'now save university data
-        For row = 3 To 11
-            If row <> 4 And row <> 5 And row <> 7 And row <> 8 And row <> 10 And row <> 11 Then
+        For col = 3 To 11
+            If col <> 4 And col <> 5 And col <> 7 And col <> 8 And col <> 10 And col <> 11 Then
 
                 'get the Rows and Columns
 
-                If row = 3 Then fieldcode = row - 2
-                If row = 6 Then fieldcode = row - 4
-                If row = 9 Then fieldcode = row - 6
+                If col = 3 Then fieldcode = col - 2
+                If col = 6 Then fieldcode = col - 4
+                If col = 9 Then fieldcode = col - 6
 
-                ' GetFTE puts codes 1 to 3 in column 12 whatever the group, so this 5 is never
-                ' read back.
+                ' GetFTE puts codes 1 to 3 in row 12 whatever the group, so this 5 is never read
+                ' back.
                 group = 5
 
                 datavalue = Nothing
 
-                gridFTE.GetText(row, 12, datavalue)
+                gridFTE.GetText(col, 12, datavalue)
 
                 If Not datavalue Is Nothing Then
                     If Val(datavalue) <> 0 Then
@@ -220,26 +220,25 @@ Public Class frmPage5
                 End If
             End If
 
-        Next row
+        Next col
 
         'now save circuit data
-        For row = 3 To 11
-            For col = 5 To 7
-                If row <> 4 And row <> 5 And row <> 7 And row <> 8 And row <> 10 And row <> 11 Then
+        For col = 3 To 11
+            For row = 5 To 7
+                If col <> 4 And col <> 5 And col <> 7 And col <> 8 And col <> 10 And col <> 11 Then
 
                     'get the Rows and Columns
 
-                    If row = 3 Then fieldcode = row + 6
-                    If row = 6 Then fieldcode = row + 4
-                    If row = 9 Then fieldcode = row + 2
+                    If col = 3 Then fieldcode = col + 6
+                    If col = 6 Then fieldcode = col + 4
+                    If col = 9 Then fieldcode = col + 2
 
-                    ' Example: column 5 is stored as group 7, and GetFTE maps 7 - 2 back to column
-                    ' 5.
-                    group = col + 2
+                    ' Example: row 5 is stored as group 7, and GetFTE maps 7 - 2 back to row 5.
+                    group = row + 2
 
                     datavalue = Nothing
 
-                    gridFTE.GetText(row, col, datavalue)
+                    gridFTE.GetText(col, row, datavalue)
 
                     If Not datavalue Is Nothing Then
                         If Val(datavalue) <> 0 Then
@@ -251,16 +250,16 @@ Public Class frmPage5
                     End If
                 End If
 
-            Next col
-        Next row
+            Next row
+        Next col
     End Sub
 
     ''' <summary>
-    ''' Example: code 5 with VocationalFieldFTECD 3 goes to row 6, column 18.
+    ''' Example: code 5 with VocationalFieldFTECD 3 goes to column 6, row 18.
     ''' </summary>
     Private Sub GetFTE()
 
-        Dim col, row As Int16
+        Dim row, col As Int16
 
         rs = New Recordset
 
@@ -269,41 +268,41 @@ Public Class frmPage5
         While Not rs.EOF
             Select Case rs.Fields("programmeregistrationtypeCD").Value
                 Case 1
-                    col = 12
-                    row = rs.Fields("programmeregistrationtypeCD").Value + 2
-                    gridFTE.SetText(row, col, rs.Fields("quantity").Value)
+                    row = 12
+                    col = rs.Fields("programmeregistrationtypeCD").Value + 2
+                    gridFTE.SetText(col, row, rs.Fields("quantity").Value)
                 Case 2
-                    col = 12
-                    row = rs.Fields("programmeregistrationtypeCD").Value + 4
-                    gridFTE.SetText(row, col, rs.Fields("quantity").Value)
+                    row = 12
+                    col = rs.Fields("programmeregistrationtypeCD").Value + 4
+                    gridFTE.SetText(col, row, rs.Fields("quantity").Value)
                 Case 3
-                    col = 12
-                    row = rs.Fields("programmeregistrationtypeCD").Value + 6
-                    gridFTE.SetText(row, col, rs.Fields("quantity").Value)
+                    row = 12
+                    col = rs.Fields("programmeregistrationtypeCD").Value + 6
+                    gridFTE.SetText(col, row, rs.Fields("quantity").Value)
                 Case 4
-                    col = rs.Fields("VocationalFieldFTECD").Value + 15
-                    row = rs.Fields("programmeregistrationtypeCD").Value - 1
-                    gridFTE.SetText(row, col, rs.Fields("quantity").Value)
+                    row = rs.Fields("VocationalFieldFTECD").Value + 15
+                    col = rs.Fields("programmeregistrationtypeCD").Value - 1
+                    gridFTE.SetText(col, row, rs.Fields("quantity").Value)
                 Case 5
-                    col = rs.Fields("VocationalFieldFTECD").Value + 15
-                    row = rs.Fields("programmeregistrationtypeCD").Value + 1
-                    gridFTE.SetText(row, col, rs.Fields("quantity").Value)
+                    row = rs.Fields("VocationalFieldFTECD").Value + 15
+                    col = rs.Fields("programmeregistrationtypeCD").Value + 1
+                    gridFTE.SetText(col, row, rs.Fields("quantity").Value)
                 Case 6
-                    col = rs.Fields("VocationalFieldFTECD").Value + 15
-                    row = rs.Fields("programmeregistrationtypeCD").Value + 3
-                    gridFTE.SetText(row, col, rs.Fields("quantity").Value)
+                    row = rs.Fields("VocationalFieldFTECD").Value + 15
+                    col = rs.Fields("programmeregistrationtypeCD").Value + 3
+                    gridFTE.SetText(col, row, rs.Fields("quantity").Value)
                 Case 9
-                    col = rs.Fields("VocationalFieldFTECD").Value - 2
-                    row = rs.Fields("programmeregistrationtypeCD").Value - 6
-                    gridFTE.SetText(row, col, rs.Fields("quantity").Value)
+                    row = rs.Fields("VocationalFieldFTECD").Value - 2
+                    col = rs.Fields("programmeregistrationtypeCD").Value - 6
+                    gridFTE.SetText(col, row, rs.Fields("quantity").Value)
                 Case 10
-                    col = rs.Fields("VocationalFieldFTECD").Value - 2
-                    row = rs.Fields("programmeregistrationtypeCD").Value - 4
-                    gridFTE.SetText(row, col, rs.Fields("quantity").Value)
+                    row = rs.Fields("VocationalFieldFTECD").Value - 2
+                    col = rs.Fields("programmeregistrationtypeCD").Value - 4
+                    gridFTE.SetText(col, row, rs.Fields("quantity").Value)
                 Case 11
-                    col = rs.Fields("VocationalFieldFTECD").Value - 2
-                    row = rs.Fields("programmeregistrationtypeCD").Value - 2
-                    gridFTE.SetText(row, col, rs.Fields("quantity").Value)
+                    row = rs.Fields("VocationalFieldFTECD").Value - 2
+                    col = rs.Fields("programmeregistrationtypeCD").Value - 2
+                    gridFTE.SetText(col, row, rs.Fields("quantity").Value)
             End Select
 
             rs.MoveNext()
@@ -314,7 +313,7 @@ Public Class frmPage5
 
     End Sub
     ''' <summary>
-    ''' Rows 3 to 13 alternate by gender within population groups 1 to 5. Columns 31 to 33 become
+    ''' Columns 3 to 13 alternate by gender within population groups 1 to 5. Rows 31 to 33 become
     ''' codes 1 to 3, and the same number is used for both the programme type and the vocational
     ''' field.
     ''' </summary>
@@ -322,7 +321,7 @@ Public Class frmPage5
 
         Dim sql As String
         Dim datavalue
-        Dim col, row, vocational, fieldcode, gender As Int16
+        Dim row, col, vocational, fieldcode, gender As Int16
         Dim group As Int16
 
         ' The condition < 4 matches the codes 1 to 3 written here and the filter in Get191, so
@@ -330,21 +329,21 @@ Public Class frmPage5
         cn.Execute("Delete * from tbl_StudentPopulationGroup191 where collegeemisnumber = " & gCollegeEMIS & " and campusemisnumber = " & gCampusEMIS & " and surveyyear = " & gYear & " and programmeregistrationtypeCD < 4")
 
         'get the data
-        For row = 3 To 13
-            For col = 31 To 33
-                vocational = col - 30
-                fieldcode = col - 30
+        For col = 3 To 13
+            For row = 31 To 33
+                vocational = row - 30
+                fieldcode = row - 30
 
-                ' Example: row 5 is offset 2, which gives gender 2 and group 1. Offset 1 (row 4)
-                ' sets neither and is skipped below.
-                Select Case row - 3
+                ' Example: column 5 is offset 2, which gives gender 2 and group 1. Offset 1 (column
+                ' 4) sets neither and is skipped below.
+                Select Case col - 3
                     Case 0, 3, 5, 7, 9
                         gender = 1
                     Case 2, 4, 6, 8, 10
                         gender = 2
                 End Select
 
-                Select Case row - 3
+                Select Case col - 3
                     Case 0, 2
                         group = 1
                     Case 3, 4
@@ -357,11 +356,11 @@ Public Class frmPage5
                         group = 5
                 End Select
 
-                If row <> 4 Then
+                If col <> 4 Then
 
                     datavalue = Nothing
 
-                    gridFTE.GetText(row, col, datavalue)
+                    gridFTE.GetText(col, row, datavalue)
 
                     If Not datavalue Is Nothing Then
                         If Val(datavalue) <> 0 Then
@@ -375,14 +374,14 @@ Public Class frmPage5
                     End If
                 End If
 
-            Next col
-        Next row
+            Next row
+        Next col
 
     End Sub
 
     Private Sub Get191()
 
-        Dim group As Int16
+        Dim col As Int16
 
         rs = New Recordset
 
@@ -390,55 +389,55 @@ Public Class frmPage5
 
         While Not rs.EOF
 
-            ' This is the reverse of the Save191 row layout. Group 1 uses rows 3 and 5, then each
-            ' further group uses the next two rows, ending at 12 and 13.
+            ' This is the reverse of the Save191 column layout. Group 1 uses columns 3 and 5, then
+            ' each further group uses the next two columns, ending at 12 and 13.
             Select Case rs.Fields("populationgroupcd").Value
 
                 Case 1
                     Select Case rs.Fields("gendercd").Value
                         Case 1
-                            group = 3
+                            col = 3
                         Case 2
-                            group = 5
+                            col = 5
                     End Select
                 Case 2
                     Select Case rs.Fields("gendercd").Value
                         Case 1
-                            group = 6
+                            col = 6
                         Case 2
-                            group = 7
+                            col = 7
                     End Select
                 Case 3
                     Select Case rs.Fields("gendercd").Value
                         Case 1
-                            group = 8
+                            col = 8
                         Case 2
-                            group = 9
+                            col = 9
                     End Select
                 Case 4
                     Select Case rs.Fields("gendercd").Value
                         Case 1
-                            group = 10
+                            col = 10
                         Case 2
-                            group = 11
+                            col = 11
                     End Select
                 Case 5
                     Select Case rs.Fields("gendercd").Value
                         Case 1
-                            group = 12
+                            col = 12
                         Case 2
-                            group = 13
+                            col = 13
                     End Select
 
             End Select
 
             Select Case rs.Fields("programmeregistrationtypeCD").Value
                 Case 1
-                    gridFTE.SetText(group, 31, rs.Fields("quantity").Value)
+                    gridFTE.SetText(col, 31, rs.Fields("quantity").Value)
                 Case 2
-                    gridFTE.SetText(group, 32, rs.Fields("quantity").Value)
+                    gridFTE.SetText(col, 32, rs.Fields("quantity").Value)
                 Case 3
-                    gridFTE.SetText(group, 33, rs.Fields("quantity").Value)
+                    gridFTE.SetText(col, 33, rs.Fields("quantity").Value)
             End Select
 
             rs.MoveNext()
