@@ -101,8 +101,8 @@ Public Class frmPage6_1
         Dim qty As Object
         Dim i As Int16
         Dim gender As Int16
-        Dim MainCol As Int16 'Population Group
-        Dim SubCol As Int16 'Gender
+        Dim MainCol As Int16 'Grid column
+        Dim popGroup As Int16 'Population group
         Dim row As Int16
         ' Deleting first means cleared cells drop out of the table instead of keeping their old
         ' counts.
@@ -118,11 +118,11 @@ Public Class frmPage6_1
                     Case 1, 3, 5, 7, 9 : gender = 2
                 End Select
                 Select Case MainCol - 3
-                    Case 0, 1 : SubCol = 1
-                    Case 2, 3 : SubCol = 2
-                    Case 4, 5 : SubCol = 3
-                    Case 6, 7 : SubCol = 4
-                    Case 8, 9 : SubCol = 5
+                    Case 0, 1 : popGroup = 1
+                    Case 2, 3 : popGroup = 2
+                    Case 4, 5 : popGroup = 3
+                    Case 6, 7 : popGroup = 4
+                    Case 8, 9 : popGroup = 5
                 End Select
                 If n = 4 Then gridPage6_2.GetText(MainCol, row, qty)
                 If n = 5 Then gridPage6_2.GetText(MainCol, row, qty)
@@ -130,7 +130,7 @@ Public Class frmPage6_1
                 ' Empty and zero cells write no row, so Get191 leaves those cells blank on reload.
                 If qty Is Nothing = False Then
                     If Val(qty) <> 0 Then
-                        cn.Execute("Insert into tbl_StudentPopulationGroup191(CollegeEmisNumber,CampusEmisnumber,ProgrammeRegistrationTypeCD,VocationalField191CD,PopulationGroupCD,GenderCD,SurveyYear,Quantity)VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & n & "," & i & "," & SubCol & "," & gender & "," & gYear & "," & Val(qty) & ")")
+                        cn.Execute("Insert into tbl_StudentPopulationGroup191(CollegeEmisNumber,CampusEmisnumber,ProgrammeRegistrationTypeCD,VocationalField191CD,PopulationGroupCD,GenderCD,SurveyYear,Quantity)VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & n & "," & i & "," & popGroup & "," & gender & "," & gYear & "," & Val(qty) & ")")
                     End If
                 End If
             Next
