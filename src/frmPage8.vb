@@ -84,41 +84,41 @@ Public Class frmPage8
         'delete all the records for the colleg,campus,programme registration type
         cn.Execute("Delete * from tbl_StudentPopulationGroupNCV where collegeemisnumber = " & gCollegeEMIS & " and campusemisnumber = " & gCampusEMIS & " and surveyyear = " & gYear & " and programmeregistrationtypeCd = " & n)
 
-        Dim row As Short
-        Dim mins As Short
+        Dim col As Short
+        Dim popGroup As Short
 
-        ' Rows come in pairs per population group: offset 0 and 1 are group 1, up to 8 and 9 for
-        ' group 5. Even offsets are gender 1, odd ones gender 2. For example, row 8 is offset 5,
-        ' which gives group 3, gender 2. Column 6 is programme 1 and column 24 is programme 19.
-        For row = 3 To 12 ' The rows in the spread
-            For col As Short = 6 To 24
-                Dim pg As Short
-                Dim pop As Short = col - 5
-                Select Case row - 3
+        ' Columns come in pairs per population group: offset 0 and 1 are group 1, up to 8 and 9
+        ' for group 5. Even offsets are gender 1, odd ones gender 2. For example, column 8 is offset
+        ' 5, which gives group 3, gender 2. Row 6 is programme 1 and row 24 is programme 19.
+        For col = 3 To 12 ' The columns in the spread
+            For row As Short = 6 To 24
+                Dim gender As Short
+                Dim programme As Short = row - 5
+                Select Case col - 3
                     Case 0, 2, 4, 6, 8
-                        pg = 1
+                        gender = 1
                     Case 1, 3, 5, 7, 9
-                        pg = 2
+                        gender = 2
                 End Select
-                Select Case row - 3
+                Select Case col - 3
                     Case 0, 1
-                        mins = 1
+                        popGroup = 1
                     Case 2, 3
-                        mins = 2
+                        popGroup = 2
                     Case 4, 5
-                        mins = 3
+                        popGroup = 3
                     Case 6, 7
-                        mins = 4
+                        popGroup = 4
                     Case 8, 9
-                        mins = 5
+                        popGroup = 5
                 End Select
 
-                Dim v As Object = Nothing
-                gridNCV.GetText(row, col, v)
+                Dim quantity As Object = Nothing
+                gridNCV.GetText(col, row, quantity)
                 ' Blank and zero cells store no row, so they load back as blank.
-                If v IsNot Nothing Then
-                    If Val(v) <> 0 Then
-                        cn.Execute("Insert into tbl_StudentPopulationGroupNCV(CollegeEmisNumber,CampusEmisnumber,ProgrammeRegistrationTypeCD,programmeNCVCD,PopulationGroupCD,GenderCD,SurveyYear,Quantity)VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & n & "," & pop & "," & mins & "," & pg & "," & gYear & "," & Val(v) & ")")
+                If quantity IsNot Nothing Then
+                    If Val(quantity) <> 0 Then
+                        cn.Execute("Insert into tbl_StudentPopulationGroupNCV(CollegeEmisNumber,CampusEmisnumber,ProgrammeRegistrationTypeCD,programmeNCVCD,PopulationGroupCD,GenderCD,SurveyYear,Quantity)VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & n & "," & programme & "," & popGroup & "," & gender & "," & gYear & "," & Val(quantity) & ")")
                     End If
                 End If
             Next
@@ -130,28 +130,28 @@ Public Class frmPage8
         While rs.EOF = False
 
             ' This must stay the exact inverse of the row and column mapping in SaveNCV.
-            Dim col As Short = rs.Fields("programmeNCVCD").Value + 5
-            Dim row As Short
+            Dim row As Short = rs.Fields("programmeNCVCD").Value + 5
+            Dim col As Short
 
             Select Case rs.Fields("populationgroupcd").Value
                 Case 1 'african
-                    If rs.Fields("gendercd").Value = 1 Then row = 3
-                    If rs.Fields("gendercd").Value = 2 Then row = 4
+                    If rs.Fields("gendercd").Value = 1 Then col = 3
+                    If rs.Fields("gendercd").Value = 2 Then col = 4
                 Case 2 'colored
-                    If rs.Fields("gendercd").Value = 1 Then row = 5
-                    If rs.Fields("gendercd").Value = 2 Then row = 6
+                    If rs.Fields("gendercd").Value = 1 Then col = 5
+                    If rs.Fields("gendercd").Value = 2 Then col = 6
                 Case 3 'indian
-                    If rs.Fields("gendercd").Value = 1 Then row = 7
-                    If rs.Fields("gendercd").Value = 2 Then row = 8
+                    If rs.Fields("gendercd").Value = 1 Then col = 7
+                    If rs.Fields("gendercd").Value = 2 Then col = 8
                 Case 4 'white
-                    If rs.Fields("gendercd").Value = 1 Then row = 9
-                    If rs.Fields("gendercd").Value = 2 Then row = 10
+                    If rs.Fields("gendercd").Value = 1 Then col = 9
+                    If rs.Fields("gendercd").Value = 2 Then col = 10
                 Case 5
-                    If rs.Fields("gendercd").Value = 1 Then row = 11
-                    If rs.Fields("gendercd").Value = 2 Then row = 12
+                    If rs.Fields("gendercd").Value = 1 Then col = 11
+                    If rs.Fields("gendercd").Value = 2 Then col = 12
 
             End Select
-            gridNCV.SetText(row, col, rs.Fields("quantity").Value)
+            gridNCV.SetText(col, row, rs.Fields("quantity").Value)
 
             rs.MoveNext()
         End While

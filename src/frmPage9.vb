@@ -85,27 +85,27 @@ Public Class frmPage9
     ''' the rows inserted so far.
     ''' </summary>
     Private Sub SaveNCV(ByRef n As Int16)
-        Dim c, i, pgrp, gender, popGrp As Int16
+        Dim col, row, programme, gender, popGrp As Int16
 
         'delete tbl_pop
         cn.Execute("Delete * from tbl_StudentPopulationGroupNCV where collegeemisnumber = " & gCollegeEMIS & " and campusemisnumber = " & gCampusEMIS & " and surveyyear = " & gYear & " and programmeregistrationtypeCd = " & n)
-        For c = 3 To 12
-            For i = 6 To 24
-                Dim codeValue As Object
+        For col = 3 To 12
+            For row = 6 To 24
+                Dim quantity As Object
 
                 ' Rows 6 to 24 hold programme codes 1 to 19. For example, row 6 is code 1.
-                pgrp = (i - 6) + 1
+                programme = (row - 6) + 1
 
                 ' Columns 3 to 12 form one pair per population group, gender 1 then gender 2. For
                 ' example, column 7 gives offset 4, which is group 3, gender 1.
-                Select Case c - 3
+                Select Case col - 3
                     Case 0, 2, 4, 6, 8
                         gender = 1
                     Case 1, 3, 5, 7, 9
                         gender = 2
                 End Select
 
-                Select Case c - 3
+                Select Case col - 3
                     Case 0, 1
                         popGrp = 1
                     Case 2, 3
@@ -118,14 +118,14 @@ Public Class frmPage9
                         popGrp = 5
                 End Select
 
-                codeValue = Nothing
-                gridNCV.GetText(c, i, codeValue)
+                quantity = Nothing
+                gridNCV.GetText(col, row, quantity)
 
-                If Not codeValue Is Nothing Then
-                    If Val(codeValue) <> 0 Then
+                If Not quantity Is Nothing Then
+                    If Val(quantity) <> 0 Then
                         'insert
                         cn.Execute("Insert into tbl_StudentPopulationGroupNCV(CollegeEmisNumber,CampusEmisnumber,ProgrammeRegistrationTypeCD,programmeNCVCD,PopulationGroupCD,GenderCD,SurveyYear,Quantity)" & _
-                                   "VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & n & "," & pgrp & "," & popGrp & "," & gender & "," & gYear & "," & Val(codeValue) & ")")
+                                   "VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & n & "," & programme & "," & popGrp & "," & gender & "," & gYear & "," & Val(quantity) & ")")
 
                     End If
 
@@ -136,57 +136,56 @@ Public Class frmPage9
 
     ''' <summary>
     ''' Reverses the SaveNCV mapping. Programme code plus 5 gives the grid row, so code 1 goes to
-    ''' row 6. Group and gender give the column, so group 3, gender 2 goes to column 8. SetText
-    ''' takes the column first, so "row" holds the column.
+    ''' row 6. Group and gender give the column, so group 3, gender 2 goes to column 8.
     ''' </summary>
     Private Sub GetNCV(ByRef n As Int16)
-        Dim row, pgc As Int16
+        Dim col, row As Int16
         rs = New Recordset
         rs.Open("Select * from tbl_StudentPopulationGroupNCV where collegeemisnumber = " & gCollegeEMIS & " and campusemisnumber = " & gCampusEMIS & " and surveyyear = " & gYear & " and programmeregistrationtypeCD = " & n, cn)
         Do While Not rs.EOF
-            pgc = rs.Fields("programmeNCVCD").Value + 5
+            row = rs.Fields("programmeNCVCD").Value + 5
 
-            ' A group outside 1 to 5, or a gender outside 1 to 2, leaves row at the previous
+            ' A group outside 1 to 5, or a gender outside 1 to 2, leaves col at the previous
             ' record's value.
             Select Case rs.Fields("populationgroupcd").Value
                 Case 1
                     Select Case rs.Fields("gendercd").Value
                         Case 1
-                            row = 3
+                            col = 3
                         Case 2
-                            row = 4
+                            col = 4
                     End Select
                 Case 2
                     Select Case rs.Fields("gendercd").Value
                         Case 1
-                            row = 5
+                            col = 5
                         Case 2
-                            row = 6
+                            col = 6
                     End Select
                 Case 3
                     Select Case rs.Fields("gendercd").Value
                         Case 1
-                            row = 7
+                            col = 7
                         Case 2
-                            row = 8
+                            col = 8
                     End Select
                 Case 4
                     Select Case rs.Fields("gendercd").Value
                         Case 1
-                            row = 9
+                            col = 9
                         Case 2
-                            row = 10
+                            col = 10
                     End Select
                 Case 5
                     Select Case rs.Fields("gendercd").Value
                         Case 1
-                            row = 11
+                            col = 11
                         Case 2
-                            row = 12
+                            col = 12
                     End Select
             End Select
 
-            gridNCV.SetText(row, pgc, rs.Fields("quantity").Value)
+            gridNCV.SetText(col, row, rs.Fields("quantity").Value)
 
             rs.MoveNext()
         Loop

@@ -78,74 +78,74 @@ Public Class frmPage9_1
         ' inserts below replace the whole set and a cell cleared to zero leaves no stale row.
         cn.Execute("Delete * from tbl_StudentPopulationGroupNCV where collegeemisnumber = " & gCollegeEMIS & " and campusemisnumber = " & gCampusEMIS & " and surveyyear = " & gYear & " and programmeregistrationtypeCd = " & n)
 
-        For row As Short = 3 To 12
-            For col As Short = 6 To 24
-                ' Columns 6 to 24 map to programme codes 1 to 19.
-                Dim v As Short = col - 5
-                Dim N1 As Short
-                ' Each pair of rows is one population group. Even offsets from row 3 are gender 1
-                ' and odd offsets are gender 2. For example, row 8 gives offset 5, so gender 2 and
-                ' population group 3. GetNCV must keep the inverse mapping.
-                Select Case row - 3
+        For col As Short = 3 To 12
+            For row As Short = 6 To 24
+                ' Rows 6 to 24 map to programme codes 1 to 19.
+                Dim programme As Short = row - 5
+                Dim gender As Short
+                ' Each pair of columns is one population group. Even offsets from column 3 are gender
+                ' 1 and odd offsets are gender 2. For example, column 8 gives offset 5, so gender 2
+                ' and population group 3. GetNCV must keep the inverse mapping.
+                Select Case col - 3
                     Case 0, 2, 4, 6, 8
-                        N1 = 1
+                        gender = 1
                     Case 1, 3, 5, 7, 9
-                        N1 = 2
+                        gender = 2
                 End Select
 
-                Dim N2 As Short
-                Select Case row - 3
+                Dim popGroup As Short
+                Select Case col - 3
                     Case 0, 1
-                        N2 = 1
+                        popGroup = 1
                     Case 2, 3
-                        N2 = 2
+                        popGroup = 2
                     Case 4, 5
-                        N2 = 3
+                        popGroup = 3
                     Case 6, 7
-                        N2 = 4
+                        popGroup = 4
                     Case 8, 9
-                        N2 = 5
+                        popGroup = 5
                 End Select
 
-                Dim q
-                q = Nothing
-                gridPage8_2.GetText(row, col, q)
-                If Not q Is Nothing Then
+                Dim quantity
+                quantity = Nothing
+                gridPage8_2.GetText(col, row, quantity)
+                If Not quantity Is Nothing Then
                     ' Blank and zero cells are not stored, so on reload they stay empty.
-                    If Val(q) <> 0 Then
-                        cn.Execute("Insert into tbl_StudentPopulationGroupNCV(CollegeEmisNumber,CampusEmisnumber,ProgrammeRegistrationTypeCD,programmeNCVCD,PopulationGroupCD,GenderCD,SurveyYear,Quantity)VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & n & "," & v & "," & N2 & "," & N1 & "," & gYear & "," & Val(q) & ")")
+                    If Val(quantity) <> 0 Then
+                        cn.Execute("Insert into tbl_StudentPopulationGroupNCV(CollegeEmisNumber,CampusEmisnumber,ProgrammeRegistrationTypeCD,programmeNCVCD,PopulationGroupCD,GenderCD,SurveyYear,Quantity)VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & n & "," & programme & "," & popGroup & "," & gender & "," & gYear & "," & Val(quantity) & ")")
                     End If
                 End If
-            Next col
-        Next row
+            Next row
+        Next col
     End Sub
 
     Private Sub GetNCV(ByRef n As Short)
         rs = New ADODB.Recordset
         rs.Open("Select * from tbl_StudentPopulationGroupNCV where collegeemisnumber = " & gCollegeEMIS & " and campusemisnumber = " & gCampusEMIS & " and surveyyear = " & gYear & " and programmeregistrationtypeCD = " & n, cn, ADODB.CursorTypeEnum.adOpenUnspecified, ADODB.LockTypeEnum.adLockUnspecified)
         While Not rs.EOF
-            Dim Col As Short = rs.Fields("programmeNCVCD").Value + 5
-            Dim Row As Short
-            ' This is the inverse of the SaveNCV mapping: row is 2 × population group + gender, so
-            ' group 3 with gender 2 lands in row 8. Column is the programme code plus 5.
+            Dim row As Short = rs.Fields("programmeNCVCD").Value + 5
+            Dim col As Short
+            ' This is the inverse of the SaveNCV mapping: column is 2 × population group + gender,
+            ' so group 3 with gender 2 lands in column 8. Row is the programme code plus 5.
             Select Case rs.Fields("populationgroupcd").Value
                 Case 1
-                    If rs.Fields("gendercd").Value = 1 Then Row = 3
-                    If rs.Fields("gendercd").Value = 2 Then Row = 4
+                    If rs.Fields("gendercd").Value = 1 Then col = 3
+                    If rs.Fields("gendercd").Value = 2 Then col = 4
                 Case 2
-                    If rs.Fields("gendercd").Value = 1 Then Row = 5
-                    If rs.Fields("gendercd").Value = 2 Then Row = 6
+                    If rs.Fields("gendercd").Value = 1 Then col = 5
+                    If rs.Fields("gendercd").Value = 2 Then col = 6
                 Case 3
-                    If rs.Fields("gendercd").Value = 1 Then Row = 7
-                    If rs.Fields("gendercd").Value = 2 Then Row = 8
+                    If rs.Fields("gendercd").Value = 1 Then col = 7
+                    If rs.Fields("gendercd").Value = 2 Then col = 8
                 Case 4
-                    If rs.Fields("gendercd").Value = 1 Then Row = 9
-                    If rs.Fields("gendercd").Value = 2 Then Row = 10
+                    If rs.Fields("gendercd").Value = 1 Then col = 9
+                    If rs.Fields("gendercd").Value = 2 Then col = 10
                 Case 5
-                    If rs.Fields("gendercd").Value = 1 Then Row = 11
-                    If rs.Fields("gendercd").Value = 2 Then Row = 12
+                    If rs.Fields("gendercd").Value = 1 Then col = 11
+                    If rs.Fields("gendercd").Value = 2 Then col = 12
             End Select
-            gridPage8_2.SetText(Row, Col, rs.Fields("quantity").Value)
+            gridPage8_2.SetText(col, row, rs.Fields("quantity").Value)
             rs.MoveNext()
         End While
         rs.Close()
