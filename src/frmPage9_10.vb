@@ -92,23 +92,23 @@ Public Class frmPage9_10
         Dim i As Short
         Dim j As Short
         Dim quant As Object
-        Dim age As Short
+        Dim ncv As Short
 
         For i = 2 To 20
             For j = 5 To 31
 
-                age = i - 1
+                ncv = i - 1
 
                 ' Grid column i is stored as ProgrammeNCVCD = i - 1 and grid row j as Age = j +
                 ' 10. For example, column 2, row 5 saves as ProgrammeNCVCD 1, Age 15. GetNCV
                 ' reverses both, so these offsets must change together.
-                Dim ncv As Short = (j) + 10
+                Dim age As Short = (j) + 10
                 quant = Nothing
 
                 gridPage9_1.GetText(i, j, quant)
                 If quant IsNot Nothing Then
                     If Val(quant) <> 0 Then
-                        cn.Execute("Insert into tbl_StudentAgeLevel2(CollegeEmisNumber,CampusEmisnumber,ProgrammeNCVCD,Age,SurveyYear,Quantity)" & "VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & age & "," & ncv & "," & gYear & "," & Val(quant) & ")")
+                        cn.Execute("Insert into tbl_StudentAgeLevel2(CollegeEmisNumber,CampusEmisnumber,ProgrammeNCVCD,Age,SurveyYear,Quantity)" & "VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & ncv & "," & age & "," & gYear & "," & Val(quant) & ")")
                     End If
                 End If
 

@@ -117,51 +117,49 @@ Public Class frmPage9_10_1
     End Sub
     Private Sub SaveAge()
 
-        Dim MyRange As Short
-        Dim PrgTypeCode As Short
+        Dim age As Short
         Dim GenderCode As Short
+        Dim PrgTypeCode As Short
         Dim v As Object
-        Dim I, X As Short
+        Dim col, row As Short
 
         ' Every stored row for this college, campus and year is removed first, so the inserts
         ' below replace the whole page rather than adding to it.
         cn.Execute("Delete * from tbl_StudentAgeEnrolment where collegeemisnumber = " & gCollegeEMIS & " and campusemisnumber = " & gCampusEMIS & " and surveyyear = " & CStr(gYear))
-        For I = 2 To 13
-            For X = 6 To 32
+        For col = 2 To 13
+            For row = 6 To 32
                 ' Grid row maps to age as row plus 9, so row 6 is age 15 and row 32 is age 41;
                 ' GetAge reverses this.
-                MyRange = X + 9
-                Select Case I
+                age = row + 9
+                Select Case col
                     Case 2, 4, 6, 8, 10, 12
-                        PrgTypeCode = 1
+                        GenderCode = 1
                     Case 3, 5, 7, 9, 11, 13
-                        PrgTypeCode = 2
+                        GenderCode = 2
                 End Select
                 ' Each pair of columns shares one code, and within the pair the even column gets 1
                 ' and the odd column gets 2.
-                Select Case I
+                Select Case col
                     Case 2, 3
-                        GenderCode = 6
+                        PrgTypeCode = 6
                     Case 4, 5
-                        GenderCode = 7
+                        PrgTypeCode = 7
                     Case 6, 7
-                        GenderCode = 2
+                        PrgTypeCode = 2
                     Case 8, 9
-                        GenderCode = 4
+                        PrgTypeCode = 4
                     Case 10, 11
-                        GenderCode = 3
+                        PrgTypeCode = 3
                     Case 12, 13
-                        GenderCode = 5
+                        PrgTypeCode = 5
                 End Select
                 v = Nothing
-                gridPage9_1.GetText(I, X, v)
+                gridPage9_1.GetText(col, row, v)
                 ' Empty and zero cells are not stored, so they come back blank on the next load.
                 If Not v Is Nothing Then
                     If Val(v) <> 0 Then
-                        ' The 2 to 7 code goes into ProgrammeTypeCD and the 1 or 2 code into
-                        ' GenderCD, which is how GetAge reads them back. For example, column 5,
-                        ' row 10 saves ProgrammeTypeCD 7, GenderCD 2, Age 19.
-                        cn.Execute("Insert into tbl_StudentAgeEnrolment(CollegeEmisNumber,CampusEmisnumber,ProgrammeTypeCD,Age,GenderCD,SurveyYear,Quantity)VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & GenderCode & "," & MyRange & "," & PrgTypeCode & "," & CStr(gYear) & "," & Val(v) & ")")
+                        ' For example, column 5, row 10 saves ProgrammeTypeCD 7, GenderCD 2, Age 19.
+                        cn.Execute("Insert into tbl_StudentAgeEnrolment(CollegeEmisNumber,CampusEmisnumber,ProgrammeTypeCD,Age,GenderCD,SurveyYear,Quantity)VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & PrgTypeCode & "," & age & "," & GenderCode & "," & CStr(gYear) & "," & Val(v) & ")")
                     End If
                 End If
             Next
@@ -170,7 +168,7 @@ Public Class frmPage9_10_1
 
     Private Sub GetAge()
 
-        Dim Agerow As Short
+        Dim GridCol As Short
         Dim GridRow As Short
         rs = New ADODB.Recordset
         rs.Open("Select * from tbl_StudentAgeEnrolment where collegeemisnumber = " & gCollegeEMIS & " and campusemisnumber = " & gCampusEMIS & " and surveyyear = " & CStr(gYear), cn)
@@ -179,25 +177,25 @@ Public Class frmPage9_10_1
             GridRow = rs.Fields("age").Value - 9
             Select Case rs.Fields("programmetypecd").Value
                 Case 2
-                    If rs.Fields("gendercd").Value = 1 Then Agerow = 6
-                    If rs.Fields("gendercd").Value = 2 Then Agerow = 7
+                    If rs.Fields("gendercd").Value = 1 Then GridCol = 6
+                    If rs.Fields("gendercd").Value = 2 Then GridCol = 7
                 Case 3
-                    If rs.Fields("gendercd").Value = 1 Then Agerow = 10
-                    If rs.Fields("gendercd").Value = 2 Then Agerow = 11
+                    If rs.Fields("gendercd").Value = 1 Then GridCol = 10
+                    If rs.Fields("gendercd").Value = 2 Then GridCol = 11
                 Case 4
-                    If rs.Fields("gendercd").Value = 1 Then Agerow = 8
-                    If rs.Fields("gendercd").Value = 2 Then Agerow = 9
+                    If rs.Fields("gendercd").Value = 1 Then GridCol = 8
+                    If rs.Fields("gendercd").Value = 2 Then GridCol = 9
                 Case 5
-                    If rs.Fields("gendercd").Value = 1 Then Agerow = 12
-                    If rs.Fields("gendercd").Value = 2 Then Agerow = 13
+                    If rs.Fields("gendercd").Value = 1 Then GridCol = 12
+                    If rs.Fields("gendercd").Value = 2 Then GridCol = 13
                 Case 6
-                    If rs.Fields("gendercd").Value = 1 Then Agerow = 2
-                    If rs.Fields("gendercd").Value = 2 Then Agerow = 3
+                    If rs.Fields("gendercd").Value = 1 Then GridCol = 2
+                    If rs.Fields("gendercd").Value = 2 Then GridCol = 3
                 Case 7
-                    If rs.Fields("gendercd").Value = 1 Then Agerow = 4
-                    If rs.Fields("gendercd").Value = 2 Then Agerow = 5
+                    If rs.Fields("gendercd").Value = 1 Then GridCol = 4
+                    If rs.Fields("gendercd").Value = 2 Then GridCol = 5
             End Select
-            gridPage9_1.SetText(Agerow, GridRow, rs.Fields("quantity").Value)
+            gridPage9_1.SetText(GridCol, GridRow, rs.Fields("quantity").Value)
             rs.MoveNext()
         Loop
         rs.Close()
