@@ -123,8 +123,8 @@ Public Class frmPage12_1
         vcode = 0
         Dim vlength As Integer
         Dim vNQF As Short
-        Dim rowno As Integer
         Dim colno As Integer
+        Dim rowno As Integer
 
         'Check that user has selected a qualification or enter a qualification before you can continue
         If cboSelect.SelectedIndex = -1 Then
@@ -239,17 +239,15 @@ Public Class frmPage12_1
                         gridPage12_2.CellTag = vid
                     End With
 
-                    ' The loop names are swapped here: colno walks rows 13 to 47 and rowno walks
-                    ' columns 1 to 6.
-                    For colno = 13 To 47
-                        For rowno = 1 To 6
+                    For rowno = 13 To 47
+                        For colno = 1 To 6
                             With gridPage12_2
-                                .Row = colno
-                                .Col = rowno
+                                .Row = rowno
+                                .Col = colno
                                 .CellBorderColor = Color.Black
                             End With
-                        Next rowno
-                    Next colno
+                        Next colno
+                    Next rowno
                     ' Only one row is filled per OK click, and rowCount counts it for cmdRemove.
                     rowCount = rowCount + 1
                     Exit Sub
@@ -376,7 +374,7 @@ Public Class frmPage12_1
 
         Dim gridrow As Short
         Dim vname As String = Nothing
-        Dim vlevel As Integer
+        Dim vlength As Integer
 
 
         Try
@@ -402,8 +400,8 @@ Public Class frmPage12_1
 
                     .SetText(2, gridrow, rs.Fields("NQFID").Value)
                     vname = rs.Fields("QualificationTitle").Value
-                    vlevel = vname.Length
-                    If vlevel > 67 Then
+                    vlength = vname.Length
+                    If vlength > 67 Then
                         gridPage12_2.RowHeight(gridrow) = 20
                     End If
                     .SetText(3, gridrow, vname)
