@@ -88,36 +88,33 @@ Public Class frmPage12_2
         ' Save rewrites this campus and year in full. Every stored row is deleted, then only
         ' non-zero cells are inserted, so a cleared cell simply drops out of the table.
         cn.Execute("Delete * from tbl_StudentPopulationGroupOcc where collegeemisnumber = " & gCollegeEMIS & " and campusemisnumber = " & gCampusEMIS & " and surveyyear = " & gYear)
-        Dim occ, PopCode, gender As Int16, cellValue
+        Dim occ, gender, PopCode As Int16, cellValue
         For ColPosition As Int16 = 3 To 12
             For RowPosition As Int16 = 6 To 17
                 ' Rows 6 to 17 map to OrganisingFieldCD 1 to 12, and GetOccupations adds the 5
                 ' back.
                 occ = RowPosition - 5
-                ' Columns come in pairs. The pair sets the value stored as PopulationGroupCD (held
-                ' in gender), and odd or even sets the value stored as GenderCD (held in PopCode).
-                ' For example, column 8 stores PopulationGroupCD 3 and GenderCD 2, and
+                ' Columns come in pairs. The pair sets the population group, and odd or even sets the
+                ' gender. For example, column 8 stores PopulationGroupCD 3 and GenderCD 2, and
                 ' GetOccupations maps that back to column 8.
                 Select Case ColPosition
-                    Case 3, 5, 7, 9, 11 : PopCode = 1
-                    Case 4, 6, 8, 10, 12 : PopCode = 2
+                    Case 3, 5, 7, 9, 11 : gender = 1
+                    Case 4, 6, 8, 10, 12 : gender = 2
                 End Select
                 Select Case ColPosition
-                    Case 3, 4 : gender = 1
-                    Case 5, 6 : gender = 2
-                    Case 7, 8 : gender = 3
-                    Case 9, 10 : gender = 4
-                    Case 11, 12 : gender = 5
+                    Case 3, 4 : PopCode = 1
+                    Case 5, 6 : PopCode = 2
+                    Case 7, 8 : PopCode = 3
+                    Case 9, 10 : PopCode = 4
+                    Case 11, 12 : PopCode = 5
                 End Select
                 cellValue = Nothing
                 gridPage12_1.GetText(ColPosition, RowPosition, cellValue)
                 If Not cellValue Is Nothing Then
                     If Val(cellValue) <> 0 Then
 
-                        ' The insert's column list, not the variable names, decides where each
-                        ' code lands: gender fills PopulationGroupCD and PopCode fills GenderCD.
                         cn.Execute("Insert into tbl_StudentPopulationGroupOcc(CollegeEmisNumber,CampusEmisnumber,OrganisingFieldCD,PopulationGroupCD,GenderCD,SurveyYear,Quantity)" & _
-                                    "VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & occ & "," & gender & "," & PopCode & "," & gYear & "," & Val(cellValue) & ")")
+                                    "VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & occ & "," & PopCode & "," & gender & "," & gYear & "," & Val(cellValue) & ")")
                     End If
                 End If
 
@@ -127,30 +124,30 @@ Public Class frmPage12_2
     End Sub
 
     Private Sub GetOccupations()
-        Dim x As Int16
+        Dim col As Int16
         rs = New Recordset
         rs.Open("Select * from tbl_StudentPopulationGroupOcc where collegeemisnumber = " & gCollegeEMIS & " and campusemisnumber = " & gCampusEMIS & " and surveyyear = " & gYear, cn)
 
         Do Until rs.EOF
-            Dim Occupation As Int16 = rs.Fields("OrganisingFieldCD").Value + 5
+            Dim row As Int16 = rs.Fields("OrganisingFieldCD").Value + 5
             Select Case rs.Fields("populationgroupcd").Value
                 Case 1
-                    If rs.Fields("gendercd").Value = 1 Then x = 3
-                    If rs.Fields("gendercd").Value = 2 Then x = 4
+                    If rs.Fields("gendercd").Value = 1 Then col = 3
+                    If rs.Fields("gendercd").Value = 2 Then col = 4
                 Case 2
-                    If rs.Fields("gendercd").Value = 1 Then x = 5
-                    If rs.Fields("gendercd").Value = 2 Then x = 6
+                    If rs.Fields("gendercd").Value = 1 Then col = 5
+                    If rs.Fields("gendercd").Value = 2 Then col = 6
                 Case 3
-                    If rs.Fields("gendercd").Value = 1 Then x = 7
-                    If rs.Fields("gendercd").Value = 2 Then x = 8
+                    If rs.Fields("gendercd").Value = 1 Then col = 7
+                    If rs.Fields("gendercd").Value = 2 Then col = 8
                 Case 4
-                    If rs.Fields("gendercd").Value = 1 Then x = 9
-                    If rs.Fields("gendercd").Value = 2 Then x = 10
+                    If rs.Fields("gendercd").Value = 1 Then col = 9
+                    If rs.Fields("gendercd").Value = 2 Then col = 10
                 Case 5
-                    If rs.Fields("gendercd").Value = 1 Then x = 11
-                    If rs.Fields("gendercd").Value = 2 Then x = 12
+                    If rs.Fields("gendercd").Value = 1 Then col = 11
+                    If rs.Fields("gendercd").Value = 2 Then col = 12
             End Select
-            gridPage12_1.SetText(x, Occupation, rs.Fields("quantity").Value)
+            gridPage12_1.SetText(col, row, rs.Fields("quantity").Value)
 
             rs.MoveNext()
         Loop
