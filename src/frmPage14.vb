@@ -3,7 +3,7 @@ Public Class frmPage14
     Public Sub frmPage14_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         ' The connection may have been closed by the page shown before this one.
         OpenCon()
-        ' Row 2, column 6 is the first data cell.
+        ' Column 2, row 6 is the first data cell.
         gridPage9_1.SetActiveCell(2, 6)
         Try
             Me.Text = Formcaption("STUDENT INFORMATION")
@@ -85,46 +85,42 @@ Public Class frmPage14
         ' Every row for this college, campus and year is deleted first, so a cell that is now
         ' blank or zero leaves no row after the save.
         cn.Execute("Delete * from tbl_SNEStudentEnrolment where collegeemisnumber = " & gCollegeEMIS & " and campusemisnumber = " & gCampusEMIS & " and surveyyear = " & gYear)
-        Dim disabilitycd, programmetypecd, gendercd As Int16
-        Dim r, j As Int16
+        Dim disabilitycd, gendercd, programmetypecd As Int16
+        Dim col, row As Int16
         Dim value As Object
-        For r = 2 To 11
-            For j = 6 To 21
-                ' Columns 6 to 21 hold disability codes 1 to 16. GetSNE adds 5 to get the column
-                ' back.
-                disabilitycd = j - 5
-                ' Grid rows 2 to 11 pair up. The first row of each pair gives code 1 and the
-                ' second gives code 2. For example, row 7 gives r - 2 = 5, so the code is 2.
-                Select Case r - 2
+        For col = 2 To 11
+            For row = 6 To 21
+                ' Rows 6 to 21 hold disability codes 1 to 16. GetSNE adds 5 to get the row back.
+                disabilitycd = row - 5
+                ' Grid columns 2 to 11 pair up. The first column of each pair gives code 1 and the
+                ' second gives code 2. For example, column 7 gives col - 2 = 5, so the code is 2.
+                Select Case col - 2
                     Case 0, 2, 4, 6, 8
-                        programmetypecd = 1
-                    Case 1, 3, 5, 7, 9
-                        programmetypecd = 2
-                End Select
-                ' Each row pair gets its own code: rows 2-3 get 1, 4-5 get 2, 6-7 get 4, 8-9 get 3
-                ' and 10-11 get 5. GetSNE maps these codes back to the same rows.
-                Select Case r - 2
-                    Case 0, 1
                         gendercd = 1
-                    Case 2, 3
+                    Case 1, 3, 5, 7, 9
                         gendercd = 2
+                End Select
+                ' Each column pair gets its own code: columns 2-3 get 1, 4-5 get 2, 6-7 get 4, 8-9
+                ' get 3 and 10-11 get 5. GetSNE maps these codes back to the same columns.
+                Select Case col - 2
+                    Case 0, 1
+                        programmetypecd = 1
+                    Case 2, 3
+                        programmetypecd = 2
                     Case 4, 5
-                        gendercd = 4
+                        programmetypecd = 4
                     Case 6, 7
-                        gendercd = 3
+                        programmetypecd = 3
                     Case 8, 9
-                        gendercd = 5
+                        programmetypecd = 5
                 End Select
                 value = Nothing
-                gridPage9_1.GetText(r, j, value)
+                gridPage9_1.GetText(col, row, value)
                 ' Val turns blank or non-numeric text into 0, so those cells are skipped like
                 ' zeros.
                 If Val(value) <> 0 Then
-                    ' ProgrammeTypeCD is filled from gendercd (the 1-5 pair code) and GenderCD
-                    ' from programmetypecd (1 or 2). GetSNE reads the two columns back the same
-                    ' way.
                     cn.Execute("Insert into tbl_SNEStudentEnrolment(CollegeEmisNumber,CampusEmisnumber,ProgrammeTypeCD,DisabilityCD,GenderCD,SurveyYear,Quantity)VALUES(" & gCollegeEMIS & "," &
-                                gCampusEMIS & "," & gendercd & "," & disabilitycd & "," & programmetypecd & "," & gYear & "," & Val(value) & ")")
+                                gCampusEMIS & "," & programmetypecd & "," & disabilitycd & "," & gendercd & "," & gYear & "," & Val(value) & ")")
                 End If
             Next
         Next
@@ -134,55 +130,55 @@ Public Class frmPage14
     Private Sub GetSNE()
 
 
-        Dim Row As Int16
-        rs = New ADODB.Recordset
         Dim Col As Int16
+        rs = New ADODB.Recordset
+        Dim Row As Int16
 
         rs.Open("Select * from tbl_SNEStudentEnrolment where collegeemisnumber = " & gCollegeEMIS & " and campusemisnumber = " & gCampusEMIS & " and surveyyear = " & gYear, cn)
         Do Until rs.EOF
-            Col = rs.Fields("disabilityCD").Value + 5
+            Row = rs.Fields("disabilityCD").Value + 5
 
             Select Case rs.Fields("programmetypecd").Value
                 Case 1
                     Select Case rs.Fields("gendercd").Value
                         Case 1
-                            Row = 2
+                            Col = 2
                         Case 2
-                            Row = 3
+                            Col = 3
                     End Select
                 Case 2
                     Select Case rs.Fields("gendercd").Value
                         Case 1
-                            Row = 4
+                            Col = 4
                         Case 2
-                            Row = 5
+                            Col = 5
                     End Select
                 Case 3
                     Select Case rs.Fields("gendercd").Value
                         Case 1
-                            Row = 8
+                            Col = 8
                         Case 2
-                            Row = 9
+                            Col = 9
                     End Select
 
                 Case 4
                     Select Case rs.Fields("gendercd").Value
                         Case 1
-                            Row = 6
+                            Col = 6
                         Case 2
-                            Row = 7
+                            Col = 7
                     End Select
                 Case 5
                     Select Case rs.Fields("gendercd").Value
                         Case 1
-                            Row = 10
+                            Col = 10
                         Case 2
-                            Row = 11
+                            Col = 11
                     End Select
             End Select
 
 
-            gridPage9_1.SetText(Row, Col, rs.Fields("quantity").Value)
+            gridPage9_1.SetText(Col, Row, rs.Fields("quantity").Value)
             rs.MoveNext()
         Loop
         rs.Close()
