@@ -84,9 +84,9 @@ Public Class frmPage13
   Private Sub SaveBoarders()
     'student boarders
     Dim male, female As Integer
-    Dim CountryName As String
+    Dim ProvinceName As String
     Dim provCD As Int16
-    Dim CountryCD As String
+    Dim CountryName As String
     Dim row As Int16
 
 
@@ -116,13 +116,13 @@ Public Class frmPage13
         female = 0
       End If
 
-      CountryName = Nothing
+      ProvinceName = Nothing
       provCD = 0
 
-      gridPage13_1.GetText(1, row, CountryName)
+      gridPage13_1.GetText(1, row, ProvinceName)
 
       ' A name not listed here leaves provCD at 0.
-      Select Case CountryName
+      Select Case ProvinceName
         'national provinces
         Case "Western Cape"
           provCD = 1
@@ -165,12 +165,12 @@ Public Class frmPage13
       Dim varMaleEnrol As Object = Nothing
       Dim varfemaleEnrol As Object = Nothing
       Dim CountryDesc As Object = Nothing
-      CountryCD = Nothing
+      CountryName = Nothing
 
       gridPage13_1.GetText(1, row, CountryDesc)
 
       If Not (CountryDesc IsNot Nothing AndAlso String.IsNullOrEmpty(CountryDesc)) Then
-        CountryCD = safesql(CStr(CountryDesc))
+        CountryName = safesql(CStr(CountryDesc))
       End If
 
 
@@ -190,11 +190,11 @@ Public Class frmPage13
       End If
 
 
-      If CountryCD IsNot Nothing Then
+      If CountryName IsNot Nothing Then
 
         'save the country data
         cn.Execute("Insert into tbl_StudentBoarders(CollegeEmisNumber,CampusEmisnumber,ProvinceCD,Country,MaleEnrolment,FemaleEnrolment,SurveyYear)" & _
-                                                  "VALUES(" & gCollegeEMIS & "," & gCampusEMIS & ",10,'" & CountryCD & "'," & male & "," & female & "," & gYear & ")")
+                                                  "VALUES(" & gCollegeEMIS & "," & gCampusEMIS & ",10,'" & CountryName & "'," & male & "," & female & "," & gYear & ")")
       End If
       row += 1
     Loop While row <= 24
@@ -203,8 +203,8 @@ Public Class frmPage13
 
   Private Sub GetBoarders()
     Dim row As Int16
-    Dim col As Int16
-    Dim State As Int16
+    Dim provinceRow As Int16
+    Dim provCD As Int16
 
     rs = New Recordset
     rs.Open("Select * from tbl_StudentBoarders where collegeemisnumber = " & gCollegeEMIS & " and campusemisnumber = " & gCampusEMIS & " and surveyyear = " & gYear, cn)
@@ -218,30 +218,30 @@ Public Class frmPage13
       ' Keep both mappings in step with the names in column 1. Country records (code 10) fill no
       ' province row.
       If rs.Fields("provincecd").Value >= 1 And rs.Fields("provincecd").Value <= 9 Then
-        State = CShort(rs.Fields("provincecd").Value)
-        Select Case State
+        provCD = CShort(rs.Fields("provincecd").Value)
+        Select Case provCD
           Case 1
-            col = 13
+            provinceRow = 13
           Case 2
-            col = 5
+            provinceRow = 5
           Case 3
-            col = 11
+            provinceRow = 11
           Case 4
-            col = 6
+            provinceRow = 6
           Case 5
-            col = 8
+            provinceRow = 8
           Case 6
-            col = 12
+            provinceRow = 12
           Case 7
-            col = 7
+            provinceRow = 7
           Case 8
-            col = 10
+            provinceRow = 10
           Case 9
-            col = 9
+            provinceRow = 9
         End Select
 
-        gridPage13_1.SetText(5, col, rs.Fields("maleenrolment").Value)
-        gridPage13_1.SetText(6, col, rs.Fields("femaleenrolment").Value)
+        gridPage13_1.SetText(5, provinceRow, rs.Fields("maleenrolment").Value)
+        gridPage13_1.SetText(6, provinceRow, rs.Fields("femaleenrolment").Value)
 
       End If
 
