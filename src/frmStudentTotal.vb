@@ -165,18 +165,18 @@ Public Class frmStudentTotal
     Private Sub SaveAgreements()
 
         Dim lAgreementType As Int16
-        Dim Col, row, lProgrammeID, lGenderCode As Int16
+        Dim row, col, lProgrammeID, lGenderCode As Int16
         Dim lQuantity As Object
 
         'delete the existing student agreements for this location and year
         cn.Execute("Delete * from tbl_StudentAgreements where collegeemisnumber = " & gCollegeEMIS & " and campusemisnumber = " & gCampusEMIS & " and surveyyear = " & gYear)
         lQuantity = ""
 
-        ' Grid rows 13, 14 and 15 give agreement types 1, 2 and 3 through Col - 12.
+        ' Grid rows 13, 14 and 15 give agreement types 1, 2 and 3 through row - 12.
         ' GetAgreementData adds the 12 back.
-        For Col = 13 To 15
-            For row = 3 To 10
-                If row = 3 Or row = 5 Or row = 7 Or row = 9 Then
+        For row = 13 To 15
+            For col = 3 To 10
+                If col = 3 Or col = 5 Or col = 7 Or col = 9 Then
                     lGenderCode = 1
                 Else
                     lGenderCode = 2
@@ -184,24 +184,21 @@ Public Class frmStudentTotal
                 ' Agreements have no programme 4. Here programme 3 sits in columns 7 and 8, while
                 ' in the enrolment rows it sits in columns 9 and 10. GetAgreementData mirrors this
                 ' layout.
-                If row = 3 Or row = 4 Then
+                If col = 3 Or col = 4 Then
                     lProgrammeID = 1
-                ElseIf row = 5 Or row = 6 Then
+                ElseIf col = 5 Or col = 6 Then
                     lProgrammeID = 2
-                ElseIf row = 7 Or row = 8 Then
+                ElseIf col = 7 Or col = 8 Then
                     lProgrammeID = 3
-                ElseIf row = 9 Or row = 10 Then
+                ElseIf col = 9 Or col = 10 Then
                     lProgrammeID = 5
                 End If
 
                 'get the agreement type
-                lAgreementType = Col - 12
+                lAgreementType = row - 12
 
                 lQuantity = Nothing
-                ' The first argument is the grid column. Agreements therefore sit in grid columns
-                ' 3 to 10 and grid rows 13 to 15, the other way round from the loop variable
-                ' names.
-                gridEnrolment.GetText(row, Col, lQuantity)
+                gridEnrolment.GetText(col, row, lQuantity)
                 If Not lQuantity Is Nothing Then
                     If Val(lQuantity) <> 0 Then
                         cn.Execute("Insert into tbl_StudentAgreements(CollegeEmisNumber,CampusEmisnumber,ProgrammeTypeCD,AgreementTypeCD,GenderCD,SurveyYear,Quantity)" & _
@@ -225,7 +222,7 @@ Public Class frmStudentTotal
     Private Sub GetStudentData()
 
         Dim rsStudent As Object = New ADODB.Recordset
-        Dim row, col As Int16
+        Dim col, row As Int16
 
         rsStudent.Open("Select * from tbl_studentEnrolment where collegeemisnumber = " & gCollegeEMIS & " and campusemisnumber = " & gCampusEMIS & " and surveyyear = " & gYear, cn)
 
@@ -233,51 +230,48 @@ Public Class frmStudentTotal
             If rsStudent.EOF <> True Then
                 Select Case rsStudent.Fields("SACitizenOrForeignNational").Value
                     Case 1
-                        col = 6
+                        row = 6
                     Case 2
-                        col = 7
+                        row = 7
                 End Select
                 Select Case rsStudent.Fields("programmetypeCD").Value
                     Case 1
                         If rsStudent.Fields("genderCd").Value = 1 Then
-                            row = 3
+                            col = 3
                         End If
                         If rsStudent.Fields("genderCd").Value = 2 Then
-                            row = 4
+                            col = 4
                         End If
                     Case 2
                         If rsStudent.Fields("genderCd").Value = 1 Then
-                            row = 5
+                            col = 5
                         End If
                         If rsStudent.Fields("genderCd").Value = 2 Then
-                            row = 6
+                            col = 6
                         End If
                     Case 3
                         If rsStudent.Fields("genderCd").Value = 1 Then
-                            row = 9
+                            col = 9
                         End If
                         If rsStudent.Fields("genderCd").Value = 2 Then
-                            row = 10
+                            col = 10
                         End If
                     Case 4
                         If rsStudent.Fields("genderCd").Value = 1 Then
-                            row = 7
+                            col = 7
                         End If
                         If rsStudent.Fields("genderCd").Value = 2 Then
-                            row = 8
+                            col = 8
                         End If
                     Case 5
                         If rsStudent.Fields("genderCd").Value = 1 Then
-                            row = 11
+                            col = 11
                         End If
                         If rsStudent.Fields("genderCd").Value = 2 Then
-                            row = 12
+                            col = 12
                         End If
                 End Select
-                ' SetText takes the grid column first, as GetText does in SaveStudentTotals. So
-                ' here "row" holds the grid column (3 to 12) and "col" holds the grid row (6 for
-                ' SA citizens, 7 for foreign nationals).
-                gridEnrolment.SetText(row, col, rsStudent.Fields("quantity").Value)
+                gridEnrolment.SetText(col, row, rsStudent.Fields("quantity").Value)
                 rsStudent.MoveNext()
             End If
         Loop
@@ -285,7 +279,7 @@ Public Class frmStudentTotal
     End Sub
     Private Sub GetAgreementData()
         Dim rsAgreement As Object = New ADODB.Recordset
-        Dim row, col As Int16
+        Dim col, row As Int16
 
         rsAgreement.Open("Select * from tbl_studentagreements where collegeemisnumber = " & gCollegeEMIS & " and campusemisnumber = " & gCampusEMIS & " and surveyyear = " & gYear, cn)
 
@@ -294,40 +288,38 @@ Public Class frmStudentTotal
             Select Case rsAgreement.Fields("programmetypeCD").Value
                 Case 1
                     If rsAgreement.Fields("genderCd").Value = 1 Then
-                        row = 3
+                        col = 3
                     End If
                     If rsAgreement.Fields("genderCd").Value = 2 Then
-                        row = 4
+                        col = 4
                     End If
                 Case 2
                     If rsAgreement.Fields("genderCd").Value = 1 Then
-                        row = 5
+                        col = 5
                     End If
                     If rsAgreement.Fields("genderCd").Value = 2 Then
-                        row = 6
+                        col = 6
                     End If
                 Case 3
                     If rsAgreement.Fields("genderCd").Value = 1 Then
-                        row = 7
+                        col = 7
                     End If
                     If rsAgreement.Fields("genderCd").Value = 2 Then
-                        row = 8
+                        col = 8
                     End If
                 Case 5
                     If rsAgreement.Fields("genderCd").Value = 1 Then
-                        row = 9
+                        col = 9
                     End If
                     If rsAgreement.Fields("genderCd").Value = 2 Then
-                        row = 10
+                        col = 10
                     End If
             End Select
 
-            ' This is the inverse of Col - 12 in SaveAgreements. Type 1 goes to grid row 13 and
+            ' This is the inverse of row - 12 in SaveAgreements. Type 1 goes to grid row 13 and
             ' type 3 to row 15.
-            col = rsAgreement.Fields("agreementtypecd").Value + 12
-            ' As in SaveAgreements, the first argument is the grid column (3 to 10) and the second
-            ' is the grid row (13 to 15).
-            gridEnrolment.SetText(row, col, rsAgreement.Fields("quantity").Value)
+            row = rsAgreement.Fields("agreementtypecd").Value + 12
+            gridEnrolment.SetText(col, row, rsAgreement.Fields("quantity").Value)
             rsAgreement.MoveNext()
         Loop
         rsAgreement.Close()
