@@ -89,8 +89,8 @@ Public Class frmOtherProgrammes
 
     Private Sub SaveNSC()
 
-        Dim QryColg As Short
-        Dim colpopulation As Short
+        Dim gender As Short
+        Dim popGroup As Short
         ' Saving replaces the whole set for this college, campus and year: delete first, then
         ' insert only the non-zero cells.
         cn.Execute("Delete * from tbl_StudentPopulationGroupNSC where collegeemisnumber = " & gCollegeEMIS & " and campusemisnumber = " & gCampusEMIS & " and surveyyear = " & gYear)
@@ -107,27 +107,27 @@ Public Class frmOtherProgrammes
                 Select Case col - 3
 
                     Case 0, 2, 4, 6, 8
-                        QryColg = 1
+                        gender = 1
 
                     Case 1, 3, 5, 7, 9
-                        QryColg = 2
+                        gender = 2
                 End Select
 
                 Select Case col - 3
 
                     Case 0, 1
-                        colpopulation = 1
+                        popGroup = 1
 
                     Case 2, 3
-                        colpopulation = 2
+                        popGroup = 2
 
                     Case 4, 5
-                        colpopulation = 3
+                        popGroup = 3
 
                     Case 6, 7
-                        colpopulation = 4
+                        popGroup = 4
                     Case 8, 9
-                        colpopulation = 5
+                        popGroup = 5
 
                 End Select
 
@@ -151,8 +151,8 @@ Public Class frmOtherProgrammes
                               "Quantity" & _
                               ")VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & _
                                grade & "," & _
-                               colpopulation & "," & _
-                               QryColg & "," & _
+                               popGroup & "," & _
+                               gender & "," & _
                                gYear & "," & _
                                Val(gridValue) & _
                                ")")
@@ -170,62 +170,60 @@ Public Class frmOtherProgrammes
         Try
 
             Dim rsEnrolment As Recordset
-            Dim grade As Short
             Dim row As Short
+            Dim col As Short
             rsEnrolment = New Recordset
             rsEnrolment.Open("Select * from tbl_StudentPopulationGroupNSC where collegeemisnumber = " & gCollegeEMIS & " and campusemisnumber = " & gCampusEMIS & " and surveyyear = " & gYear, cn)
             Do While Not rsEnrolment.EOF
-                grade = rsEnrolment.Fields("Grade").Value - 5
+                row = rsEnrolment.Fields("Grade").Value - 5
                 Select Case rsEnrolment.Fields("populationgroupcd").Value
 
                     Case 1
 
                         If rsEnrolment.Fields("gendercd").Value = 1 Then
-                            row = 3
+                            col = 3
                         End If
                         If rsEnrolment.Fields("gendercd").Value = 2 Then
-                            row = 4
+                            col = 4
                         End If
 
                     Case 2
 
                         If rsEnrolment.Fields("gendercd").Value = 1 Then
-                            row = 5
+                            col = 5
                         End If
                         If rsEnrolment.Fields("gendercd").Value = 2 Then
-                            row = 6
+                            col = 6
                         End If
 
                     Case 3
                         If rsEnrolment.Fields("gendercd").Value = 1 Then
-                            row = 7
+                            col = 7
                         End If
                         If rsEnrolment.Fields("gendercd").Value = 2 Then
-                            row = 8
+                            col = 8
                         End If
 
                     Case 4
                         If rsEnrolment.Fields("gendercd").Value = 1 Then
-                            row = 9
+                            col = 9
                         End If
                         If rsEnrolment.Fields("gendercd").Value = 2 Then
-                            row = 10
+                            col = 10
                         End If
                     Case 5
                         If rsEnrolment.Fields("gendercd").Value = 1 Then
-                            row = 11
+                            col = 11
                         End If
                         If rsEnrolment.Fields("gendercd").Value = 2 Then
-                            row = 12
+                            col = 12
                         End If
 
                 End Select
 
-                ' SetText takes column then row, so here "row" is the grid column and "grade" the
-                ' grid row. The column is 2 × group + gender and the grid row is Grade − 5, the
-                ' reverse of SaveNSC. For example, group 3, gender 2, Grade 11 lands in column 8,
-                ' row 6.
-                gridNSC.SetText(row, grade, rsEnrolment.Fields("quantity").Value)
+                ' The column is 2 × group + gender and the row is Grade − 5, the reverse of SaveNSC.
+                ' For example, group 3, gender 2, Grade 11 lands in column 8, row 6.
+                gridNSC.SetText(col, row, rsEnrolment.Fields("quantity").Value)
 
 
                 rsEnrolment.MoveNext()
@@ -323,7 +321,7 @@ Public Class frmOtherProgrammes
         Dim InstitutionHE As Object
         Dim ProgrammeLevel As Object
         Dim MaleEnrolment As Object
-        Dim total As Object
+        Dim FemaleEnrolment As Object
         ' Replaces every programme row for this college, campus and year. Only grid rows 5 to 9
         ' are written back.
         cn.Execute("Delete * from tbl_Level5Programmes where collegeemisnumber = " & gCollegeEMIS & " and campusemisnumber = " & gCampusEMIS & " and surveyyear = " & gYear)
@@ -337,15 +335,13 @@ Public Class frmOtherProgrammes
             gridlevel5.GetText(4, RowCount, InstitutionHE)
             MaleEnrolment = Nothing
             gridlevel5.GetText(5, RowCount, MaleEnrolment)
-            total = Nothing
-            gridlevel5.GetText(6, RowCount, total)
+            FemaleEnrolment = Nothing
+            gridlevel5.GetText(6, RowCount, FemaleEnrolment)
 
             ' A row is kept only when both programme name and institution are filled. Level and
             ' enrolments go through Val, so non-numeric text is stored as 0.
             If programmeName IsNot Nothing And InstitutionHE IsNot Nothing Then
                 If programmeName <> "" And CStr(InstitutionHE) <> "" Then
-                    ' Column 6 is written to FemaleEnrolment, and GetLevel5 reads FemaleEnrolment
-                    ' back into column 6, so the two must change together.
                     cn.Execute("Insert into tbl_level5programmes(" & _
                           "CollegeEmisNumber," & _
                           "CampusEmisnumber," & _
@@ -361,7 +357,7 @@ Public Class frmOtherProgrammes
                            Val(ProgrammeLevel) & "," & _
                            Val(MaleEnrolment) & "," & _
                            gYear & "," & _
-                          Val(total) & _
+                          Val(FemaleEnrolment) & _
                           ")")
                     gridlevel5.SetText(6, 1, "1")    'flag to display saved data
                 End If
@@ -422,8 +418,8 @@ Public Class frmOtherProgrammes
 
     Private Sub SaveAET()
 
-        Dim QryColg As Short
-        Dim colpopulation As Short
+        Dim gender As Short
+        Dim popGroup As Short
         cn.Execute("Delete * from tbl_StudentPopulationGroupAET where collegeemisnumber = " & gCollegeEMIS & " and campusemisnumber = " & gCampusEMIS & " and surveyyear = " & gYear)
         Dim gridValue As Object
         For col As Short = 3 To 12
@@ -436,27 +432,27 @@ Public Class frmOtherProgrammes
                 Select Case col - 3
 
                     Case 0, 2, 4, 6, 8
-                        QryColg = 1
+                        gender = 1
 
                     Case 1, 3, 5, 7, 9
-                        QryColg = 2
+                        gender = 2
                 End Select
 
                 Select Case col - 3
 
                     Case 0, 1
-                        colpopulation = 1
+                        popGroup = 1
 
                     Case 2, 3
-                        colpopulation = 2
+                        popGroup = 2
 
                     Case 4, 5
-                        colpopulation = 3
+                        popGroup = 3
 
                     Case 6, 7
-                        colpopulation = 4
+                        popGroup = 4
                     Case 8, 9
-                        colpopulation = 5
+                        popGroup = 5
 
                 End Select
 
@@ -478,8 +474,8 @@ Public Class frmOtherProgrammes
                               "Quantity" & _
                               ")VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & _
                                grade & "," & _
-                               colpopulation & "," & _
-                               QryColg & "," & _
+                               popGroup & "," & _
+                               gender & "," & _
                                gYear & "," & _
                                Val(gridValue) & _
                                ")")
@@ -497,61 +493,60 @@ Public Class frmOtherProgrammes
         Try
 
             Dim rsEnrolment As Recordset
-            Dim grade As Short
             Dim row As Short
+            Dim col As Short
             rsEnrolment = New Recordset
             rsEnrolment.Open("Select * from tbl_StudentPopulationGroupAET where collegeemisnumber = " & gCollegeEMIS & " and campusemisnumber = " & gCampusEMIS & " and surveyyear = " & gYear, cn)
             Do While Not rsEnrolment.EOF
-                grade = rsEnrolment.Fields("AETLevel").Value - 5
+                row = rsEnrolment.Fields("AETLevel").Value - 5
                 Select Case rsEnrolment.Fields("populationgroupcd").Value
 
                     Case 1
 
                         If rsEnrolment.Fields("gendercd").Value = 1 Then
-                            row = 3
+                            col = 3
                         End If
                         If rsEnrolment.Fields("gendercd").Value = 2 Then
-                            row = 4
+                            col = 4
                         End If
 
                     Case 2
 
                         If rsEnrolment.Fields("gendercd").Value = 1 Then
-                            row = 5
+                            col = 5
                         End If
                         If rsEnrolment.Fields("gendercd").Value = 2 Then
-                            row = 6
+                            col = 6
                         End If
 
                     Case 3
                         If rsEnrolment.Fields("gendercd").Value = 1 Then
-                            row = 7
+                            col = 7
                         End If
                         If rsEnrolment.Fields("gendercd").Value = 2 Then
-                            row = 8
+                            col = 8
                         End If
 
                     Case 4
                         If rsEnrolment.Fields("gendercd").Value = 1 Then
-                            row = 9
+                            col = 9
                         End If
                         If rsEnrolment.Fields("gendercd").Value = 2 Then
-                            row = 10
+                            col = 10
                         End If
                     Case 5
                         If rsEnrolment.Fields("gendercd").Value = 1 Then
-                            row = 11
+                            col = 11
                         End If
                         If rsEnrolment.Fields("gendercd").Value = 2 Then
-                            row = 12
+                            col = 12
                         End If
 
                 End Select
 
-                ' Same layout as GetNSC. "row" is the grid column (2 × group + gender) and "grade"
-                ' is the grid row (AETLevel − 5), so AETLevel 13 returns to grid row 8, the last
-                ' row SaveAET reads.
-                gridAET.SetText(row, grade, rsEnrolment.Fields("quantity").Value)
+                ' Same layout as GetNSC, with the row AETLevel − 5, so AETLevel 13 returns to grid
+                ' row 8, the last row SaveAET reads.
+                gridAET.SetText(col, row, rsEnrolment.Fields("quantity").Value)
 
 
                 rsEnrolment.MoveNext()
@@ -611,15 +606,15 @@ Public Class frmOtherProgrammes
         Dim height As Single = 30 'height of text, fonts will be cropped
 
         Dim rectangle As New RectangleF(x, y, width, height)
-        Dim rectangleYSpad As Single = 40
-        Dim rectangleVIP As New RectangleF(x, rectangleYSpad, width, height)
+        Dim titleY As Single = 40
+        Dim titleRectangle As New RectangleF(x, titleY, width, height)
 
         Dim pBlack As New Pen(Color.White)
 
         e.Graphics.DrawRectangle(pBlack, x, y, width, height)
 
         e.Graphics.DrawString(Campus, font, brush, rectangle)
-        e.Graphics.DrawString(text, font, brush, rectangleVIP)
+        e.Graphics.DrawString(text, font, brush, titleRectangle)
 
         e.Graphics.DrawImage(bmpControls, 20, 90, bmpControls.Width, bmpControls.Height)
         bmpControls.Dispose() : font.Dispose() : brush.Dispose() : pBlack.Dispose()

@@ -361,8 +361,8 @@ Public Class frmPage4
         Dim width As Single = 350
         Dim height As Single = 30
         Dim drawRect As New RectangleF(x, y, width, height)
-        Dim x1 As Single = 40
-        Dim drawRect1 As New RectangleF(x, x1, width, height)
+        Dim y1 As Single = 40
+        Dim drawRect1 As New RectangleF(x, y1, width, height)
         Dim BlackPen As New Pen(Color.White)
 
         e.Graphics.DrawRectangle(BlackPen, x, y, width, height)
