@@ -81,11 +81,11 @@ Public Class frmAnnexure3
 
     Public Sub SaveAnnexure()
 
-        Dim Itemp As Object = New ADODB.Recordset
-        Dim Itemp1 As Object = New ADODB.Recordset
-        Dim ItemIntID
-        Dim Nationality
-        Dim Nat
+        Dim rs As Object = New ADODB.Recordset
+        Dim rs1 As Object = New ADODB.Recordset
+        Dim natID
+        Dim CountryOfOrigin
+        Dim natValue
 
         ' Existing rows for this college, campus and year with Nationality IDs 61 to 120 are
         ' removed first, so the loop below rewrites the whole block from the grid.
@@ -94,55 +94,55 @@ Public Class frmAnnexure3
 
         ' Grid rows 6 to 35 each hold two entries, name in column 1 with count in column 2 and
         ' name in column 4 with count in column 5, giving 60 in all.
-        For findex As Object = 6 To 35
+        For i As Object = 6 To 35
 
-            Nat = Nothing
-            gridQual.GetText(2, findex, Nat)
+            natValue = Nothing
+            gridQual.GetText(2, i, natValue)
 
-            Nationality = Nothing
-            gridQual.GetText(1, findex, Nationality)
+            CountryOfOrigin = Nothing
+            gridQual.GetText(1, i, CountryOfOrigin)
 
             ' The grid name must equal the country's name. Quotes are doubled so names with
             ' apostrophes still parse.
-            Itemp.Open("select id from lst_Nationality where Country = '" & Replace(CStr(Nationality), "'", "''") & "'", cn)
+            rs.Open("select id from lst_Nationality where Country = '" & Replace(CStr(CountryOfOrigin), "'", "''") & "'", cn)
 
-            While Not Itemp.EOF
+            While Not rs.EOF
 
-                ItemIntID = Nothing
-                ItemIntID = Itemp.Fields("ID").Value
+                natID = Nothing
+                natID = rs.Fields("ID").Value
 
-                ' Nat is reset to Nothing before each read, so a row is written only when both the
-                ' lookup and the grid cell gave a value.
-                If (ItemIntID IsNot Nothing And Nat IsNot Nothing) Then
-                    InsertAnnexureRow(ItemIntID, Nat)
+                ' natValue is reset to Nothing before each read, so a row is written only when both
+                ' the lookup and the grid cell gave a value.
+                If (natID IsNot Nothing And natValue IsNot Nothing) Then
+                    InsertAnnexureRow(natID, natValue)
                 End If
 
-                Itemp.MoveNext()
+                rs.MoveNext()
             End While
 
-            Itemp.Close()
+            rs.Close()
 
-            Nat = Nothing
-            gridQual.GetText(5, findex, Nat)
+            natValue = Nothing
+            gridQual.GetText(5, i, natValue)
 
-            Nationality = Nothing
-            gridQual.GetText(4, findex, Nationality)
+            CountryOfOrigin = Nothing
+            gridQual.GetText(4, i, CountryOfOrigin)
 
-            Itemp1.Open("select id from lst_Nationality where Country = '" & Replace(CStr(Nationality), "'", "''") & "'", cn)
+            rs1.Open("select id from lst_Nationality where Country = '" & Replace(CStr(CountryOfOrigin), "'", "''") & "'", cn)
 
-            While Not Itemp1.EOF
+            While Not rs1.EOF
 
-                ItemIntID = Nothing
-                ItemIntID = Itemp1.Fields("ID").Value
+                natID = Nothing
+                natID = rs1.Fields("ID").Value
 
-                If (ItemIntID IsNot Nothing And Nat IsNot Nothing) Then
-                    InsertAnnexureRow(ItemIntID, Nat)
+                If (natID IsNot Nothing And natValue IsNot Nothing) Then
+                    InsertAnnexureRow(natID, natValue)
                 End If
 
-                Itemp1.MoveNext()
+                rs1.MoveNext()
             End While
 
-            Itemp1.Close()
+            rs1.Close()
 
         Next
 
@@ -150,24 +150,24 @@ Public Class frmAnnexure3
 
     End Sub
 
-    Private Sub InsertAnnexureRow(ByVal ItemIntID As Object, ByVal Nat As Object)
+    Private Sub InsertAnnexureRow(ByVal natID As Object, ByVal natValue As Object)
         Dim cmd As New ADODB.Command
         Dim affected As Object = Nothing
         ' The value order must match the column list in the insert below. Val makes the count a
         ' number.
-        Dim values As Object = New Object() {gCollegeEMIS, gCampusEMIS, ItemIntID, gYear, Val(Nat)}
+        Dim values As Object = New Object() {gCollegeEMIS, gCampusEMIS, natID, gYear, Val(natValue)}
         cmd.ActiveConnection = cn
         cmd.CommandText = "Insert into tbl_AnnexureA(CollegeEMISNumber,CampusEMISNumber,Nationality,gYear,NumberOfStudents) VALUES(?,?,?,?,?)"
         cmd.Execute(affected, values)
     End Sub
 
     Public Sub GetPage()
-        Dim Nation, Nationality
+        Dim CountryOfList, Nationality
         Dim NumberOfStudents
-        Dim tmpNat
+        Dim Country
 
-        Dim adotemp1 As Object = New ADODB.Recordset
-        Dim Itemp2 As Object = New ADODB.Recordset
+        Dim r As Object = New ADODB.Recordset
+        Dim rs3 As Object = New ADODB.Recordset
 
         frmProgressBar.Show()
         frmProgressBar.ProgressBar1.Minimum = 0
@@ -176,64 +176,64 @@ Public Class frmAnnexure3
 
         ' The saved rows are read again for each name cell, and a count is placed only where the
         ' country name equals the grid label exactly.
-        For findex As Object = 6 To 35
-            adotemp1.Open("Select Nationality, NumberOfStudents from tbl_AnnexureA WHERE CollegeEmisNumber = " & gCollegeEMIS & " and CampusEMISnumber = " & gCampusEMIS & " and gYear = " & gYear, cn)
+        For i1 As Object = 6 To 35
+            r.Open("Select Nationality, NumberOfStudents from tbl_AnnexureA WHERE CollegeEmisNumber = " & gCollegeEMIS & " and CampusEMISnumber = " & gCampusEMIS & " and gYear = " & gYear, cn)
 
-            Nation = Nothing
-            gridQual.GetText(1, findex, Nation)
+            CountryOfList = Nothing
+            gridQual.GetText(1, i1, CountryOfList)
 
-            While Not adotemp1.EOF
+            While Not r.EOF
                 Nationality = Nothing
-                Nationality = adotemp1.Fields("Nationality").Value
+                Nationality = r.Fields("Nationality").Value
                 NumberOfStudents = Nothing
-                NumberOfStudents = adotemp1.Fields("NumberOfStudents").Value
+                NumberOfStudents = r.Fields("NumberOfStudents").Value
 
-                Itemp2.Open("select Country from lst_Nationality where ID = " & Nationality, cn)
-                While Not Itemp2.EOF
-                    tmpNat = Nothing
-                    tmpNat = Itemp2.Fields("Country").Value
-                    If tmpNat IsNot Nothing Then
-                        If tmpNat = Nation Then
-                            gridQual.SetText(2, findex, NumberOfStudents)
+                rs3.Open("select Country from lst_Nationality where ID = " & Nationality, cn)
+                While Not rs3.EOF
+                    Country = Nothing
+                    Country = rs3.Fields("Country").Value
+                    If Country IsNot Nothing Then
+                        If Country = CountryOfList Then
+                            gridQual.SetText(2, i1, NumberOfStudents)
                             frmProgressBar.ProgressBar1.Value += 1
                         End If
                     End If
-                    Itemp2.MoveNext()
+                    rs3.MoveNext()
                 End While
-                Itemp2.Close()
-                adotemp1.MoveNext()
+                rs3.Close()
+                r.MoveNext()
             End While
-            adotemp1.Close()
+            r.Close()
 
-            adotemp1.Open("Select Nationality, NumberOfStudents from tbl_AnnexureA WHERE CollegeEmisNumber = " & gCollegeEMIS & " and CampusEMISnumber = " & gCampusEMIS & " and gYear = " & gYear, cn)
+            r.Open("Select Nationality, NumberOfStudents from tbl_AnnexureA WHERE CollegeEmisNumber = " & gCollegeEMIS & " and CampusEMISnumber = " & gCampusEMIS & " and gYear = " & gYear, cn)
 
-            Nation = Nothing
-            gridQual.GetText(4, findex, Nation)
+            CountryOfList = Nothing
+            gridQual.GetText(4, i1, CountryOfList)
 
 
-            While Not adotemp1.EOF
+            While Not r.EOF
                 Nationality = Nothing
-                Nationality = adotemp1.Fields("Nationality").Value
+                Nationality = r.Fields("Nationality").Value
                 NumberOfStudents = Nothing
-                NumberOfStudents = adotemp1.Fields("NumberOfStudents").Value
+                NumberOfStudents = r.Fields("NumberOfStudents").Value
 
 
-                Itemp2.Open("select Country from lst_Nationality where ID = " & Nationality, cn)
-                While Not Itemp2.EOF
-                    tmpNat = Nothing
-                    tmpNat = Itemp2.Fields("Country").Value
-                    If tmpNat IsNot Nothing Then
-                        If tmpNat = Nation Then
-                            gridQual.SetText(5, findex, NumberOfStudents)
+                rs3.Open("select Country from lst_Nationality where ID = " & Nationality, cn)
+                While Not rs3.EOF
+                    Country = Nothing
+                    Country = rs3.Fields("Country").Value
+                    If Country IsNot Nothing Then
+                        If Country = CountryOfList Then
+                            gridQual.SetText(5, i1, NumberOfStudents)
                             frmProgressBar.ProgressBar1.Value += 1
                         End If
                     End If
-                    Itemp2.MoveNext()
+                    rs3.MoveNext()
                 End While
-                Itemp2.Close()
-                adotemp1.MoveNext()
+                rs3.Close()
+                r.MoveNext()
             End While
-            adotemp1.Close()
+            r.Close()
 
         Next
 

@@ -103,12 +103,12 @@ Public Class frmAnnexure4
 
     Public Sub SaveAnnexure()
         
-        Dim rst, rst1 As Object
-        rst = New ADODB.Recordset
-        rst1 = New ADODB.Recordset
-        Dim strNatPrevYear As Object
-        Dim strValue As Object
-        Dim nat As Object
+        Dim rs, rs1 As Object
+        rs = New ADODB.Recordset
+        rs1 = New ADODB.Recordset
+        Dim natID As Object
+        Dim CountryOfOrigin As Object
+        Dim natValue As Object
         Dim i As Object
         ' Only nationality IDs 121 to 184 of this year belong to this page, so rows for other
         ' nationalities and years survive. 184 - 121 + 1 = 64, which is 32 grid rows times two
@@ -116,62 +116,62 @@ Public Class frmAnnexure4
         cn.Execute("DELETE * FROM tbl_AnnexureA WHERE CollegeEmisNumber = " & gCollegeEMIS & " and CampusEMISNumber = " & gCampusEMIS & " and Nationality between 121 and 184 and gYear = " & gYear)
         ' Columns 1/2 and 4/5 each hold a country name and its count.
         For i = 6 To 37 Step 1
-            nat = Nothing
-            Call gridQual.GetText(2, i, nat)
-            strValue = Nothing
-            Call gridQual.GetText(1, i, strValue)
+            natValue = Nothing
+            Call gridQual.GetText(2, i, natValue)
+            CountryOfOrigin = Nothing
+            Call gridQual.GetText(1, i, CountryOfOrigin)
             ' Only the nationality whose name equals the grid text matches. Single quotes are
             ' doubled to keep the SQL literal intact.
-            rst.Open("select id from lst_Nationality where Country = '" & Replace(CStr(strValue), "'", "''") & "'", cn)
-            Do While rst.EOF = False
-                strNatPrevYear = rst.Fields("ID").Value
-                If (strNatPrevYear IsNot Nothing) And (nat IsNot Nothing) Then
-                    Call InsertAnnexureRow(strNatPrevYear, nat)
+            rs.Open("select id from lst_Nationality where Country = '" & Replace(CStr(CountryOfOrigin), "'", "''") & "'", cn)
+            Do While rs.EOF = False
+                natID = rs.Fields("ID").Value
+                If (natID IsNot Nothing) And (natValue IsNot Nothing) Then
+                    Call InsertAnnexureRow(natID, natValue)
                 End If
-                rst.MoveNext()
+                rs.MoveNext()
             Loop
             'Code For South Africans
-            nat = Nothing
-            Call gridQual.GetText(5, i, nat)
-            strValue = Nothing
-            Call gridQual.GetText(4, i, strValue)
-            rst1.Open("select id from lst_Nationality where Country = '" & Replace(CStr(strValue), "'", "''") & "'", cn)
-            Do While rst1.EOF = False
-                strNatPrevYear = rst1.Fields("ID").Value
-                If (strNatPrevYear IsNot Nothing) And (nat IsNot Nothing) Then
-                    Call InsertAnnexureRow(strNatPrevYear, nat)
+            natValue = Nothing
+            Call gridQual.GetText(5, i, natValue)
+            CountryOfOrigin = Nothing
+            Call gridQual.GetText(4, i, CountryOfOrigin)
+            rs1.Open("select id from lst_Nationality where Country = '" & Replace(CStr(CountryOfOrigin), "'", "''") & "'", cn)
+            Do While rs1.EOF = False
+                natID = rs1.Fields("ID").Value
+                If (natID IsNot Nothing) And (natValue IsNot Nothing) Then
+                    Call InsertAnnexureRow(natID, natValue)
                 End If
-                rst1.MoveNext()
+                rs1.MoveNext()
             Loop
             ' Both recordsets are closed every row so they can be reopened for the next row.
-            rst.Close()
-            rst1.Close()
+            rs.Close()
+            rs1.Close()
         Next
 
         cmdSave.BackColor = System.Drawing.SystemColors.Control
     End Sub
 
-    Private Sub InsertAnnexureRow(ByVal nationality As Object, ByVal students As Object)
+    Private Sub InsertAnnexureRow(ByVal natID As Object, ByVal natValue As Object)
         Dim cmd As New ADODB.Command
         cmd.ActiveConnection = cn
         ' Only the student count is a parameter, through Val so that text is a number. The EMIS
         ' numbers, nationality and year are joined into the SQL text.
-        cmd.CommandText = "Insert into tbl_AnnexureA(CollegeEMISNumber,CampusEMISNumber,Nationality,gYear,NumberOfStudents) VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & nationality & "," & gYear & ",?)"
-        cmd.Parameters.Append(cmd.CreateParameter("NumberOfStudents", ADODB.DataTypeEnum.adInteger, ADODB.ParameterDirectionEnum.adParamInput, , Val(students)))
+        cmd.CommandText = "Insert into tbl_AnnexureA(CollegeEMISNumber,CampusEMISNumber,Nationality,gYear,NumberOfStudents) VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & natID & "," & gYear & ",?)"
+        cmd.Parameters.Append(cmd.CreateParameter("NumberOfStudents", ADODB.DataTypeEnum.adInteger, ADODB.ParameterDirectionEnum.adParamInput, , Val(natValue)))
         cmd.Execute()
     End Sub
 
     Public Sub GetPage()
 
-        Dim rst, rst1, countryNat As Object
-        rst = New ADODB.Recordset
-        rst1 = New ADODB.Recordset
+        Dim r, rs3, Nationality As Object
+        r = New ADODB.Recordset
+        rs3 = New ADODB.Recordset
         Dim rst2 As New ADODB.Recordset
         Dim i As Object
         Dim country As Object
-        Dim nat As Object
+        Dim CountryOfList As Object
         Dim total As Object
-        Dim strNatPrevYear As Object
+        Dim NumberOfStudents As Object
 
         rst2.Open("SELECT SUM(NumberOfStudents) FROM tbl_AnnexureA WHERE CollegeEmisNumber = " & gCollegeEMIS & " and CampusEMISnumber = " & gCampusEMIS & " and gYear = " & gYear, cn)
         ' The unaliased SUM column is read by the name Jet gives it, Expr1000. Adding an alias in
@@ -187,69 +187,69 @@ Public Class frmAnnexure4
 
             ' All of the campus's rows for the year are read again for every grid row. Each row's
             ' country name is looked up by ID and must equal the grid text exactly, as when saving.
-            rst.Open("Select Nationality, NumberOfStudents from tbl_AnnexureA WHERE CollegeEmisNumber = " & gCollegeEMIS & " and CampusEMISnumber = " & gCampusEMIS & " and gYear = " & gYear, cn)
+            r.Open("Select Nationality, NumberOfStudents from tbl_AnnexureA WHERE CollegeEmisNumber = " & gCollegeEMIS & " and CampusEMISnumber = " & gCampusEMIS & " and gYear = " & gYear, cn)
 
-            nat = Nothing
-            Call gridQual.GetText(1, i, nat)
+            CountryOfList = Nothing
+            Call gridQual.GetText(1, i, CountryOfList)
 
-            Do While rst.EOF = False
+            Do While r.EOF = False
 
-                countryNat = rst.Fields("Nationality").Value
-                strNatPrevYear = rst.Fields("NumberOfStudents").Value
+                Nationality = r.Fields("Nationality").Value
+                NumberOfStudents = r.Fields("NumberOfStudents").Value
 
-                rst1.Open("select Country from lst_Nationality where ID = " & countryNat, cn)
+                rs3.Open("select Country from lst_Nationality where ID = " & Nationality, cn)
 
-                Do While rst1.EOF = False
+                Do While rs3.EOF = False
 
-                    country = rst1.Fields("Country").Value
+                    country = rs3.Fields("Country").Value
 
                     If country IsNot Nothing Then
 
-                        If country = nat Then
-                            gridQual.SetText(2, i, strNatPrevYear)
+                        If country = CountryOfList Then
+                            gridQual.SetText(2, i, NumberOfStudents)
                             frmProgressBar.ProgressBar1.Value += 1
 
                         End If
                     End If
-                    rst1.MoveNext()
+                    rs3.MoveNext()
                 Loop
-                rst1.Close()
-                rst.MoveNext()
+                rs3.Close()
+                r.MoveNext()
             Loop
 
             'Code for Sa
-            rst.Close()
-            rst.Open("Select Nationality, NumberOfStudents from tbl_AnnexureA WHERE CollegeEmisNumber = " & gCollegeEMIS & " and CampusEMISnumber = " & gCampusEMIS & " and gYear = " & gYear, cn)
+            r.Close()
+            r.Open("Select Nationality, NumberOfStudents from tbl_AnnexureA WHERE CollegeEmisNumber = " & gCollegeEMIS & " and CampusEMISnumber = " & gCampusEMIS & " and gYear = " & gYear, cn)
 
-            nat = Nothing
-            Call gridQual.GetText(4, i, nat)
+            CountryOfList = Nothing
+            Call gridQual.GetText(4, i, CountryOfList)
 
-            Do While rst.EOF = False
+            Do While r.EOF = False
 
-                countryNat = rst.Fields("Nationality").Value
-                strNatPrevYear = rst.Fields("NumberOfStudents").Value
+                Nationality = r.Fields("Nationality").Value
+                NumberOfStudents = r.Fields("NumberOfStudents").Value
 
-                rst1.Open("select Country from lst_Nationality where ID = " & countryNat, cn)
+                rs3.Open("select Country from lst_Nationality where ID = " & Nationality, cn)
 
-                Do While rst1.EOF = False
+                Do While rs3.EOF = False
 
-                    country = rst1.Fields("Country").Value
+                    country = rs3.Fields("Country").Value
 
                     If country IsNot Nothing Then
 
-                        If country = nat Then
-                            gridQual.SetText(5, i, strNatPrevYear)
+                        If country = CountryOfList Then
+                            gridQual.SetText(5, i, NumberOfStudents)
                             frmProgressBar.ProgressBar1.Value += 1
 
                         End If
                     End If
 
-                    rst1.MoveNext()
+                    rs3.MoveNext()
                 Loop
-                rst1.Close()
-                rst.MoveNext()
+                rs3.Close()
+                r.MoveNext()
             Loop
-            rst.Close()
+            r.Close()
         Next i
 
         gridQual.SetText(5, 38, total)
@@ -263,27 +263,27 @@ Public Class frmAnnexure4
 
     Private Sub Checktotals()
 
-        Dim rst As New ADODB.Recordset
-        Dim SouthTotal As Object
-        Dim number As Object
+        Dim rs As New ADODB.Recordset
+        Dim total As Object
+        Dim southAfricans As Object
         Call GetNationalSum()
 
-        rst.Open("SELECT SUM(NumberOfStudents) FROM tbl_AnnexureA WHERE CollegeEmisNumber = " & gCollegeEMIS & " and CampusEMISnumber = " & gCampusEMIS & " and gYear = " & gYear, cn)
+        rs.Open("SELECT SUM(NumberOfStudents) FROM tbl_AnnexureA WHERE CollegeEmisNumber = " & gCollegeEMIS & " and CampusEMISnumber = " & gCampusEMIS & " and gYear = " & gYear, cn)
 
-        SouthTotal = Nothing
-        SouthTotal = rst.Fields("Expr1000").Value
+        total = Nothing
+        total = rs.Fields("Expr1000").Value
 
         ' SUM returns DBNull when the campus has no rows, and it is shown as 0.
-        If IsDBNull(SouthTotal) Then
-            SouthTotal = 0
+        If IsDBNull(total) Then
+            total = 0
         End If
-        gridQual.SetText(5, 38, SouthTotal)
-        rst.Close()
-        Call gridQual.GetText(5, 32, number)
+        gridQual.SetText(5, 38, total)
+        rs.Close()
+        Call gridQual.GetText(5, 32, southAfricans)
 
         ' Red, and so an audit query, when the two global totals do not add up to the table sum,
         ' or when the count in cell (5, 32) differs from gTotalSouthAfricans.
-        If (gTotalForeignNationals + gTotalSouthAfricans) <> Val(SouthTotal) Or gTotalSouthAfricans <> Val(number) Then
+        If (gTotalForeignNationals + gTotalSouthAfricans) <> Val(total) Or gTotalSouthAfricans <> Val(southAfricans) Then
             gridQual.Row = 38
             gridQual.Col = 5
             gridQual.BackColor = Color.Red
