@@ -385,39 +385,39 @@ Public Class frmEducatorData
         ' The result starts as True and any empty required cell turns it False. Cells that are
         ' filled are reset to white, which clears highlighting left over from an earlier attempt.
         EducatorRequiredFields = True
-        Dim Nationality = Nothing
+        Dim initials = Nothing
         Dim Town = Nothing
-        Dim idnumberOrPassportNumber = Nothing
+        Dim Surname = Nothing
         Dim disability = Nothing
-        Dim disabilityother = Nothing
+        Dim remunerationcode = Nothing
         Dim citizenstatus = Nothing
         Dim siteType = Nothing
-        Dim Occupation = Nothing
-        Dim LanguageHome = Nothing
+        Dim StaffCategory = Nothing
+        Dim dateofbirth = Nothing
         With gridgeneral
-            'check if nationality is null
-            Nationality = Nothing
-            .GetText(4, 5, Nationality)
+            'check if the initials are null
+            initials = Nothing
+            .GetText(4, 5, initials)
             .Col = 4 : .Row = 5
-            If Nationality Is Nothing = True OrElse Nationality = String.Empty = True Then
+            If initials Is Nothing = True OrElse initials = String.Empty = True Then
                 .BackColor = Color.Yellow
                 EducatorRequiredFields = False
             Else
                 .BackColor = Color.White
             End If
-            idnumberOrPassportNumber = Nothing
-            .GetText(8, 5, idnumberOrPassportNumber)
+            Surname = Nothing
+            .GetText(8, 5, Surname)
             .Col = 8 : .Row = 5
-            If idnumberOrPassportNumber Is Nothing = True OrElse idnumberOrPassportNumber = String.Empty = True Then
+            If Surname Is Nothing = True OrElse Surname = String.Empty = True Then
                 .BackColor = Color.Yellow
                 EducatorRequiredFields = False
             Else
                 .BackColor = Color.White
             End If
-            Dim SurName = vbNullString
-            .GetText(2, 5, SurName)
+            Dim Title = vbNullString
+            .GetText(2, 5, Title)
             .Col = 2 : .Row = 5
-            If SurName Is Nothing = True OrElse SurName = String.Empty = True Then
+            If Title Is Nothing = True OrElse Title = String.Empty = True Then
                 .BackColor = Color.Yellow
                 EducatorRequiredFields = False
             Else
@@ -441,19 +441,19 @@ Public Class frmEducatorData
             Else
                 .BackColor = Color.White
             End If
-            Occupation = Nothing
-            .GetText(9, 4, Occupation)
+            StaffCategory = Nothing
+            .GetText(9, 4, StaffCategory)
             .Col = 9 : .Row = 4
-            If Occupation Is Nothing = True Then
+            If StaffCategory Is Nothing = True Then
                 .BackColor = Color.Yellow
                 EducatorRequiredFields = False
             Else
                 .BackColor = Color.White
             End If
-            LanguageHome = Nothing
-            .GetText(2, 13, LanguageHome)
+            dateofbirth = Nothing
+            .GetText(2, 13, dateofbirth)
             .Col = 2 : .Row = 11
-            If Trim(LanguageHome) Is Nothing = False AndAlso String.IsNullOrEmpty(Trim(LanguageHome)) = True Then
+            If Trim(dateofbirth) Is Nothing = False AndAlso String.IsNullOrEmpty(Trim(dateofbirth)) = True Then
                 .BackColor = Color.Yellow
                 EducatorRequiredFields = False
             Else
@@ -468,11 +468,11 @@ Public Class frmEducatorData
             Else
                 .BackColor = Color.White
             End If
-            disabilityother = Nothing
-            .GetText(9, 22, disabilityother)
+            remunerationcode = Nothing
+            .GetText(9, 22, remunerationcode)
             .Col = 9 : .Row = 21
             ' Val treats both a blank cell and "0" as unanswered here.
-            If Val(disabilityother) = 0 Then
+            If Val(remunerationcode) = 0 Then
                 .BackColor = Color.Yellow
                 EducatorRequiredFields = False
             Else
