@@ -199,22 +199,21 @@ Public Class frmEducatorTeaching
 
     End Sub
     Private Sub SaveLecturerTime()
-        Dim rowno As Int16
+        Dim colno As Int16
         Dim test
         ' Save replaces rather than merges. Every month row for this lecturer, campus and year is
         ' deleted, then only the ticked months are written back.
         cn.Execute("Delete * from tbl_LecturerContactMonth  where collegeemisnumber = " & gCollegeEMIS & " and campusemisnumber = " & gCampusEMIS & " and surveyyear = " & gYear & " and IDnumber = '" & Replace(vedid, "'", "''") & "'")
-        For rowno = 2 To 11
+        For colno = 2 To 11
 
             test = Nothing
-            ' The first argument is the column. Month ticks sit in columns 2 to 11 of row 3, and
-            ' MonthCD is the column minus 1. For example, column 2 is stored as 1 and column 11 as
-            ' 10.
-            gridmonths.GetText(rowno, 3, test)
+            ' Month ticks sit in columns 2 to 11 of row 3, and MonthCD is the column minus 1. For
+            ' example, column 2 is stored as 1 and column 11 as 10.
+            gridmonths.GetText(colno, 3, test)
             If Not test Is Nothing Then
                 ' Only the text "1" counts as ticked.
                 If test = "1" Then
-                    cn.Execute("Insert into tbl_LecturerContactMonth(CollegeEmisNumber,CampusEmisnumber,SurveyYear,IDnumber,MonthCD)VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & gYear & ",'" & Replace(vedid, "'", "''") & "'," & rowno - 1 & ")")
+                    cn.Execute("Insert into tbl_LecturerContactMonth(CollegeEmisNumber,CampusEmisnumber,SurveyYear,IDnumber,MonthCD)VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & gYear & ",'" & Replace(vedid, "'", "''") & "'," & colno - 1 & ")")
 
                 End If
 
@@ -225,10 +224,10 @@ Public Class frmEducatorTeaching
         Dim rowno As Int16
         Dim test
         Dim code
-        Dim lvl As Int32
-        Dim lvl1 As Int32
+        Dim Level As Int32
         Dim hrs As Int32
-        Dim esector As Int32
+        Dim exsector As Int32
+        Dim TrainYears As Int32
         ' All subject rows for this lecturer are deleted first, so lines removed from the grid
         ' disappear from the table.
         cn.Execute("Delete * from tbl_LecturerTeachingSubject  where collegeemisnumber = " & gCollegeEMIS & " and campusemisnumber = " & gCampusEMIS & " and surveyyear = " & gYear & " and IDnumber = '" & Replace(vedid, "'", "''") & "'")
@@ -239,30 +238,29 @@ Public Class frmEducatorTeaching
             gridSubjects.GetText(2, rowno, test)
             If Not test Is Nothing Then
                 If test <> "" Then
-                    ' Despite the variable names, columns 3, 4, 5 and 6 are stored as level,
-                    ' hours, experience and training years, in that order. This matches
-                    ' GetTeachingSubjects.
-                    lvl = 0 : lvl1 = 0 : hrs = 0 : esector = 0
-                    gridSubjects.GetInteger(3, rowno, lvl)
-                    gridSubjects.GetInteger(4, rowno, lvl1)
-                    gridSubjects.GetInteger(5, rowno, hrs)
-                    gridSubjects.GetInteger(6, rowno, esector)
+                    ' Columns 3, 4, 5 and 6 hold the level, hours, experience and training years,
+                    ' as GetTeachingSubjects fills them.
+                    Level = 0 : hrs = 0 : exsector = 0 : TrainYears = 0
+                    gridSubjects.GetInteger(3, rowno, Level)
+                    gridSubjects.GetInteger(4, rowno, hrs)
+                    gridSubjects.GetInteger(5, rowno, exsector)
+                    gridSubjects.GetInteger(6, rowno, TrainYears)
 
                     code = Nothing
                     code = Mid$(test, 1, InStr(test, " ") - 1)
-                    If code Is Nothing And (lvl <> 0 Or lvl1 <> 0 Or hrs <> 0 Or esector <> 0) Then
+                    If code Is Nothing And (Level <> 0 Or hrs <> 0 Or exsector <> 0 Or TrainYears <> 0) Then
                         ' Leaving here happens after the delete and any earlier inserts, so the
                         ' table then holds only the lines above this one.
                         Call UserMessage("Select enogh subjects for data filled in")
                         Exit Sub
-                    ElseIf (code Is Nothing OrElse code = "") And (lvl <> 0 Or lvl1 <> 0 Or hrs <> 0 Or esector <> 0) Then
+                    ElseIf (code Is Nothing OrElse code = "") And (Level <> 0 Or hrs <> 0 Or exsector <> 0 Or TrainYears <> 0) Then
                         Call UserMessage("Select enogh subjects for data filled in")
                         Exit Sub
 
                     Else
                         If code IsNot Nothing Then
                             If code <> "" Then
-                                cn.Execute("Insert into tbl_LecturerTeachingSubject(CollegeEmisNumber,CampusEmisnumber,SurveyYear,IDnumber,SubjectCode,TeachingLevel,TeachingHours,TeachingExperience,TrainingYears)VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & gYear & ",'" & Replace(vedid, "'", "''") & "','" & Replace(code, "'", "''") & "'," & Val(lvl) & "," & Val(lvl1) & "," & Val(hrs) & "," & Val(esector) & ")")
+                                cn.Execute("Insert into tbl_LecturerTeachingSubject(CollegeEmisNumber,CampusEmisnumber,SurveyYear,IDnumber,SubjectCode,TeachingLevel,TeachingHours,TeachingExperience,TrainingYears)VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & gYear & ",'" & Replace(vedid, "'", "''") & "','" & Replace(code, "'", "''") & "'," & Val(Level) & "," & Val(hrs) & "," & Val(exsector) & "," & Val(TrainYears) & ")")
                             End If
                         End If
 

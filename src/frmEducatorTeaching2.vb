@@ -79,7 +79,7 @@ Public Class frmEducatorTeaching2
     Private Sub Saveteaching()
         Dim CellValue As Object = Nothing
         Dim intRow As Short
-        Dim TName As Object = Nothing
+        Dim THours As Object = Nothing
         Dim TExp As Object = Nothing
         Dim TYears As Object = Nothing
         Dim Type As Object = Nothing
@@ -90,7 +90,7 @@ Public Class frmEducatorTeaching2
         For intRow = 5 To 16
             CellValue = Nothing
             Type = Nothing
-            TName = Nothing
+            THours = Nothing
             TExp = Nothing
             TYears = Nothing
 
@@ -98,14 +98,14 @@ Public Class frmEducatorTeaching2
             If Val(CellValue) = "1" Then
                 ' The field code is the row number less four, so row 7 saves as code 3.
                 Type = intRow - 4
-                gridFields.GetText(6, intRow, TName)
+                gridFields.GetText(6, intRow, THours)
                 gridFields.GetText(8, intRow, TExp)
                 gridFields.GetText(10, intRow, TYears)
             End If
             If CellValue = "1" Then
                 ' Blank hours, experience or training cells are stored as 0.
-                If TName Is Nothing Then
-                    TName = 0
+                If THours Is Nothing Then
+                    THours = 0
                 End If
                 If TExp Is Nothing Then
                     TExp = 0
@@ -113,7 +113,7 @@ Public Class frmEducatorTeaching2
                 If TYears Is Nothing Then
                     TYears = 0
                 End If
-                cn.Execute("Insert into tbl_LecturerTeachingFields(CollegeEMISNumber,CampusEmisNumber,surveyyear,IDNumber,OrganisingFieldCD,Teachinghours,Teachingexperience,TrainingYears)VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & gYear & ",'" & Replace(vedid, "'", "''") & "'," & Val(Type) & "," & Val(TName) & "," & Val(TExp) & "," & Val(TYears) & ")")
+                cn.Execute("Insert into tbl_LecturerTeachingFields(CollegeEMISNumber,CampusEmisNumber,surveyyear,IDNumber,OrganisingFieldCD,Teachinghours,Teachingexperience,TrainingYears)VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & gYear & ",'" & Replace(vedid, "'", "''") & "'," & Val(Type) & "," & Val(THours) & "," & Val(TExp) & "," & Val(TYears) & ")")
             End If
         Next
 
@@ -123,13 +123,13 @@ Public Class frmEducatorTeaching2
         ' non-zero, and a blank cell reads as 0.
         If Not Val(CellValue) = "0" Then
             Type = 13
-            TName = Nothing
+            THours = Nothing
             TExp = Nothing
             TYears = Nothing
-            gridFields.GetText(6, 19, TName)
+            gridFields.GetText(6, 19, THours)
             gridFields.GetText(8, 19, TExp)
             gridFields.GetText(10, 19, TYears)
-            cn.Execute("Insert into tbl_LecturerTeachingFields(CollegeEMISNumber,CampusEmisNumber,surveyyear,IDNumber,OrganisingFieldCD,Teachinghours,Teachingexperience,TrainingYears)VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & gYear & ",'" & Replace(vedid, "'", "''") & "'," & Type & "," & Val(TName) & "," & Val(TExp) & "," & Val(TYears) & ")")
+            cn.Execute("Insert into tbl_LecturerTeachingFields(CollegeEMISNumber,CampusEmisNumber,surveyyear,IDNumber,OrganisingFieldCD,Teachinghours,Teachingexperience,TrainingYears)VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & gYear & ",'" & Replace(vedid, "'", "''") & "'," & Type & "," & Val(THours) & "," & Val(TExp) & "," & Val(TYears) & ")")
         End If
     End Sub
     Private Sub GetTeaching()

@@ -76,7 +76,7 @@ Public Class frmLecQualifications1
     End Sub
     Private Sub GetLecturerQualifications()
 
-        Dim sex As Object
+        Dim qualificationType As Object
         Dim iRow As Short
 
         Try
@@ -86,17 +86,17 @@ Public Class frmLecQualifications1
 
             While Not rs.EOF
 
-                sex = rs.Fields("qualificationtypeCD").Value
+                qualificationType = rs.Fields("qualificationtypeCD").Value
                 ' Codes map to grid rows with a gap between groups: 1-2 go to rows 5-6, 3-16 to
                 ' rows 8-21, 17-20 to rows 23-26, and 21-30 to rows 28-37. For example, code 17
                 ' goes to row 23.
-                If sex = 1 OrElse sex = 2 Then
+                If qualificationType = 1 OrElse qualificationType = 2 Then
                     iRow = rs.Fields("qualificationtypeCD").Value + 4
-                ElseIf sex >= 3 AndAlso sex <= 16 Then
+                ElseIf qualificationType >= 3 AndAlso qualificationType <= 16 Then
                     iRow = rs.Fields("qualificationtypeCD").Value + 5
-                ElseIf sex >= 17 AndAlso sex <= 20 Then
+                ElseIf qualificationType >= 17 AndAlso qualificationType <= 20 Then
                     iRow = rs.Fields("qualificationtypeCD").Value + 6
-                ElseIf sex >= 21 AndAlso sex <= 30 Then
+                ElseIf qualificationType >= 21 AndAlso qualificationType <= 30 Then
                     iRow = rs.Fields("qualificationtypeCD").Value + 7
                 Else
                     ' The second page's codes (31 and above) fill nothing here.

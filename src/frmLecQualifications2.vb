@@ -144,8 +144,8 @@ Public Class frmLecQualifications2
             Dim vQualificationcode As Short
             Dim vTradeGroup As Short
 
-            Dim vOther, vTrade As String
-            vOther = "" : vTrade = ""
+            Dim vTrade, vOther As String
+            vTrade = "" : vOther = ""
 
             'check if user noted teaching qualification but didn't add qualification description (vTradeDescription). If
             'this is the case then warn user to supply this information.
@@ -201,7 +201,7 @@ Public Class frmLecQualifications2
 
                     'insert into table
                     'note: vOther and vTrade are initially defined as "" for 4.21 and above. 
-                    CreateCommand("insert into tbl_StaffQualificationType(CollegeEMISNumber,CampusEmisNumber,surveyyear,IDNumber,qualificationTypeCD,tradedescription,qualificationother,workplaceexperience)VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & gYear & ",?," & vQualificationcode & ",'" & vOther & "','" & vTrade & "'," & vTradeGroup & ")", If(vedid, "")).Execute()
+                    CreateCommand("insert into tbl_StaffQualificationType(CollegeEMISNumber,CampusEmisNumber,surveyyear,IDNumber,qualificationTypeCD,tradedescription,qualificationother,workplaceexperience)VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & gYear & ",?," & vQualificationcode & ",'" & vTrade & "','" & vOther & "'," & vTradeGroup & ")", If(vedid, "")).Execute()
 
                     'update staffQulifications table information
                     CreateCommand("Update tbl_StaffQualificationType set TradeDescription = ? where CollegeEMISNumber = " & gCollegeEMIS & " and " _
