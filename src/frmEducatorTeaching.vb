@@ -449,8 +449,8 @@ Public Class frmEducatorTeaching
         Dim strText1 As String = "Lecturer Teaching Details"
 
 
-        Dim p As New Font("Arial", 8)
-        Dim b As New SolidBrush(Color.Black)
+        Dim font As New Font("Arial", 8)
+        Dim brush As New SolidBrush(Color.Black)
 
         Dim w As Single = 350
         Dim h As Single = 30
@@ -461,17 +461,17 @@ Public Class frmEducatorTeaching
         Dim rect As New RectangleF(x, y, w, h)
         Dim ypos As Single = 40
         Dim rect1 As New RectangleF(x, ypos, w, h)
-        Dim p1 As New Pen(Color.White)
-        e.Graphics.DrawRectangle(p1, x, y, w, h)
-        e.Graphics.DrawString(strText, p, b, rect)
-        e.Graphics.DrawString(strText1, p, b, rect1)
+        Dim pen As New Pen(Color.White)
+        e.Graphics.DrawRectangle(pen, x, y, w, h)
+        e.Graphics.DrawString(strText, font, brush, rect)
+        e.Graphics.DrawString(strText1, font, brush, rect1)
         e.Graphics.DrawImage(ctlBitmap, 20, 100, ctlBitmap.Width, ctlBitmap.Height)
 
     End Sub
 
     Private Function printControls(ByVal controls() As Control, ByVal heightSpace As Integer) As Bitmap
-        Dim w As Integer = 0
-        Dim h As Integer = 0
+        Dim startX As Integer = 0
+        Dim startY As Integer = 0
 
         Dim totH As Integer = 0
         Dim totW As Integer = 0
@@ -506,8 +506,8 @@ Public Class frmEducatorTeaching
 
         For Each cb As Bitmap In controlBitmaps
 
-            gr.DrawImage(cb, New Point(w, h))
-            h += cb.Height + heightSpace
+            gr.DrawImage(cb, New Point(startX, startY))
+            startY += cb.Height + heightSpace
 
         Next
         Dim c1 = ctlBitmap.GetPixel(4, 55)

@@ -164,11 +164,11 @@ Public Class frmHostels
         End Try
     End Sub
     Private Sub savehosteldetail()
-        Dim haultext, physicalbuildingNumber, vname, buildingno, streetname, streettype, cityname, postalcode, vphone, vfacsimile, GisLong, GisLat As Object
+        Dim street, physicalbuildingNumber, numberOfHostels, buildingno, streetname, streettype, cityname, postalcode, vphone, vfacsimile, GisLong, GisLat As Object
         Dim msgboxtext As String
         Try
-            vname = Nothing
-            gridGeneralInfo.GetText(7, 2, vname)
+            numberOfHostels = Nothing
+            gridGeneralInfo.GetText(7, 2, numberOfHostels)
             vphone = Nothing
             gridGeneralInfo.GetText(4, 5, vphone)
             vfacsimile = Nothing
@@ -203,7 +203,7 @@ Public Class frmHostels
             End If
 
             rs = New Recordset
-            haultext = "" & streetname & " " & streettype & ""
+            street = "" & streetname & " " & streettype & ""
             If GisLong <= 15.999999 Or GisLong >= 34 Then
                 msgboxtext = "Longitude value must be between 16 and 33"
                 UserMessage(msgboxtext)
@@ -218,9 +218,9 @@ Public Class frmHostels
             End If
             rs.Open("Select * from tbl_Hostels WHERE collegeemisnumber = " & CStr(gCollegeEMIS) & " and CampusEMisNumber = " & CStr(gCampusEMIS) & " and physical_building =  '" & safesql(CStr(physicalbuildingNumber)) & "'", cn)
             If rs.EOF = False Then
-                cn.Execute("UPDATE tbl_Hostels set Num_Of_Hostels = '" & safesql(CStr(vname)) & "',physical_building ='" & safesql(CStr(physicalbuildingNumber)) & "',physical_Street = '" & safesql(CStr(streetname)) & " " & safesql(CStr(streettype)) & "',physical_city = '" & safesql(CStr(cityname)) & "',physical_code ='" & safesql(CStr(postalcode)) & "',telephone ='" & safesql(CStr(vphone)) & "',facsimile = '" & safesql(CStr(vfacsimile)) & "',GISlat = '" & GisLat & "',GISLong ='" & GisLong & "' WHERE collegeemisnumber = " & CStr(gCollegeEMIS) & " and CampusEMisNumber = " & CStr(gCampusEMIS) & " and physical_building = '" & safesql(CStr(physicalbuildingNumber)) & "'")
+                cn.Execute("UPDATE tbl_Hostels set Num_Of_Hostels = '" & safesql(CStr(numberOfHostels)) & "',physical_building ='" & safesql(CStr(physicalbuildingNumber)) & "',physical_Street = '" & safesql(CStr(streetname)) & " " & safesql(CStr(streettype)) & "',physical_city = '" & safesql(CStr(cityname)) & "',physical_code ='" & safesql(CStr(postalcode)) & "',telephone ='" & safesql(CStr(vphone)) & "',facsimile = '" & safesql(CStr(vfacsimile)) & "',GISlat = '" & GisLat & "',GISLong ='" & GisLong & "' WHERE collegeemisnumber = " & CStr(gCollegeEMIS) & " and CampusEMisNumber = " & CStr(gCampusEMIS) & " and physical_building = '" & safesql(CStr(physicalbuildingNumber)) & "'")
             Else
-                cn.Execute("INSERT INTO tbl_Hostels (CollegeEmisNumber,CampusEMISnumber,SurveyYear,Num_Of_Hostels,Physical_Building,Physical_street,Physical_city,Physical_Code,Telephone, Facsimile,GISLat,GISlong)  VALUES (" & CStr(gCollegeEMIS) & "," & " " & CStr(gCampusEMIS) & ", " & " " & gYear & "," & Val(vname) & "," & " '" & safesql(CStr(physicalbuildingNumber)) & "'," & " '" & safesql(CStr(haultext)) & "'," & " '" & safesql(CStr(cityname)) & "'," & " '" & safesql(CStr(postalcode)) & "'," & " '" & safesql(CStr(vphone)) & "'," & " '" & safesql(CStr(vfacsimile)) & "'," & " '" & GisLat & "'," & " '" & GisLong & "' )")
+                cn.Execute("INSERT INTO tbl_Hostels (CollegeEmisNumber,CampusEMISnumber,SurveyYear,Num_Of_Hostels,Physical_Building,Physical_street,Physical_city,Physical_Code,Telephone, Facsimile,GISLat,GISlong)  VALUES (" & CStr(gCollegeEMIS) & "," & " " & CStr(gCampusEMIS) & ", " & " " & gYear & "," & Val(numberOfHostels) & "," & " '" & safesql(CStr(physicalbuildingNumber)) & "'," & " '" & safesql(CStr(street)) & "'," & " '" & safesql(CStr(cityname)) & "'," & " '" & safesql(CStr(postalcode)) & "'," & " '" & safesql(CStr(vphone)) & "'," & " '" & safesql(CStr(vfacsimile)) & "'," & " '" & GisLat & "'," & " '" & GisLong & "' )")
             End If
             cmdSaveHostel.BackColor = SystemColors.Control
             GETHostels()

@@ -189,23 +189,23 @@ Public Class frmMainMenu
 
     Private Sub cboCollege_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboCollege.SelectedIndexChanged
         Try
-            Dim intSequence As Short
+            Dim intSitetype As Short
 
             ' Campuses are listed only for the site type chosen. Nothing is loaded until a college
             ' is selected.
             If cboCollege.SelectedIndex = -1 Then
                 Exit Sub
             ElseIf optHO.Checked = True Then
-                intSequence = 1
+                intSitetype = 1
             Else
-                intSequence = 2
+                intSitetype = 2
             End If
 
             ' Cleared first so repeated selections do not append duplicate entries.
             cboCampus.Items.Clear()
 
             rs = New ADODB.Recordset()
-            rs.Open("Select campusemisnumber,campusname from lst_college where collegeemisnumber =  " & GetItemData(cboCollege, cboCollege.SelectedIndex) & " and sitetype = " & intSequence, cn)
+            rs.Open("Select campusemisnumber,campusname from lst_college where collegeemisnumber =  " & GetItemData(cboCollege, cboCollege.SelectedIndex) & " and sitetype = " & intSitetype, cn)
 
             Do While Not rs.EOF
                 cboCampus.Items.Add(New VB6.ListBoxItem(rs.Fields("campusname").Value, rs.Fields("campusemisnumber").Value))

@@ -609,15 +609,15 @@ Public Class frmOtherProgrammes
         Dim titleY As Single = 40
         Dim titleRectangle As New RectangleF(x, titleY, width, height)
 
-        Dim pBlack As New Pen(Color.White)
+        Dim pWhite As New Pen(Color.White)
 
-        e.Graphics.DrawRectangle(pBlack, x, y, width, height)
+        e.Graphics.DrawRectangle(pWhite, x, y, width, height)
 
         e.Graphics.DrawString(Campus, font, brush, rectangle)
         e.Graphics.DrawString(text, font, brush, titleRectangle)
 
         e.Graphics.DrawImage(bmpControls, 20, 90, bmpControls.Width, bmpControls.Height)
-        bmpControls.Dispose() : font.Dispose() : brush.Dispose() : pBlack.Dispose()
+        bmpControls.Dispose() : font.Dispose() : brush.Dispose() : pWhite.Dispose()
 
     End Sub
 

@@ -363,9 +363,9 @@ Public Class frmPage4
         Dim drawRect As New RectangleF(x, y, width, height)
         Dim y1 As Single = 40
         Dim drawRect1 As New RectangleF(x, y1, width, height)
-        Dim BlackPen As New Pen(Color.White)
+        Dim WhitePen As New Pen(Color.White)
 
-        e.Graphics.DrawRectangle(BlackPen, x, y, width, height)
+        e.Graphics.DrawRectangle(WhitePen, x, y, width, height)
         e.Graphics.DrawString(eminumber, stringFont, stringBrushBlack, drawRect)
         e.Graphics.DrawString(title, stringFont, stringBrushBlack, drawRect1)
         e.Graphics.DrawImage(Image, 20, 90, Image.Width, Image.Height)
