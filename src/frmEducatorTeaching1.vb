@@ -127,33 +127,33 @@ Public Class frmEducatorTeaching1
 
     Private Sub cmdGo_Click(sender As System.Object, e As System.EventArgs) Handles cmdGo.Click
         OpenCon()
-        Dim rss As New Recordset()
+        Dim rsSearch As New Recordset()
 
         ' A code search matches the start of the code. A name search matches text anywhere in the
         ' description.
         If optCode.Checked Then 'code
-            rss.Open("Select subjectCode,subjectid,description,programme from lst_Subject where subjectcode like  '" & safesql(txtsearch.Text) & "%'", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockUnspecified)
+            rsSearch.Open("Select subjectCode,subjectid,description,programme from lst_Subject where subjectcode like  '" & safesql(txtsearch.Text) & "%'", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockUnspecified)
         Else 'name
-            rss.Open("Select subjectCode,subjectid,description,programme from lst_Subject where description like  '%" & safesql(txtsearch.Text) & "%'", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockUnspecified)
+            rsSearch.Open("Select subjectCode,subjectid,description,programme from lst_Subject where description like  '%" & safesql(txtsearch.Text) & "%'", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockUnspecified)
         End If
         ' The list is cleared even when nothing is found, so an empty result leaves no old matches
         ' behind.
         cboSubject.Items.Clear()
-        If rss.EOF Then
+        If rsSearch.EOF Then
             UserMessage("The subject could not be located")
         Else
 
 
-            Do While rss.EOF = False
-                cboSubject.Items.Add(New VB6.ListBoxItem(rss.Fields("subjectcode").Value & " " & rss.Fields("description").Value & " " & rss.Fields("programme").Value, CInt(rss.Fields("subjectid").Value)))
-                rss.MoveNext()
+            Do While rsSearch.EOF = False
+                cboSubject.Items.Add(New VB6.ListBoxItem(rsSearch.Fields("subjectcode").Value & " " & rsSearch.Fields("description").Value & " " & rsSearch.Fields("programme").Value, CInt(rsSearch.Fields("subjectid").Value)))
+                rsSearch.MoveNext()
             Loop
             ' The list was just cleared, so setting index 0 fires SelectedIndexChanged, which adds
             ' the first match straight to the grid.
             cboSubject.SelectedIndex = 0
             cboSubject.BackColor = System.Drawing.Color.Yellow
         End If
-        rss.Close()
+        rsSearch.Close()
 
     End Sub
 

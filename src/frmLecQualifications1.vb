@@ -136,17 +136,17 @@ Public Class frmLecQualifications1
 
             ' Rows 5 to 37 cover every row the load mapping can fill.
             For i = 5 To 37
-                Dim valSTO As Object = Nothing
-                gridQual.GetText(3, i, valSTO)
-                If valSTO = "1" Then
+                Dim tick As Object = Nothing
+                gridQual.GetText(3, i, tick)
+                If tick = "1" Then
                     gridQual.Col = 2
                     gridQual.Row = i
                     gridQual.BackColor = Color.Yellow
-                    Dim pidx As Object = Nothing
-                    gridQual.GetText(1, i, pidx)
+                    Dim code As Object = Nothing
+                    gridQual.GetText(1, i, code)
                     ' The stored code is read from column 1 of the row, not worked out from the
                     ' row number.
-                    iFieldType = pidx
+                    iFieldType = code
                     cn.Execute("insert into tbl_StaffQualificationType(CollegeEMISNumber,CampusEmisNumber,surveyyear,IDNumber,qualificationTypeCD,tradedescription,qualificationother,workplaceexperience)VALUES(" & gCollegeEMIS & "," & gCampusEMIS & "," & gYear & ",'" & Replace(vedid, "'", "''") & "'," & iFieldType & ",'" & tradedescription & "','" & qualificationother & "'," & workplaceexperience & ")")
                 End If
             Next

@@ -100,7 +100,6 @@ Public Class frmPage3
         'initialise variables
         Dim current_col As Short
         Dim row_diff As Short 'number of rows to subtract to obtain value in row 1
-        Dim col_diff As Short
         Dim iCounter As Short
         Dim j As Short
         Dim ival As Object
@@ -132,8 +131,7 @@ Public Class frmPage3
                 ' The registration type also comes from the row offset, one type per row pair.
                 ' Codes 7 and 8 have no rows, and this mapping must match the row mapping in
                 ' GetStudentData.
-                col_diff = iCounter - 5
-                Select Case col_diff
+                Select Case row_diff
                     Case 0, 1 : NewRegistrationTypeCode = 1
                     Case 2, 3 : NewRegistrationTypeCode = 2
                     Case 4, 5 : NewRegistrationTypeCode = 3

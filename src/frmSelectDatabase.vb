@@ -252,12 +252,12 @@ Public Class frmSelectDatabase
         For Each vfile In vfolder.Files
             vname = vfile.Name
             If Microsoft.VisualBasic.Right(vname, 3) = "mdb" Then
-                Dim vcount1 As Short
+                Dim vpos As Short
                 ' The name is cut at the first dot, so "College A.mdb" lists as "College A" and
                 ' "a.b.mdb" as "a". The extension test is case-sensitive, so ".MDB" files are not
                 ' listed.
-                vcount1 = InStr(1, vname, ".")
-                vname = Microsoft.VisualBasic.Mid(vname, 1, vcount1 - 1)
+                vpos = InStr(1, vname, ".")
+                vname = Microsoft.VisualBasic.Mid(vname, 1, vpos - 1)
                 lstFiles.Items.Add((vname))
             End If
         Next vfile
